@@ -1,0 +1,110 @@
+Public Class FM
+    Public R As New _cREGISTRY
+    Public W As _cWait
+    Public G As New _cGLOBAL
+
+    Public _appVer As String = "5.5.17"
+    Public _appName As String = "GalsaNix"
+    Public _appDir As String = "C:\Program Files\NORTAREL\"
+    Public _appDebug As Boolean = False
+    Public _appRestartSecs As Integer = 120
+
+    Public t5Cmd As String = "C:\Program Files\NORTAREL\NORTAREL.exe"
+    Public t5Name As String = "NORTAREL.exe"
+    Public t5MemMax As Decimal = 0
+    Public t5MemCur As Decimal = 0
+    Public t5MemMin As Decimal = 999999999
+    Public t5MemLast As Decimal = 0
+    Private _timeString As String = ""
+
+    Public memShutdown As Decimal = 0
+    Private _isLoaded As Boolean
+    Private _ts As TimeSpan
+
+    Public dtStart As Date = Now
+    Public dtShutdown As Date
+    Public dtRestart As Date
+
+    Public dtLastTeam As Date
+
+    Private Sub F_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Width = 180
+        If _appDebug Then
+            Me.Width = 400
+            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        End If
+
+
+        dtReset()
+        W = New _cWait(R)
+
+        R.frmLocGet(Me, False)
+
+        'version info
+        lVer.Text = "V " & _appVer
+        _getMemSetting()
+
+        _getNORTAREL()
+        ' Set last so timer ticks only run once setup is complete.
+        _isLoaded = True
+    End Sub
+
+    Private Sub _getMemSetting()
+        Dim val As String = R.read("memmon")
+        ' A missing or non-numeric stored value falls back to 250 MB. The fallback is not written
+        ' back.
+        If Not IsNumeric(val) Then
+            val = "250"
+        End If
+        memShutdown = CDec(val)
+        lMem.Text = memShutdown.ToString
+    End Sub
+    Public Sub dtReset()
+        dtShutdown = dtStart
+        dtRestart = dtStart
+    End Sub
+    Private Sub F_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        R.frmLocSave(Me)
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        _getNORTAREL()
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' Timer1 is enabled in the designer at 1000 ms, so this guard skips ticks until F_Load has
+        ' finished and set _isLoaded.
+        If Not _isLoaded Then Exit Sub
+        lStat1.Text = IIf(lStat1.Text = "o", "O", "o")
+        ' This reads lStat1 after it has already flipped, so lStat2 always shows the opposite
+        ' letter (lStat1 "O" gives lStat2 "o").
+        lStat2.Text = IIf(lStat1.Text = "o", "O", "o")
+        _getNORTAREL()
+    End Sub
+
+    Public Overloads Sub _refresh()
+        Try
+            Me.Refresh()
+            System.Threading.Thread.Sleep(1)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub _setMaxMem(pMB As String)
+        ' Non-numeric input is ignored, and the limit and stored value stay unchanged.
+        If Not IsNumeric(pMB) Then Exit Sub
+        memShutdown = CDec(pMB)
+        R.write("memmon", pMB)
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        _setMaxMem(tbMB.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Rereads the stored limit every 5000 ms. This is also what refreshes lMem after _setMaxMem.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        _getMemSetting()
+    End Sub
+End Class

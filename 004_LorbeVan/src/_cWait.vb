@@ -1,0 +1,36 @@
+Partial Public Class _cWait
+    Private R As New _cREGISTRY
+    Public Sub New()
+        ' Clears state left from an earlier wait, so a stale cancel or message is not reported.
+        R.write("wait", "")
+        R.write("wait_msg", "")
+    End Sub
+    Public Function _monIsCancel() As Boolean
+        Dim tc As String = R.read("wait").ToLower
+        If tc = "cancel" Then Return True
+        Return False
+    End Function
+    Public Function _mon(ByVal pMsg As String) As Boolean
+
+        Select Case R.read("wait")
+            ' Consumes the cancel: the next call returns True unless cancel is written again.
+            Case "cancel"
+                R.write("wait", "")
+                Return False
+            Case "close", ""
+                _monMsg(pMsg)
+                Return True
+        End Select
+
+        Return True
+
+    End Function
+    Public Sub _monClose()
+        R.write("wait_msg", "")
+        R.write("wait", "close")
+        F.Focus()
+    End Sub
+    Private _ts As TimeSpan
+    Private _lastRefreshDT As Date
+
+End Class

@@ -1,0 +1,493 @@
+Option Explicit On
+Imports System.IO.Ports
+Imports System.Net
+Imports System.Net.Dns
+Imports System.Runtime.InteropServices
+Imports System.Drawing.Printing.PrinterSettings
+
+Public Class _cGlobal
+    Public autoRand As New Random(Now.Millisecond)
+    Public ips(-1) As String
+    Private Declare Function SetLocalTime Lib "kernel32" (ByVal lpSystemTime As SYSTEMTIME) As Long
+    ''' <summary>
+    ''' Sets the system clock to local time. Returns False when the call reports failure or throws.
+    ''' </summary>
+    Public Function _timeSet(ByVal pDT As Date) As Boolean
+        Dim pST As SYSTEMTIME
+
+        pST.Year = pDT.Year
+        pST.Month = pDT.Month
+        pST.DayOfWeek = pDT.DayOfWeek
+        pST.Day = pDT.Day
+        pST.Hour = pDT.Hour
+        pST.Minute = pDT.Minute
+        pST.Second = pDT.Second
+        pST.Milliseconds = pDT.Millisecond
+
+        Try
+            ' SetLocalTime returns nonzero on success.
+            _timeSet = SetLocalTime(pST) > 0
+        Catch ex As Exception
+            _timeSet = False
+            Exit Function
+        End Try
+    End Function
+
+    Public Function _printerCount() As Integer
+        Try
+            Return System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count
+        Catch ex As Exception
+        End Try
+        Return 0
+
+    End Function
+    ''' <summary>
+    ''' The array grows by one per printer. On error, the names gathered so far are returned.
+    ''' </summary>
+    Public Function _printerList() As String()
+        Dim sRet(-1) As String
+        Try
+            Dim i As Integer
+            For i = 0 To System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count - 1
+                ReDim Preserve sRet(sRet.Length)
+                sRet(sRet.Length - 1) = System.Drawing.Printing.PrinterSettings.InstalledPrinters(i)
+            Next
+        Catch ex As Exception
+        End Try
+
+        Return sRet
+
+    End Function
+    ''' <summary>
+    ''' Each installed printer is tried in turn until one reports IsDefaultPrinter. Returns "" if
+    ''' none does or on error.
+    ''' </summary>
+    Public Function _printerDefault() As String
+
+        Dim sRet As String = ""
+        Try
+            Dim pThisPrinter As New Printing.PrintDocument
+            Dim X As Integer
+            For X = 0 To System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count - 1
+                pThisPrinter.PrinterSettings.PrinterName = System.Drawing.Printing.PrinterSettings.InstalledPrinters(X)
+                If pThisPrinter.PrinterSettings.IsDefaultPrinter = True Then
+                    Return System.Drawing.Printing.PrinterSettings.InstalledPrinters(X)
+                End If
+            Next
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+    ''' <summary>
+    ''' "^" marks a line break in stored text. For example, "a^b" becomes "a", CR LF, "b".
+    ''' </summary>
+    Public Function crlf(ByVal pS As String) As String
+            Return pS.Replace("^", vbCr & vbLf)
+
+    End Function
+    ''' <summary>
+    ''' Returns an integer from ilow to ihi. The 1 ms sleep moves the clock so the millisecond seed
+    ''' differs from the previous call.
+    ''' </summary>
+    Public Function _rand(ByVal ilow As Integer, ByVal ihi As Integer) As Integer
+        _rand = ilow - 10
+        Threading.Thread.Sleep(1)
+        Me.autoRand = New Random(Now.Millisecond)
+        ' The start value of ilow-10 forces at least one draw. Draws are rounded to Integer and
+        ' retried until they fall inside the range.
+        Do While Not (_rand >= ilow And _rand <= ihi)
+            _rand = ihi * Me.autoRand.NextDouble
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' Only returns True. Every failure is raised as an exception. pSP is ByRef, so the caller
+    ''' holds the new port object even when opening fails.
+    ''' </summary>
+    Public Function _portGet(ByVal pPort As String, ByRef pSP As SerialPort) As Boolean
+        Try
+            ' The previous port may be Nothing or already closed, so errors here are ignored.
+            pSP.Close()
+        Catch ex As Exception
+            'throw away port exceptions
+        End Try
+        Try
+            pSP = New SerialPort(pPort)
+        Catch ex As Exception
+            Throw New Exception("Error opening port:" & vbCrLf & ex.Message)
+        End Try
+        Try
+            pSP.WriteTimeout = 1000 '1 second
+            ' Settings are 9600 baud, 8 data bits, no parity, 1 stop bit.
+            pSP.BaudRate = 9600
+            pSP.Parity = Parity.None
+            pSP.DataBits = 8
+            pSP.StopBits = StopBits.One
+            pSP.ReadTimeout = 100
+            pSP.Open()
+        Catch ex As Exception
+            Try : pSP.Close() : Catch ex2 As Exception : End Try
+            Throw New Exception("Error opening port:" & vbCrLf & ex.Message)
+        End Try
+        Return True
+    End Function
+    ''' <summary>
+    ''' Frames text as ESC + data + CR, so the length is pS.Length + 2. For example, "AB" gives 1B
+    ''' 41 42 0D.
+    ''' </summary>
+    Public Function _SToB(ByVal pS As String) As Byte()
+        Dim bRet(pS.Length + 1) As Byte  'add escape at beginning, carriage return at end:       [ESC]data[CR]
+        bRet(0) = &H1B
+        For i = 0 To pS.Length - 1
+            bRet(i + 1) = Asc(pS(i))
+        Next
+        bRet(pS.Length + 1) = &HD
+        Return bRet
+    End Function
+    Public Function _bToS(ByVal pB() As Byte) As String
+        Dim sRet As String = ""
+        Try
+            For i = 0 To pB.Length - 1
+                sRet = sRet & Chr(pB(i))
+            Next
+        Catch ex As Exception
+        End Try
+        Return sRet
+    End Function
+    ''' <summary>
+    ''' Bytes 48–122 are shown as characters and others as "&lt;n&gt;". Byte 0 matches no case and
+    ''' is dropped. For example, {27, 65, 13} gives "&lt;27&gt;A&lt;13&gt;".
+    ''' </summary>
+    Public Function _bToSDebug(ByVal pB() As Byte) As String
+        Dim sRet As String = ""
+        Try
+            For i = 0 To pB.Length - 1
+                Select Case pB(i)
+                    Case 1 To 47, 123 To 255
+                        sRet = sRet & "<" & pB(i).ToString & ">"
+                    Case 48 To 122
+                        sRet = sRet & Chr(pB(i))
+                End Select
+
+            Next
+        Catch ex As Exception
+        End Try
+        Return sRet
+    End Function
+    ''' <summary>
+    ''' The time is set to 00:00:01, the same time of day as dtFirst.
+    ''' </summary>
+    Public Function dt1201(ByVal pDate As Date) As Date
+        dt1201 = New Date(pDate.Year, pDate.Month, pDate.Day, 0, 0, 1)
+    End Function
+    Public Function dtFirst() As Date
+        Return New Date(2003, 1, 1, 0, 0, 1)
+    End Function
+    ''' <summary>
+    ''' Text with both ":" and "-" goes to CDate. Otherwise the length picks the layout, and
+    ''' two-digit years get "20" prefixed. Other lengths fall through and return Date.MinValue, as
+    ''' do parse errors.
+    ''' </summary>
+    Public Function dtsToDt(ByVal pS As String) As Date
+        Try
+            If pS.Contains(":") And pS.Contains("-") Then
+                Return CDate(pS)
+            End If
+            Select Case pS.Length
+                Case 6 'yymmdd
+                    Return New Date(CInt("20" & Mid(pS, 1, 2)), CInt(Mid(pS, 3, 2)), CInt(Mid(pS, 5, 2)), 0, 0, 0)
+                Case 8 'yyyymmdd
+                    Return New Date(CInt(Mid(pS, 1, 4)), CInt(Mid(pS, 5, 2)), CInt(Mid(pS, 7, 2)), 0, 0, 0)
+                Case 12 '+hhmmss
+                    Return New Date(CInt("20" & Mid(pS, 1, 2)), CInt(Mid(pS, 3, 2)), CInt(Mid(pS, 5, 2)), CInt(Mid(pS, 7, 2)), CInt(Mid(pS, 9, 2)), CInt(Mid(pS, 11, 2)))
+                Case 14 'yyyymmddhhmmss
+                    Return New Date(CInt(Mid(pS, 1, 4)), CInt(Mid(pS, 5, 2)), CInt(Mid(pS, 7, 2)), CInt(Mid(pS, 9, 2)), CInt(Mid(pS, 11, 2)), CInt(Mid(pS, 13, 2)))
+
+            End Select
+        Catch ex As Exception
+            Return Date.MinValue
+        End Try
+    End Function
+    Public Function dtReport() As String
+        Return Now.ToString("dd-MMM-yyyy HH:mm tt")
+    End Function
+    ''' <summary>
+    ''' Always yields 12 digits, because dtNull first lifts Date.MinValue and earlier dates up to
+    ''' dtFirst. That is the 12-character layout dtsToDt and _cMsg read back.
+    ''' </summary>
+    Public Function dt_to_dts(ByVal pDT As Date) As String
+        Return dtNull(pDT).ToString("yyMMddHHmmss")
+    End Function
+    Public Function dtNull(ByVal pDT As Date) As Date
+        If pDT = Date.MinValue Then
+            Return dtFirst()
+        ElseIf pDT < dtFirst() Then
+            Return dtFirst()
+        End If
+        Return pDT
+    End Function
+    Public Function ds_to_d(ByVal pDs As String) As Date
+        If pDs.Length <> 6 Then Return dtFirst()
+        If Not IsNumeric(pDs) Then Return dtFirst()
+        ' The first two digits are used as the year as they stand. No "20" is prefixed here.
+        Return New Date(CInt(Left(pDs, 2)), CInt(Mid(pDs, 3, 2)), CInt(Right(pDs, 2)), 0, 0, 0)
+    End Function
+    ''' <summary>
+    ''' Yields 14 digits, which matches the 14-character case in dtsToDt.
+    ''' </summary>
+    Public Function ymdhms(ByVal pdt As Date) As String
+        Return pdt.ToString("yyyyMMddHHmmss")
+    End Function
+    ''' <summary>
+    ''' The address list is refreshed on every call. The match is exact text, so pIP must be
+    ''' unpadded, not in _ipFormat form.
+    ''' </summary>
+    Public Function _isIPValid(ByVal pIP As String) As Boolean
+        Try
+            If _ipsGet() = False Then : Return False : End If
+            Return Array.IndexOf(ips, pIP) > -1
+        Catch ex As Exception
+        End Try
+        Return False
+    End Function
+    Public Function _ips() As String()
+        Call _ipsGet()
+        Return ips
+    End Function
+    Public Function _ipFirst() As String
+        Dim myHostEntry As IPHostEntry = GetHostEntry(GetHostName())
+        For Each ip As System.Net.IPAddress In myHostEntry.AddressList
+            If ip.ToString.Contains(".") = True Then
+                Return ip.ToString
+            End If
+        Next
+        Return ""
+    End Function
+    ''' <summary>
+    ''' Only addresses whose text contains "." are kept, which means IPv4. The list is cleared
+    ''' first, so a failed lookup leaves it empty and returns False.
+    ''' </summary>
+    Public Function _ipsGet() As Boolean
+        ReDim ips(-1)
+        Try
+            Dim myHostEntry As IPHostEntry = GetHostEntry(GetHostName())
+            For Each ip As System.Net.IPAddress In myHostEntry.AddressList
+                If ip.ToString.Contains(".") = True Then
+                    Call aAdd(ips, ip.ToString)
+                End If
+            Next
+        Catch ex As Exception
+        End Try
+        Return ips.Length > 0
+    End Function
+    Public Function _ipFormat(ByVal pS As String) As String
+        Dim sRet As String = ""
+        Try
+            For Each sOct As String In pS.Split(".")
+                sRet = sRet & CInt(sOct).ToString("000") & "."
+            Next
+            ' Drops the trailing ".".
+            sRet = Mid(sRet, 1, sRet.Length - 1)
+        Catch ex As Exception
+            Return "000.000.000.000"
+        End Try
+        Return sRet
+    End Function
+    ''' <summary>
+    ''' A pLen of zero or less gives "".
+    ''' </summary>
+    Public Function _fill(ByVal pChar As String, ByVal pLen As Integer) As String
+        _fill = ""
+        For i = 1 To pLen
+            _fill = _fill & pChar
+        Next
+    End Function
+    Public Sub aCopy(ByRef pATo() As String, ByRef pAFrom() As String)
+        ReDim pATo(0 To pAFrom.Length - 1)
+        For i = 0 To pAFrom.Length - 1
+            pATo(i) = pAFrom(i)
+        Next
+    End Sub
+    ''' <summary>
+    ''' Sorts aDat by the matching aIdx entries. aDat must be at least as long as aIdx. Keys are
+    ''' compared as text, so "10" sorts before "9".
+    ''' </summary>
+    Public Sub arrayPairSort(ByRef aDat() As String, ByRef aIdx() As String)
+        Dim aTemp(-1) As String
+        ReDim aTemp(0 To aIdx.Length - 1)
+        For i = 0 To aIdx.Length - 1
+            aTemp(i) = aIdx(i) & "~" & aDat(i)
+        Next
+        Array.Sort(aTemp)
+        For i = 0 To aIdx.Length - 1
+            aIdx(i) = aTemp(i).Split("~")(0)
+            aDat(i) = aTemp(i).Split("~")(1)
+        Next
+    End Sub
+    ''' <summary>
+    ''' Random text keys from 1 to 999999 shuffle the order. Each key costs at least 1 ms because of
+    ''' the sleep in _rand.
+    ''' </summary>
+    Public Sub arrayRandomize(ByRef pS() As String)
+        Dim aIdx(-1) As String
+        ReDim aIdx(0 To pS.Length - 1)
+        For i = 0 To pS.Length - 1
+            aIdx(i) = _rand(1, 999999).ToString
+        Next
+        Call arrayPairSort(pS, aIdx)
+    End Sub
+    ''' <summary>
+    ''' Nothing is treated as an empty array. Every add copies the whole array.
+    ''' </summary>
+    Public Sub aAddO(ByRef pOs() As Object, ByVal pO As Object)
+        If pOs Is Nothing Then
+            ReDim Preserve pOs(-1)
+        End If
+        ReDim Preserve pOs(pOs.Length)
+        pOs(pOs.Length - 1) = pO
+    End Sub
+    Public Sub aAddI(ByRef pIs() As Integer, ByVal pI As Integer)
+        If pIs Is Nothing Then
+            ReDim Preserve pIs(-1)
+        End If
+        ReDim Preserve pIs(pIs.Length)
+        pIs(pIs.Length - 1) = pI
+    End Sub
+    Public Sub aAddDt(ByRef dts() As Date, ByVal dt As Date)
+        If dts Is Nothing Then : ReDim Preserve dts(-1) : End If
+        ReDim Preserve dts(dts.Length)
+        dts(dts.Length - 1) = dt
+    End Sub
+    Public Sub aAdd(ByRef s() As String, ByVal str As String)
+        If s Is Nothing Then
+            ReDim Preserve s(-1)
+        End If
+        ReDim Preserve s(s.Length)
+        s(s.Length - 1) = str
+    End Sub
+
+    ''' <summary>
+    ''' Order-insensitive comparison of contents, with duplicates counted: {1,1,2} differs from
+    ''' {1,2,2}. Copies are sorted, so the caller's arrays keep their order.
+    ''' </summary>
+    Public Function arrayCompare(ByVal A() As Date, ByVal B() As Date) As Boolean
+        Try
+            If (A Is Nothing) And (B Is Nothing) Then : Return True : End If
+            If (A Is Nothing) Then : Return False : End If
+            If (B Is Nothing) Then : Return False : End If
+
+
+            If UBound(A) <> UBound(B) Then : Return False : End If
+
+            Dim aTempA(UBound(A)) As Date
+            Array.Copy(A, aTempA, A.Length)
+
+            Dim aTempB(UBound(B)) As Date
+            Array.Copy(B, aTempB, B.Length)
+
+            Array.Sort(aTempA)
+            Array.Sort(aTempB)
+
+            For i = 0 To UBound(aTempA)
+                If aTempA(i) <> aTempB(i) Then : Return False : End If
+            Next
+
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+        Return True
+
+
+    End Function
+    Public Function arrayCompare(ByVal A() As Integer, ByVal B() As Integer) As Boolean
+
+        Try
+            If (A Is Nothing) And (B Is Nothing) Then : Return True : End If
+            If (A Is Nothing) Then : Return False : End If
+            If (B Is Nothing) Then : Return False : End If
+
+            If UBound(A) <> UBound(B) Then : Return False : End If
+
+            Dim aTempA(UBound(A)) As Integer
+            Array.Copy(A, aTempA, A.Length)
+
+            Dim aTempB(UBound(B)) As Integer
+            Array.Copy(B, aTempB, B.Length)
+
+            Array.Sort(aTempA)
+            Array.Sort(aTempB)
+
+            For i = 0 To UBound(aTempA)
+                If aTempA(i) <> aTempB(i) Then : Return False : End If
+            Next
+
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+        Return True
+
+
+    End Function
+    Public Function arrayCompare(ByVal A() As String, ByVal B() As String) As Boolean
+
+        Try
+            If (A Is Nothing) And (B Is Nothing) Then : Return True : End If
+            If (A Is Nothing) Then : Return False : End If
+            If (B Is Nothing) Then : Return False : End If
+
+            If UBound(A) <> UBound(B) Then : Return False : End If
+
+            Dim aTempA(UBound(A)) As String
+            Array.Copy(A, aTempA, A.Length)
+
+            Dim aTempB(UBound(B)) As String
+            Array.Copy(B, aTempB, B.Length)
+
+            Array.Sort(aTempA)
+            Array.Sort(aTempB)
+
+            For i = 0 To UBound(aTempA)
+                If aTempA(i) <> aTempB(i) Then : Return False : End If
+            Next
+
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+        Return True
+
+
+    End Function
+
+    ''' <summary>
+    ''' Every element is followed by "~", including the last: {"a","b"} gives "a~b~".
+    ''' </summary>
+    Public Function arrayTostring(ByRef ary() As String) As String
+        If ary Is Nothing Then : Return "" : End If
+        If ary.Length < 1 Then : Return "" : End If
+
+
+        Dim sRet As String = ""
+        For Each s As String In ary
+            sRet = sRet & s & "~"
+        Next
+        Return sRet
+
+    End Function
+  
+
+    Public Function nameRand() As String
+        Dim _aName() As String = {"Robert Abbott", "James Acevedo", "John Acosta", "Michael Adams B", "David Adkins", _
+        "William Aguilar", "Richard Aguirre", "Mary Albert", "Donald Alexander", "Thomas Alford"}
+        ' The upper bound is Length - 1, so every index stays inside the array.
+        Return _aName(_rand(0, _aName.Length - 1))
+
+
+    End Function
+
+End Class
