@@ -12,7 +12,7 @@ Public Class _cDG
     ''' Sorting with a comparer works only on an unbound grid; a bound grid throws. Any
     ''' exception here is caught and not passed on, so the caller gets no sign of failure.
     ''' </summary>
-    Sub sort(ByRef pDg As DataGridView, pCols As String, ByVal pOrder As ComponentModel.ListSortDirection)
+    Sub sort(ByRef pDg As DataGridView, pCols As String, ByVal pOrder As System.ComponentModel.ListSortDirection)
         Try
             pDg.Sort(New RowComparer(pCols, pOrder))
         Catch e As Exception
@@ -179,7 +179,7 @@ Public Class RowComparer : Implements IComparer
     ''' </summary>
     Dim cc() As Integer = {-1, -1, -1, -1}
 
-    Sub New(pCols As String, ByVal pOrder As ComponentModel.ListSortDirection)
+    Sub New(pCols As String, ByVal pOrder As System.ComponentModel.ListSortDirection)
         Dim colParts() As String = Nothing
         ' Separators are tried in order: comma, colon, then tab. Text with none of them is one
         ' key.

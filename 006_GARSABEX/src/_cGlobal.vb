@@ -5,6 +5,18 @@ Imports System.Net.Dns
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Printing.PrinterSettings
 
+<StructLayout(LayoutKind.Sequential)> _
+Public Structure SYSTEMTIME
+    Public Year As Short
+    Public Month As Short
+    Public DayOfWeek As Short
+    Public Day As Short
+    Public Hour As Short
+    Public Minute As Short
+    Public Second As Short
+    Public Milliseconds As Short
+End Structure
+
 Public Class _cGlobal
     Public autoRand As New Random(Now.Millisecond)
     Public ips(-1) As String
@@ -207,6 +219,12 @@ Public Class _cGlobal
         Catch ex As Exception
             Return Date.MinValue
         End Try
+    End Function
+    ''' <summary>
+    ''' Long date and time with seconds, for a report header: "Tuesday, 15 December 2026 20:22:21".
+    ''' </summary>
+    Public Function dtFormatVerboseWithSeconds(ByVal pDT As Date) As String
+        Return pDT.ToString("dddd, d MMMM yyyy HH:mm:ss")
     End Function
     Public Function dtReport() As String
         Return Now.ToString("dd-MMM-yyyy HH:mm tt")

@@ -230,6 +230,21 @@ Public Class uc__LRList
         lText.Text = displayVals(idx)
     End Sub
 
+    ''' <summary>
+    ''' While an arrow is held, steps again each tick once half a second has passed since the press.
+    ''' </summary>
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+        If Not _mouseDown Then Return
+        If _mouseRepCount = 0 AndAlso Now.Subtract(_mousePressDT).TotalMilliseconds < 500 Then Return
+        _mouseRepCount += 1
+        Select Case _mouseLR
+            Case "L" : _navLeft() : RaiseEvent _selectLeft()
+            Case "R" : _navRight() : RaiseEvent _selectRight()
+            Case Else : Return
+        End Select
+        RaiseEvent _selectChanged()
+    End Sub
+
     Private Sub btnDefESDRight_MouseUp(sender As Object, e As MouseEventArgs) Handles btnDefESDRight.MouseUp, btnDefESDLeft.MouseUp
         _mouseDown = False
         _mouseLR = ""
