@@ -5,11 +5,11 @@ Public Class FM
 
     Public _appVer As String = "5.5.17"
     Public _appName As String = "GalsaNix"
-    Public _appDir As String = "C:\Program Files\NORTAREL\"
+    Public _appDir As String = My.Application.Info.DirectoryPath & "\"
     Public _appDebug As Boolean = False
     Public _appRestartSecs As Integer = 120
 
-    Public t5Cmd As String = "C:\Program Files\NORTAREL\NORTAREL.exe"
+    Public t5Cmd As String = _appDir & "NORTAREL.exe"
     Public t5Name As String = "NORTAREL.exe"
     Public t5MemMax As Decimal = 0
     Public t5MemCur As Decimal = 0
@@ -62,6 +62,54 @@ Public Class FM
     Public Sub dtReset()
         dtShutdown = dtStart
         dtRestart = dtStart
+    End Sub
+    ''' <summary>
+    ''' Shows the memory of the running t5Name in MB (current, peak, minimum). Past memShutdown it
+    ''' stops the process, logs it and counts down _appRestartSecs; at dtRestart it starts t5Cmd.
+    ''' </summary>
+    Private Sub _getNORTAREL()
+        Try
+            ' A restart is pending while dtRestart is after dtStart (dtReset sets both back).
+            If dtRestart > dtStart Then
+                _ts = dtRestart - Now
+                If _ts.TotalSeconds > 0 Then
+                    _timeString = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
+                    lDTRestart.Text = _timeString
+                    Exit Sub
+                End If
+                dtReset()
+                lDTRestartLabel.Visible = False
+                lDTRestart.Visible = False
+                ListBox1.Items.Add(Now.ToString("yyyy-MM-dd HH:mm:ss") & "  start " & t5Cmd)
+                Process.Start(t5Cmd)
+                Exit Sub
+            End If
+
+            Dim p() As Process = Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(t5Name))
+            If p.Length = 0 Then Exit Sub
+
+            t5MemLast = t5MemCur
+            t5MemCur = Math.Round(CDec(p(0).WorkingSet64) / 1048576D, 1)
+            If t5MemCur > t5MemMax Then t5MemMax = t5MemCur
+            If t5MemCur < t5MemMin Then t5MemMin = t5MemCur
+            lMemMax.Text = t5MemMax.ToString
+            lMemCur.Text = t5MemCur.ToString
+            lMemMin.Text = t5MemMin.ToString
+
+            If t5MemCur > memShutdown Then
+                dtShutdown = Now
+                dtRestart = dtShutdown.AddSeconds(_appRestartSecs)
+                p(0).Kill()
+                ListBox1.Items.Add(dtShutdown.ToString("yyyy-MM-dd HH:mm:ss") & "  stop " & t5Name & " at " & t5MemCur.ToString & " MB (limit " & memShutdown.ToString & " MB)")
+                _ts = dtRestart - Now
+                _timeString = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
+                lDTRestart.Text = _timeString
+                lDTRestartLabel.Visible = True
+                lDTRestart.Visible = True
+            End If
+        Catch ex As Exception
+            ListBox1.Items.Add(Now.ToString("yyyy-MM-dd HH:mm:ss") & "  " & ex.Message)
+        End Try
     End Sub
     Private Sub F_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         R.frmLocSave(Me)

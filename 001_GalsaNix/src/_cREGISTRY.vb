@@ -178,6 +178,46 @@ Public Class _cREGISTRY
         End Try
     End Sub
     ''' <summary>
+    ''' Name-keyed form position: key "app_pos_" plus the caller's name plus the form name, value
+    ''' "X:Y:W:H". Without a saved value, F keeps its own place and other forms centre over FM.
+    ''' </summary>
+    Public Sub frmLocGet(ByVal pNam As String, ByRef pFrm As Form, ByVal pResize As Boolean)
+        Try
+            Dim vals() As String = read("app_pos_" & pNam & "_" & pFrm.Name).Split(":")
+            If vals.Length < 4 Then
+                If pFrm.Name = "F" Then Return
+                vals = New String() {"0", "0", "0", "0"}
+            End If
+            If CInt(vals(0)) < 1 Or CInt(vals(1)) < 1 Then
+                vals(0) = CInt(FM.Location.X + (FM.Width / 2) - (pFrm.Width / 2)).ToString
+                vals(1) = CInt(FM.Location.Y + (FM.Height / 2) - (pFrm.Height / 2)).ToString
+            End If
+            pFrm.Location = New Point(vals(0), vals(1))
+            If pResize AndAlso (CInt(vals(2)) > 100 Or CInt(vals(3)) > 100) Then pFrm.Size = New Size(vals(2), vals(3))
+        Catch ex As Exception
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Saves what the name-keyed frmLocGet reads; a minimized or maximized form clears it.
+    ''' </summary>
+    Public Sub frmLocSave(ByVal pNam As String, ByRef pFrm As Form)
+        Try
+            If pFrm.WindowState <> FormWindowState.Normal Then
+                delete("app_pos_" & pNam & "_" & pFrm.Name)
+            Else
+                write("app_pos_" & pNam & "_" & pFrm.Name, pFrm.Location.X & ":" & pFrm.Location.Y & ":" & pFrm.Width & ":" & pFrm.Height)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+    ''' <summary>
+    ''' True when a value can be written to the program's registry key and read back.
+    ''' </summary>
+    Public Function writeCheck() As Boolean
+        Dim wVal As String = Now.Ticks.ToString
+        Return write("write_check", wVal) AndAlso read("write_check") = wVal
+    End Function
+    ''' <summary>
     ''' Uses "app_pos_" plus name only, with five fields X:Y:W:H:state as written by posSave.
     ''' </summary>
     Public Sub fLocGet(ByRef pfrm As Form, ByVal pResize As Boolean)

@@ -33,6 +33,12 @@ Partial Public Class _cWait
         End Try
         Return True
     End Function
+    ''' <summary>
+    ''' Sets the message of the wait state kept in the registry.
+    ''' </summary>
+    Public Sub _monMsg(ByVal pMsg As String)
+        R.write("wait_msg", pMsg)
+    End Sub
     '-----------------------------------------------------------------------------------------------------
     Public Sub _monClose()
         Try
