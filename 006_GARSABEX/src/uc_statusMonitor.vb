@@ -11,13 +11,13 @@ Public Class uc_statusMonitor
         FLM = 2
         FML = 3
     End Enum
-    Public _fnameUser As String
-    Public _fnamePref As String
+    Public _fnameUser As String = "GARSABEX_USER"
+    Public _fnamePref As String = "GARSABEX_PREF"
     Public _dtLastUpdate As Date
     Public _dtLastUser As Date
     Public _dtLastPref As Date
     Public _dtCheckLast As Date
-    Public _tsFileCheck As TimeSpan
+    Public _tsFileCheck As TimeSpan = TimeSpan.FromSeconds(5)
     Public _dir As String
     Public _fname As String
     Public _shiftName As String
@@ -25,9 +25,9 @@ Public Class uc_statusMonitor
     Public _shiftEnd As String
     Public _us() As _cDatUser
 
-    Public _dlg As dlg_statMon
-    Public imgPause As Image
-    Public imgStart As Image
+    Public _dlg As New dlg_statMon
+    Public imgPause As Image = My.Resources.btn_scroll_pause
+    Public imgStart As Image = My.Resources.btn_scroll_start
 
     Public _legend As Boolean       'True if legend should be displayed (Black = not tested, Red = failed)
     Public _sortByRow As Boolean
@@ -44,6 +44,11 @@ Public Class uc_statusMonitor
         Next
 
         dg.AutoResizeRows()
+        ' Mono sizes a row to the bare font height at most and draws no name taller than its row.
+        dg.RowTemplate.Height = fnt.Height + 6
+        For Each r As DataGridViewRow In dg.Rows
+            r.Height = dg.RowTemplate.Height
+        Next
 
         Me.Refresh()
 
@@ -91,6 +96,7 @@ Public Class uc_statusMonitor
             _dgFontSet(F._toInt(F.R.read("statmonfontsize")))
 
             If Not IsNumeric(F.R.read("statmonfreq")) Then F.R.write("statmonfreq", "1.0") '1 sec
+            Timer1.Interval = CInt(CDec(F.R.read("statmonfreq")) * 1000)
             Select Case F.R.read("statmonsortbyrow")
                 Case "1", "2"      '1 = sort by row, 2 = sort by column
                 Case Else
@@ -147,6 +153,9 @@ Public Class uc_statusMonitor
             'For display of the grid.
             _setcols(_colCount)
 
+
+            ' The title row as high as the title's font, or Mono does not draw the title.
+            tlpMain.RowStyles(0).Height = lTitle.PreferredHeight
 
             'Hide the legend by setting the legend height of the panel
             tlpMain.RowStyles(tlpMain.RowCount - 2).Height = 0
@@ -341,7 +350,7 @@ Public Class uc_statusMonitor
 
     End Sub
 
-    Private Sub uc_statusMonitor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub uc_statusMonitor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dg.ColumnHeadersVisible = False
         dg.RowHeadersVisible = False
         dg.DefaultCellStyle.Padding = New Padding(0)
@@ -354,6 +363,34 @@ Public Class uc_statusMonitor
     End Sub
     Public Sub _stop()
         Timer1.Stop()
+    End Sub
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        'Reload the data files when they have changed
+        If Now.Subtract(_dtCheckLast) >= _tsFileCheck Then
+            Try
+                _getData()
+            Catch ex As Exception
+            End Try
+        End If
+
+        'Scroll one row by hiding the top row (Mono draws no FirstDisplayedScrollingRowIndex);
+        'once the last row is in view, start again from the top
+        Dim shown As Integer = 0
+        For Each r As DataGridViewRow In dg.Rows
+            If r.Visible Then shown += r.Height
+        Next
+        If shown <= dg.ClientSize.Height Then
+            For Each r As DataGridViewRow In dg.Rows
+                r.Visible = True
+            Next
+        Else
+            For Each r As DataGridViewRow In dg.Rows
+                If r.Visible Then
+                    r.Visible = False
+                    Exit For
+                End If
+            Next
+        End If
     End Sub
     Private Sub _parseUser(ByVal pDat As String)
         ' This grows the array by one slot and needs _us to be an array, not Nothing. That is why
