@@ -173,6 +173,12 @@ Public Class F
     Public Function _fmb(ByVal pMessage As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String) As DialogResult
         Return MsgBox(pMessage, pTyp, pTitle.ToCharArray)
     End Function
+    ''' <summary>
+    ''' The name the shared _cDG calls for _fmb.
+    ''' </summary>
+    Public Function mb(ByVal pMessage As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String) As DialogResult
+        Return _fmb(pMessage, pTyp, pTitle)
+    End Function
     Private Sub _fmbList()
         Dim s As String = ""
         Dim codeLines As String() = {}
@@ -469,7 +475,7 @@ Public Class F
                         Case Else
                     End Select
                 Else
-                    s += _lines(i) + vbCrLf
+                    s += _lines(i).Replace(Chr(10), "") + vbCrLf
                 End If
             End If
         Next

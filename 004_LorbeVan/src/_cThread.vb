@@ -34,6 +34,24 @@ Partial Public Class _cThread
     Public Sub _threadStop()
         R.write("tCmd", "stop")
     End Sub
+    ''' <summary>
+    ''' Runs until tCmd is "stop"; once a second compares the PREF file's write time with the last
+    ''' one seen and sets updt to "Y" when it changed, so the form's tTOD timer reloads the data.
+    ''' </summary>
+    Private Sub _threadLoop()
+        Do While Not R.check("tCmd", "stop")
+            _ts = Now - _dtCheckLast
+            If _ts.TotalMilliseconds >= 1000 Then
+                _dtCheckLast = Now
+                _fileDtThis = IO.File.GetLastWriteTime(_fileName)
+                If _fileDtThis <> _fileDtLast Then
+                    _fileDtLast = _fileDtThis
+                    R.write("updt", "Y")
+                End If
+            End If
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
 
 
 End Class

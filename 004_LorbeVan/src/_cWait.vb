@@ -32,5 +32,14 @@ Partial Public Class _cWait
     End Sub
     Private _ts As TimeSpan
     Private _lastRefreshDT As Date
+    ''' <summary>
+    ''' Hands pMsg to the wait window through "wait_msg", at most once every 250 ms.
+    ''' </summary>
+    Public Sub _monMsg(ByVal pMsg As String)
+        _ts = Now - _lastRefreshDT
+        If _ts.TotalMilliseconds < 250 Then Exit Sub
+        _lastRefreshDT = Now
+        R.write("wait_msg", pMsg)
+    End Sub
 
 End Class

@@ -63,6 +63,34 @@ Partial Public Class dlg_leave
         btnSave.Text = F.fl("Save")
     End Sub
 
+    ''' <summary>
+    ''' Adds each day from cbDTB to cbDTE, not yet in the user's leave, to F._leaveUsr with the type of
+    ''' cbLeave; remembers the type and the close choice, and closes only when cbxSaveExit is checked.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        _leaveTyp = cbLeave.Text
+        If _leaveTyp = "" Then
+            F._fmb(F.fl("Leave Type") & " " & F.fl("Invalid"), MsgBoxStyle.OkOnly, F.fl("Error"))
+            Exit Sub
+        End If
+        _dtB = cbDTB.Value.Date
+        _dtE = cbDTE.Value.Date
+        _dt = _dtB
+        Do While _dt <= _dtE
+            If Array.IndexOf(_dts, _dt) < 0 Then
+                F.G.aAddDt(_dts, _dt)
+                ReDim Preserve F._leaveUsr(F._leaveUsr.Length)
+                F._leaveUsr(F._leaveUsr.Length - 1) = New _cDatLeave(F.pEdit.uC.uid, F.G.dtToString(_dt) & "^" & _leaveTyp)
+            End If
+            _dt = _dt.AddDays(1)
+        Loop
+        F.R.write("last_leave_typ", _leaveTyp)
+        F.R.write("last_leave_save_exit", IIf(cbxSaveExit.Checked, "1", "0"))
+        If Not cbxSaveExit.Checked Then Exit Sub
+        DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
     Private Sub btnNewLeave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewLeave.Click
         Dim d As New dlg_leave_new
         d._init(_leaves)

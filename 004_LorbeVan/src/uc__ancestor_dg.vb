@@ -646,6 +646,14 @@ Public Class uc__ancestor_dg
                 Return intR
         End Select
     End Function
+    ''' <summary>
+    ''' Adds one row to both grids like _add, without resizing the rows or updating the footer, for
+    ''' loading many rows at once. Returns the new row's index.
+    ''' </summary>
+    Public Function _addNoRefresh(ByVal ParamArray pData() As Object) As Integer
+        dg.Rows.Add(pData)
+        Return dgR.Rows.Add(pData)
+    End Function
 
     Public Sub _clearData()
         dg.Rows.Clear()

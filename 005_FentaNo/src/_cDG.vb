@@ -206,7 +206,7 @@ Public Class RowComparer : Implements IComparer
         End Try
 
         ' Descending negates every comparison result.
-        If pOrder = ComponentModel.ListSortDirection.Descending Then
+        If pOrder = System.ComponentModel.ListSortDirection.Descending Then
             sortOrderModifier = -1
         End If
     End Sub

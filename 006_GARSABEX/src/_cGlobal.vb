@@ -230,6 +230,226 @@ Public Class _cGlobal
         Return Now.ToString("dd-MMM-yyyy HH:mm tt")
     End Function
     ''' <summary>
+    ''' Day, month, year, hours, minutes, AM/PM: "15-Dec-2026 08:22 PM".
+    ''' </summary>
+    Public Function dtsDMYHMA(ByVal pDT As Date) As String
+        Return pDT.ToString("dd-MMM-yyyy hh:mm tt")
+    End Function
+    ''' <summary>
+    ''' As dtsDMYHMA with seconds: "15-Dec-2026 08:22:21 PM".
+    ''' </summary>
+    Public Function dtsDMYHMSA(ByVal pDT As Date) As String
+        Return pDT.ToString("dd-MMM-yyyy hh:mm:ss tt")
+    End Function
+    ''' <summary>
+    ''' Month first, with seconds: "Dec-15-2026 08:22:21 PM".
+    ''' </summary>
+    Public Function dtsMDYHMSA(ByVal pDT As Date) As String
+        Return pDT.ToString("MMM-dd-yyyy hh:mm:ss tt")
+    End Function
+    ''' <summary>
+    ''' The 12-digit yyMMddHHmmss text that dtsToDt reads back.
+    ''' </summary>
+    Public Function dtToString(ByVal pDT As Date) As String
+        Return pDT.ToString("yyMMddHHmmss")
+    End Function
+    ''' <summary>
+    ''' A date and time short enough for a status field, 24-hour: "15-Dec-2026 20:22".
+    ''' </summary>
+    Public Function dtsDisplay(ByVal pDT As Date) As String
+        Return pDT.ToString("dd-MMM-yyyy HH:mm")
+    End Function
+    ''' <summary>
+    ''' Day, month, year: "15-Dec-2026".
+    ''' </summary>
+    Public Function dtToDMY(ByVal pDT As Date) As String
+        Return pDT.ToString("dd-MMM-yyyy")
+    End Function
+    ''' <summary>
+    ''' Now as a file-name stamp to the millisecond: "20261215202221123".
+    ''' </summary>
+    Public Function dtTimestamp() As String
+        Return Now.ToString("yyyyMMddHHmmssfff")
+    End Function
+    ''' <summary>
+    ''' Midnight at the start of pDate's day.
+    ''' </summary>
+    Public Function dt0000(ByVal pDate As Date) As Date
+        Return pDate.Date
+    End Function
+    ''' <summary>
+    ''' The last second of pDate's day, 23:59:59.
+    ''' </summary>
+    Public Function dt2359(ByVal pDate As Date) As Date
+        Return pDate.Date.AddDays(1).AddSeconds(-1)
+    End Function
+    ''' <summary>
+    ''' Latest and earliest dates, the start values of a min / max search.
+    ''' </summary>
+    Public Function dtMax() As Date
+        Return Date.MaxValue
+    End Function
+    Public Function dtMin() As Date
+        Return Date.MinValue
+    End Function
+    ''' <summary>
+    ''' Grid cell format of a date column, as dtsDMYHMSA.
+    ''' </summary>
+    Public Function dgDTformat() As String
+        Return "dd-MMM-yyyy hh:mm:ss tt"
+    End Function
+    ''' <summary>
+    ''' Font for lists and grids of data.
+    ''' </summary>
+    Public Function _fontData() As Font
+        Return New Font("Microsoft Sans Serif", 9.0!, FontStyle.Regular, GraphicsUnit.Point)
+    End Function
+    ''' <summary>
+    ''' Translated text, as _langGetText.
+    ''' </summary>
+    Public Function fl(ByVal pTxt As String) As String
+        Return _langGetText(pTxt)
+    End Function
+    ''' <summary>
+    ''' Status texts of an ESD test and a user; each differs from the others, as the summaries
+    ''' count by text.
+    ''' </summary>
+    Public Function staPass() As String
+        Return fl("Pass")
+    End Function
+    Public Function staPassExpired() As String
+        Return fl("Pass Expired")
+    End Function
+    Public Function staFail() As String
+        Return fl("Fail")
+    End Function
+    Public Function staTimeOut() As String
+        Return fl("Time Out")
+    End Function
+    Public Function staLeaveTime() As String
+        Return fl("Leave")
+    End Function
+    Public Function staPeriodic() As String
+        Return fl("Periodic")
+    End Function
+    Public Function staNotRequired() As String
+        Return fl("Not Required")
+    End Function
+    Public Function staNotTested() As String
+        Return fl("Not Tested")
+    End Function
+    Public Function staNotClockedIn() As String
+        Return fl("Not Clocked In")
+    End Function
+    Public Function staFoot() As String
+        Return fl("Foot")
+    End Function
+    Public Function staWrist() As String
+        Return fl("Wrist")
+    End Function
+    Public Function staHigh() As String
+        Return fl("High")
+    End Function
+    Public Function staLow() As String
+        Return fl("Low")
+    End Function
+    ''' <summary>
+    ''' Texts of the required test codes ("21", "20", "00", "95", "33", "99", "01").
+    ''' </summary>
+    Public Function reqFootwearAndWrist() As String
+        Return fl("Footwear And Wrist")
+    End Function
+    Public Function reqFootwearOnly() As String
+        Return fl("Footwear Only")
+    End Function
+    Public Function reqFootwearOrWrist() As String
+        Return fl("Footwear Or Wrist")
+    End Function
+    Public Function reqFootwearWithWristOptional() As String
+        Return fl("Footwear With Wrist Optional")
+    End Function
+    Public Function reqNoTestRequired() As String
+        Return fl("No Test Required")
+    End Function
+    Public Function reqUserChoice() As String
+        Return fl("User Choice")
+    End Function
+    Public Function reqWristOnly() As String
+        Return fl("Wrist Only")
+    End Function
+    ''' <summary>
+    ''' Last write time of pFile in folder pDir (pDir ends with "\"); Date.MinValue when missing.
+    ''' </summary>
+    Public Function _fileTime(ByVal pDir As String, ByVal pFile As String) As Date
+        If Not System.IO.File.Exists(pDir & pFile) Then Return Date.MinValue
+        Return System.IO.File.GetLastWriteTime(pDir & pFile)
+    End Function
+    ''' <summary>
+    ''' Writes pText to the file pPath (replacing it) in the encoding the readers use.
+    ''' </summary>
+    Public Function _fileWrite(ByVal pPath As String, ByVal pText As String) As Boolean
+        Try
+            System.IO.File.WriteAllBytes(pPath, System.Text.Encoding.Default.GetBytes(pText))
+        Catch ex As Exception
+            Return False
+        End Try
+        Return True
+    End Function
+    ''' <summary>
+    ''' Name of the grid column whose header text is pHeader; "" when none has it.
+    ''' </summary>
+    Public Function dg_col_name_from_headerText(ByVal pDG As DataGridView, ByVal pHeader As String) As String
+        For Each c As DataGridViewColumn In pDG.Columns
+            If c.HeaderText = pHeader Then Return c.Name
+        Next
+        Return ""
+    End Function
+    ''' <summary>
+    ''' Index of the first visible column in display order; -1 when none is visible.
+    ''' </summary>
+    Public Function dg_first_displayed_column_idx(ByVal pDG As DataGridView) As Integer
+        Dim c As DataGridViewColumn = pDG.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+        If c Is Nothing Then Return -1
+        Return c.Index
+    End Function
+    ''' <summary>
+    ''' The language _langGetText reads, by its name in the first line of the language file.
+    ''' </summary>
+    Public _lang As String = ""
+    Private _langBuf() As String = Nothing
+    ''' <summary>
+    ''' Drops the loaded language file, so the next _langGetText reads it anew.
+    ''' </summary>
+    Public Sub _langInit()
+        _langBuf = Nothing
+    End Sub
+    ''' <summary>
+    ''' The text of key pTxt in language _lang, from the file [program]_LANG beside the exe (e.g.
+    ''' BRIVALIX_LANG). Tab-separated lines: the first names the languages ("EN", "DE", ...), each
+    ''' other holds the English key and its texts in that order. No file, language, key or text
+    ''' gives pTxt itself.
+    ''' </summary>
+    Public Function _langGetText(ByVal pTxt As String) As String
+        Try
+            If _langBuf Is Nothing Then
+                Dim asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
+                _langBuf = System.IO.File.ReadAllLines(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(asm.Location), asm.GetName.Name & "_LANG"), System.Text.Encoding.Default)
+            End If
+            Dim col As Integer = -1
+            Dim langs() As String = _langBuf(0).Split(vbTab)
+            For i As Integer = 1 To langs.Length - 1
+                If langs(i).Trim.ToUpper = _lang.Trim.ToUpper Then col = i
+            Next
+            If col < 1 Then Return pTxt
+            For Each Line As String In _langBuf
+                Dim s() As String = Line.Split(vbTab)
+                If s(0) = pTxt AndAlso s.Length > col AndAlso s(col).Trim <> "" Then Return s(col)
+            Next
+        Catch ex As Exception
+        End Try
+        Return pTxt
+    End Function
+    ''' <summary>
     ''' Always yields 12 digits, because dtNull first lifts Date.MinValue and earlier dates up to
     ''' dtFirst. That is the 12-character layout dtsToDt and _cMsg read back.
     ''' </summary>
@@ -498,6 +718,88 @@ Public Class _cGlobal
 
     End Function
   
+
+    ''' <summary>
+    ''' A 12-digit yyMMddHHmmss text shown as date and 12-hour time, e.g. "26/12/15 08:22:21 PM".
+    ''' </summary>
+    Public Function dtsYYMDHHMSAP(ByVal pS As String) As String
+        Return dtsToDt(pS).ToString("yy/MM/dd hh:mm:ss tt")
+    End Function
+    ''' <summary>
+    ''' Date and time as 14 digits yyyyMMddHHmmss, e.g. for a file name or mail subject.
+    ''' </summary>
+    Public Function dtsYMDHHMS(ByVal pDT As Date) As String
+        Return ymdhms(pDT)
+    End Function
+    ''' <summary>
+    ''' Shows a help text in a message box with the given title.
+    ''' </summary>
+    Public Sub _help(ByVal pTitle As String, ByVal pText As String)
+        MsgBox(pText, MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, pTitle)
+    End Sub
+    ''' <summary>
+    ''' True when the text is not empty and holds only letters A-Z, a-z and digits 0-9.
+    ''' </summary>
+    Public Function isAlphaNum(ByVal pS As String) As Boolean
+        Return System.Text.RegularExpressions.Regex.IsMatch(pS, "^[A-Za-z0-9]+$")
+    End Function
+    ''' <summary>
+    ''' True when the text parses as one mail address of the form name@domain.
+    ''' </summary>
+    Public Function _emailIsValid(ByVal pS As String) As Boolean
+        Try
+            If pS.Trim = "" Or Not pS.Contains("@") Then Return False
+            Return New System.Net.Mail.MailAddress(pS.Trim).Address = pS.Trim
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+    ''' <summary>
+    ''' Unchecks every item of a checked list box.
+    ''' </summary>
+    Public Sub _clbSelectNone(ByRef pCLB As CheckedListBox)
+        For i As Integer = 0 To pCLB.Items.Count - 1
+            pCLB.SetItemChecked(i, False)
+        Next
+    End Sub
+    ''' <summary>
+    ''' Checks the item at the index of a checked list box.
+    ''' </summary>
+    Public Sub _clbSelectItem(ByRef pCLB As CheckedListBox, ByVal pIdx As Integer)
+        pCLB.SetItemChecked(pIdx, True)
+    End Sub
+    ''' <summary>
+    ''' True for non-blank text of letters, digits, dashes and spaces only.
+    ''' </summary>
+    Public Function isAlphaNumDS(ByVal pS As String) As Boolean
+        If pS.Trim = "" Then Return False
+        For Each c As Char In pS
+            If Not (Char.IsLetterOrDigit(c) Or c = "-"c Or c = " "c) Then Return False
+        Next
+        Return True
+    End Function
+    ''' <summary>
+    ''' True for non-blank text without control characters.
+    ''' </summary>
+    Public Function isTextValid(ByVal pS As String) As Boolean
+        If pS.Trim = "" Then Return False
+        For Each c As Char In pS
+            If Char.IsControl(c) Then Return False
+        Next
+        Return True
+    End Function
+    ''' <summary>
+    ''' Fixed-width font for grids.
+    ''' </summary>
+    Public Function _fontFixed() As Font
+        Return New Font("Courier New", 8.25!, FontStyle.Regular, GraphicsUnit.Point)
+    End Function
+    ''' <summary>
+    ''' Sans serif font for grids.
+    ''' </summary>
+    Public Function _fontSanSerif() As Font
+        Return New Font("Microsoft Sans Serif", 8.25!, FontStyle.Regular, GraphicsUnit.Point)
+    End Function
 
     Public Function nameRand() As String
         Dim _aName() As String = {"Robert Abbott", "James Acevedo", "John Acosta", "Michael Adams B", "David Adkins", _
