@@ -203,6 +203,41 @@ Public Class MainForm
     _loginTime()
   End Sub
 
+  ''' <summary>
+  ''' Shows the time since sign-in (h:mm:ss) in lLoginDuration, "-" when nobody is signed in.
+  ''' </summary>
+  Public Sub _loginTime()
+    Try
+      If _loginDT = Nothing Then
+        lLoginDuration.Text = "-"
+        Exit Sub
+      End If
+      _loginTS = Now - _loginDT
+      lLoginDuration.Text = Math.Floor(_loginTS.TotalHours).ToString & ":" & _loginTS.ToString("mm\:ss")
+    Catch ex As Exception
+      _showEx(ex.Message, "_loginTime")
+    End Try
+  End Sub
+
+  ' 005's dlg_pinChange, compiled here, calls this form F and uses these names.
+  Public _pinLength As Integer = 4
+  Public Function fl(ByVal pTxt As String) As String
+    Return Translate(pTxt)
+  End Function
+  Public Sub mb(ByVal pMsg As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String)
+    ShowMessage(pMsg, pTyp, pTitle)
+  End Sub
+  Public ReadOnly Property _mgrPIN() As String
+    Get
+      Return CurrentUser.pinD
+    End Get
+  End Property
+  Public ReadOnly Property _mgrID() As String
+    Get
+      Return CurrentUser.tid
+    End Get
+  End Property
+
   Public Sub _cursorWait()
     Try
       Me.Cursor = Cursors.WaitCursor
@@ -247,8 +282,8 @@ Public Class MainForm
         Return False
       End If
 
-      Dim fi As New System.IO.FileInfo(_fnamUser)
-      _dtUserLast = fi.LastWriteTime
+      Dim fi As New System.IO.FileInfo(fn)
+      _dtPrefLast = fi.LastWriteTime
 
       ' COUNT NUMBER OF SETTINGS
       Dim ct As Integer = -1
@@ -342,7 +377,7 @@ Public Class MainForm
       ' When pinReq is not "Y", the PIN box and its caption are hidden and _login skips every PIN
       ' check.
       tbPIN.Visible = _prefCheck("pinReq", "Y")
-      lLogin2.Visible = tbPIN.Visible
+      lLogin2.Visible = _prefCheck("pinReq", "Y")
 
       Dim pnl As Panel = Nothing
       Dim btn As ToolStripButton = Nothing
@@ -519,7 +554,7 @@ Public Class MainForm
       ' fails.
       If cbxIDRemember.Checked And IdBox.Text.Trim.Length > 0 Then Registry.write("last_id", IdBox.Text)
 
-      If IdBox.Text.Trim = "" Or tbPIN.Text.Trim = "" Then
+      If IdBox.Text.Trim = "" Or (tbPIN.Text.Trim = "" And _prefCheck("pinReq", "Y")) Then
         ShowMessage("Please enter ID and PIN", MsgBoxStyle.OkOnly, "Invalid Entry")
         Return _txType.lErrNoLog
       End If
@@ -567,7 +602,7 @@ Public Class MainForm
 
       Dim ESDa As String = _prefGet("checkESD")
       If Not (_prefCheck("checkESD", "N")) Then
-        If (CurrentUser.te <= Now) Then
+        If (CurrentUser.te.AddMinutes(CurrentUser.afMin) <= Now) Then
           _logTX(_txType.lErrESD)
           ShowMessage(Translate("ESD Test Expired") & ": " & vbCrLf & Globals.dtsDMYHMA(CurrentUser.te), MsgBoxStyle.OkOnly, IIf(_prefCheck("checkESD", "W"), "ESD Test Expired", "Access Denied"))
           If (_prefCheck("checkESD", "P")) Then Return _txType.lDenied
@@ -693,6 +728,7 @@ Public Class MainForm
         Case DialogResult.OK
           ' OK writes a _P_ file, which _userFind reads on later sign-ins. Retry writes the
           ' lockout _F_ file.
+          CurrentUser.pinD = x._pinNew1
           _logTX(_txType.lErrPINChange)
           Return True
 

@@ -33,11 +33,20 @@ Partial Public Class _cWait
         End Try
         Return True
     End Function
+    ''' <summary>
+    ''' Hands pMsg to the wait window through "wait_msg", at most once every 250 ms.
+    ''' </summary>
+    Public Sub _monMsg(ByVal pMsg As String)
+        _ts = Now - _lastRefreshDT
+        If _ts.TotalMilliseconds < 250 Then Exit Sub
+        _lastRefreshDT = Now
+        R.write("wait_msg", pMsg)
+    End Sub
     Public Sub _monClose()
         Try
             R.write("wait_msg", "")
             R.write("wait", "close")
-            My.Forms.F.Focus()
+            My.Forms.MainForm.Focus()
         Catch ex As Exception
         End Try
     End Sub

@@ -408,9 +408,11 @@ Public Class _cGlobal
     ''' Index of the first visible column in display order; -1 when none is visible.
     ''' </summary>
     Public Function dg_first_displayed_column_idx(ByVal pDG As DataGridView) As Integer
-        Dim c As DataGridViewColumn = pDG.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-        If c Is Nothing Then Return -1
-        Return c.Index
+        Dim idx As Integer = -1
+        For Each c As DataGridViewColumn In pDG.Columns
+            If c.Visible AndAlso (idx < 0 OrElse c.DisplayIndex < pDG.Columns(idx).DisplayIndex) Then idx = c.Index
+        Next
+        Return idx
     End Function
     ''' <summary>
     ''' The language _langGetText reads, by its name in the first line of the language file.
