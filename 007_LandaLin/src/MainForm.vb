@@ -5,21 +5,26 @@ Public Class MainForm
 
     Public Shared Registry As New _cREGISTRY()
     Public Shared Globals As New _cGLOBAL()
-    Public Shared Waiter As New _cWait()
+    Public Shared Waiter As New _cWait(Registry)
+    ''' <summary>
+    ''' The same objects under the names the shared classes use (F.R, F.G, FM.G).
+    ''' </summary>
+    Public Shared R As _cREGISTRY = Registry
+    Public Shared G As _cGLOBAL = Globals
 
-    Public _appName As String
-    Public _appTitle As String
-    Public _appVer As String
+    Public _appName As String = My.Application.Info.AssemblyName
+    Public _appTitle As String = My.Application.Info.Title
+    Public _appVer As String = My.Application.Info.Version.ToString
     Public _appDebug As Boolean
     Public _appLogVis As Boolean
     Public SelectedSmartlogs() As SmartlogDevice
-    Public CurrentSmartlog As SmartlogDevice
+    Public CurrentSmartlog As New SmartlogDevice("..")
     Public _spPorts() As String
     Private _sp As IO.Ports.SerialPort
     Private _spS As String
     Private _spB() As Byte
     Private _spL As Integer
-    Private _spEnc As Text.Encoding
+    Private _spEnc As Text.Encoding = System.Text.Encoding.ASCII
     Private _spDTEnd As DateTime
     Private _spwait As Integer
     Private _spAscCnt As Integer
@@ -29,7 +34,7 @@ Public Class MainForm
     Public _pnlSetup As uc_setup
     Public _pnlTestr As uc_testr
     Public SysCheckPanelView As uc_sysck
-    Private _pnlPad As Padding
+    Private _pnlPad As Padding = New Padding(2)
     Public _splitRightFixedHeight As Integer
     Private _isLoaded As Boolean
     Private _scanClickCount As Integer '-------number of times scan panel btn is clicked in a row
@@ -60,9 +65,10 @@ Public Class MainForm
         Dim pS As String
         Try
 
-            If Not _appDebug Then _appDebug = Registry.check("debug", "Y")
+            If Not _appDebug Then _appDebug = Registry.check("app_debug", "Y")
 
             Me.Text = _appTitle
+            _splitRightFixedHeight = splitRight.SplitterDistance
             VersionLabel.Text = _appVer
 
             Registry.frmLocGet(Me, True)
@@ -242,9 +248,10 @@ jp1:        Next
             i = ""
             For Each p In My.Computer.Ports.SerialPortNames
                 i = p
-                ' "COM3" becomes "03", so string sorting matches numeric order below 100. A name
-                ' that is not "COM" plus digits throws and leaves the list empty.
-                Globals.aAdd(pA, CInt(p.Replace("COM", "")).ToString("00"))
+                ' "COM3" (Mono: "/dev/ttyS3") becomes "03", so string sorting matches numeric order
+                ' below 100. A name that is not "COM" or "/dev/ttyS" plus digits throws and leaves
+                ' the list empty.
+                Globals.aAdd(pA, CInt(p.Replace("COM", "").Replace("/dev/ttyS", "")).ToString("00"))
             Next
             Array.Sort(pA)
 
@@ -325,8 +332,8 @@ jp1:        Next
             End If
             _spPorts = {}
             For Each p In ComPortList.CheckedItems
-                ' CInt drops the padding again, so "03" becomes "COM3".
-                Globals.aAdd(_spPorts, "COM" & CInt(p).ToString)
+                ' CInt drops the padding again, so "03" becomes "COM3" (Mono on Unix: "/dev/ttyS3").
+                Globals.aAdd(_spPorts, IIf(Environment.OSVersion.Platform = PlatformID.Unix, "/dev/ttyS", "COM") & CInt(p).ToString)
             Next
             ' The dialog can close with nothing checked, so the list is tested again here.
             If _spPorts.Length < 1 Then
@@ -474,6 +481,18 @@ jp1:        Next
 
     End Sub
 
+    ''' <summary>
+    ''' Message box and text lookup under the names the shared classes call (F.mb, F._fmb, F.fl).
+    ''' </summary>
+    Public Function mb(ByVal pMessage As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String) As DialogResult
+        Return MsgBox(pMessage, pTyp, pTitle)
+    End Function
+    Public Function _fmb(ByVal pMessage As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String) As DialogResult
+        Return MsgBox(pMessage, pTyp, pTitle)
+    End Function
+    Public Function fl(ByVal pTxt As String) As String
+        Return G._langGetText(pTxt)
+    End Function
     Public Sub _cursorWait()
         Me.Cursor = Cursors.WaitCursor
     End Sub

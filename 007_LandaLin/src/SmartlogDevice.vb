@@ -235,7 +235,7 @@ Public Class SmartlogDevice
             End If
             ' The device serial number is at most 12 characters, so longer input is cut.
             pSN = Left(pSN, 12)
-            If MainForm.SendAndReceive(Me, port, "G" & pSN, ReadValue, "Set SN" & vbTab & pSN) Then
+            If MainForm.SendAndReceive(Me, pPort, "G" & pSN, ReadValue, "Set SN" & vbTab & pSN) Then
                 ' Reads the value back so the length check below tests what the device now holds,
                 ' not what was sent.
                 Call _SNGet(pPort)
@@ -267,7 +267,7 @@ Public Class SmartlogDevice
             ' Twelve characters, two digits each for year, month, day, hour, minute and second.
             ' The same string is kept as lastsync and sent after "Q".
             lastsync = Now.ToString("yyMMddHHmmss")
-            Return MainForm.SendAndReceive(Me, port, "Q" & lastsync, ReadValue, "Set Sync" & vbTab & lastsync)
+            Return MainForm.SendAndReceive(Me, pPort, "Q" & lastsync, ReadValue, "Set Sync" & vbTab & lastsync)
         Catch ex As Exception
             Return False
         End Try
@@ -275,7 +275,7 @@ Public Class SmartlogDevice
     Public Function _idMinGet(ByRef pPort As String, ByRef pID As String) As Boolean
         Try
             If DLType >= 4 Then
-                If Not MainForm.SendAndReceive(Me, port, "WN?", ReadValue, "Get Min Search ID") Then Return False
+                If Not MainForm.SendAndReceive(Me, pPort, "WN?", ReadValue, "Get Min Search ID") Then Return False
             End If
         Catch ex As Exception
         End Try
@@ -285,7 +285,7 @@ Public Class SmartlogDevice
     Public Function _idMaxGet(ByRef pPort As String, ByRef pID As String) As Boolean
         Try
             If DLType >= 4 Then
-                If Not MainForm.SendAndReceive(Me, port, "WX?", ReadValue, "Get Max Search ID") Then Return False
+                If Not MainForm.SendAndReceive(Me, pPort, "WX?", ReadValue, "Get Max Search ID") Then Return False
             End If
         Catch ex As Exception
         End Try
@@ -293,10 +293,39 @@ Public Class SmartlogDevice
         Return True
     End Function
     Public Function _idMinSet(ByRef pPort As String, ByVal pID As String) As Boolean
-        Return MainForm.SendAndReceive(Me, port, "WN" & pID, ReadValue, "Set Min Search ID" & vbTab & pID)
+        Return MainForm.SendAndReceive(Me, pPort, "WN" & pID, ReadValue, "Set Min Search ID" & vbTab & pID)
     End Function
     Public Function _idMaxSet(ByRef pPort As String, ByVal pID As String) As Boolean
-        Return MainForm.SendAndReceive(Me, port, "WX" & pID, ReadValue, "Set Max Search ID" & vbTab & pID)
+        Return MainForm.SendAndReceive(Me, pPort, "WX" & pID, ReadValue, "Set Max Search ID" & vbTab & pID)
+    End Function
+    ''' <summary>
+    ''' Reads the firmware version ("V?", e.g. "4.21") and sets the type from it. With pSelect the
+    ''' query is preceded by the node selection (ESC "S" and the two-digit node id, no reply of its
+    ''' own), so only this unit answers. False when the unit does not reply.
+    ''' </summary>
+    Public Function _checkX3Ver(ByRef pPort As String, ByVal pSelect As Boolean) As Boolean
+        Try
+            If Not MainForm.SendAndReceive(Me, pPort, IIf(pSelect, Chr(27) & "S" & NodeId & Chr(27), "") & "V?", ReadValue, "Get Version") Then Return False
+            Call _setType(ReadValue)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+    ''' <summary>
+    ''' Reads the device clock ("D?", 12 digits yyMMddHHmmss) and keeps its distance from the PC
+    ''' clock in timeOffset, in milliseconds, device minus PC.
+    ''' </summary>
+    Public Function _getTime(ByRef pPort As String) As Boolean
+        Try
+            If Not MainForm.SendAndReceive(Me, pPort, "D?", ReadValue, "Get Time") Then Return False
+            If ReadValue.Length <> 12 Or Not IsNumeric(ReadValue) Then Return False
+            timeOffset = (MainForm.Globals.dtsToDt(ReadValue) - Now).TotalMilliseconds
+            time = ReadValue
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
     Public Function _getTestCode(ByVal pDes As String) As String
         Try

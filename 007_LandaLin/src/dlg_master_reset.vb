@@ -11,8 +11,8 @@ Public Class dlg_master_reset
         Smartlog3Grid._add("Baud Rate", "9600")
         Smartlog4Grid._add("Baud Rate", "9600")
 
-        Smartlog3Grid._add("Default Test ", FormHelpers._x3._getTestDes("192"))
-        Smartlog4Grid._add("Default Test", FormHelpers._x3._getTestDes("199"))
+        Smartlog3Grid._add("Default Test ", MainForm.CurrentSmartlog._getTestDes("192"))
+        Smartlog4Grid._add("Default Test", MainForm.CurrentSmartlog._getTestDes("199"))
 
         Smartlog3Grid._add("Display Language", "English")
         Smartlog4Grid._add("Display Language", "English")

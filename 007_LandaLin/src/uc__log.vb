@@ -51,7 +51,7 @@ Public Class uc__log
         Grid.RowHeadersVisible = False
         Grid.ColumnHeadersVisible = False
         Grid.Font = New Font("Lucida Console", 7, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        Grid.RowTemplate.Height = 14
+        Grid.RowTemplate.Height = 18 ' Mono draws no cell text in a lower row
         Grid.Columns(0).Width = 35
         Grid.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Grid.GridColor = Color.White
@@ -134,7 +134,7 @@ Public Class uc__log
             s += r.Cells(0).Value + vbTab + r.Cells(1).Value + vbNewLine
         Next
         ' Two blank lines, then the application name with underscores shown as spaces.
-        s += vbNewLine + vbNewLine + FormHelpers._appName.Replace("_", " ") & " " & FormHelpers._appVer
+        s += vbNewLine + vbNewLine + MainForm._appName.Replace("_", " ") & " " & MainForm._appVer
         Clipboard.SetText(s)
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -15,7 +15,7 @@ Public Class uc_scanp
         timeClockEnabled = 10
         other = 7
     End Enum
-    Public Sub InitializeView()
+    Public Sub _init()
         Timer1.Start()
         ' The timer restarts on every call, but the grid is formatted only once.
         If _isLoaded = True Then Exit Sub
@@ -175,7 +175,7 @@ get_out:
             ' Reset to "?" so the cell shows "?" unless _syncGet sets a value.
             pX3.lastsync = "?"
             ' Only X4_X5 and later types report a last sync; older types show "NA".
-            If pX3.DLType >= X3_Assist.DL_Type.X4_X5 Then
+            If pX3.DLType >= SmartlogDevice._DLTypeVal.SlV4 Then
                 pX3._syncGet(pPort)
             Else
                 pX3._checkX3Ver(pPort, True)
@@ -196,7 +196,7 @@ get_out:
             _updateScanPage(pX3, scanTyp.timeOfDay)
             pX3._SNGet(pPort)
             pX3._getMemFullMode(pPort)
-            If pX3.DLType >= X3_Assist.DL_Type.X4_X5 Then
+            If pX3.DLType >= SmartlogDevice._DLTypeVal.SlV4 Then
                 pX3._getIDMin(pPort)
                 pX3._getIDMax(pPort)
             End If
@@ -256,7 +256,7 @@ get_out:
                 Case scanTyp.timeClockEnabled
                     ResultGrid._setVal("tc", R, IIf(pX3.tcEnabled = "Y", "Yes", "No"))
                 Case scanTyp.other
-                    If pX3.DLType >= X3_Assist.DL_Type.X4_X5 Then
+                    If pX3.DLType >= SmartlogDevice._DLTypeVal.SlV4 Then
                         ' ID Min and ID Max are added only when the ID count is not "0".
                         ResultGrid._setVal("other", R, "SN=" & pX3.SerialNumber & vbCrLf _
                                 & "MF-Mode(" & pX3.memFullMode & ")" _

@@ -12,7 +12,7 @@ Public Class uc_sysck
     ''' Builds the grid layouts before the first scan. _isloaded is set even when a step throws, so
     ''' a failed load is not retried by a second call.
     ''' </summary>
-    Public Sub LoadSystemInfo()
+    Public Sub _init()
         Try
             If _isloaded Then Exit Sub
 
@@ -340,10 +340,10 @@ Public Class uc_sysck
 
                 For Each curPort In My.Computer.Ports.SerialPortNames
                     ' Port names are turned into two-digit numbers so the string sort below orders
-                    ' them numerically: COM10 and COM3 become "10" and "03" and sort as 03, 10. A
-                    ' name that is not "COM" plus digits makes CInt throw, and the whole COM Ports
-                    ' row is skipped.
-                    ports(tmpi) = CInt(curPort.Replace("COM", "")).ToString("00")
+                    ' them numerically: COM10 and COM3 (Mono: /dev/ttyS10, /dev/ttyS3) become "10" and
+                    ' "03" and sort as 03, 10. A name that is not "COM" or "/dev/ttyS" plus digits
+                    ' makes CInt throw, and the whole COM Ports row is skipped.
+                    ports(tmpi) = CInt(curPort.Replace("COM", "").Replace("/dev/ttyS", "")).ToString("00")
                     tmpi = tmpi + 1
                 Next
 
@@ -453,7 +453,7 @@ Public Class uc_sysck
                 Exit Sub
             End If
 
-            My.Forms.FormHelpers._cursorWait()
+            My.Forms.MainForm._cursorWait()
             Dim rptg As New uc__ancestor_dg()
 
             ' Seven columns with blank headers. Section titles and column captions are added as
@@ -652,7 +652,7 @@ Public Class uc_sysck
     '
     ' ==================================================================
     Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs) Handles btnRefresh.Click
-        ' Rebuilds every grid. The "Windows Shared" rows are added only in LoadSystemInfo after
+        ' Rebuilds every grid. The "Windows Shared" rows are added only in _init after
         ' the scan, so they are not restored here.
         _getProcesses()
     End Sub

@@ -25,6 +25,8 @@ Public Class uc_testr
             dgIDD._colHide("cd")
             dgIDD._colAlign("id", DataGridViewContentAlignment.MiddleRight)
             dgIDD._colAlign("des", DataGridViewContentAlignment.MiddleLeft)
+            ' Rows are added without AutoResizeRows; Mono draws no text in a row lower than this.
+            dgIDD.dg.RowTemplate.Height = 20
             '''********************************
             dgIDR._formatGrid("id^des")
             dgIDR._colHeadSet("id", "Test ID")
@@ -215,6 +217,12 @@ Public Class uc_testr
     Private Sub UserChoiceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles btn199.Click
         _setReqTest("199")
     End Sub
+    Private Sub btn003_Click(sender As Object, e As EventArgs) Handles btn003.Click
+        _setReqTest("003")
+    End Sub
+    Private Sub btn012_Click(sender As Object, e As EventArgs) Handles btn012.Click
+        _setReqTest("012")
+    End Sub
     Private Sub btnDeleteThisID_Click(sender As Object, e As EventArgs) Handles btnDeleteThisID.Click
         dgIDD.dg.Rows.RemoveAt(dgIDD._clickRow)
     End Sub
@@ -328,7 +336,7 @@ Public Class uc_testr
                         MainForm.SendAndReceive(x, prt, "LE", _lastResponse, "Clear ID Table")
                         Exit For
                     Else
-                        If x.DLType >= _eDLType.SL5_3_4 Then x._syncSet(prt)
+                        If x.DLType >= SmartlogDevice._DLTypeVal.SlV4 Then x._syncSet(prt)
                     End If
                 Next
             Next
@@ -486,7 +494,7 @@ Public Class uc_testr
         Try
             Dim frm As New dlg_edit_text
             If frm.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Dim id As String = frm.TextBox1.Text
+            Dim id As String = frm.tbTxt.Text
             ' Rejects IDs shorter than four characters.
             If id.Length < 4 Then MsgBox("Invalid ID " + id) : Exit Sub
             If dgIDD._find("id", id) < 0 Then dgIDD._add(New String() {id, MainForm.CurrentSmartlog._getTestCode(cbDef.Text), cbDef.Text})

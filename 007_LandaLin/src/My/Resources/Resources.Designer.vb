@@ -44,6 +44,13 @@ Namespace My.Resources
             End Set
         End Property
 
+        Friend ReadOnly Property _continue() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("_continue", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property arrow_rt() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("arrow_rt", resourceCulture)
