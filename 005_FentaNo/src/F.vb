@@ -64,7 +64,7 @@ Public Class F
 
 	Public Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		lStat.Visible = _appDebug
-		If Not _initResources() Then Me.Dispose()
+		If Not _initResources() Then Me.Dispose() : Exit Sub
 		_initPage()
 
         _loadData(True, True)
@@ -85,6 +85,7 @@ Public Class F
 		Me.btnP1.Text = fl("ESD Status")
 		Me.btnP2.Text = fl("Test Log")
 		Me.btnP3.Text = fl("Attendance Log")
+		Me.btnP4.Text = fl("Time Clock Log")
         W._monClose()
     End Sub
 	Public Sub F_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -98,7 +99,7 @@ Public Class F
 			If _appDebug Then MsgBox(ex.Message, MsgBoxStyle.OkOnly, "F_FormClosing")
 		End Try
 	End Sub
-	Public Function mb(ByVal pMessage As String, ByVal pTyp As MsgBoxStyle, ByVal pTitle As String) As DialogResult
+	Public Function mb(ByVal pMessage As String, Optional ByVal pTyp As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal pTitle As String = "") As DialogResult
 		Return MsgBox(fl(pMessage), pTyp, fl(pTitle))
 	End Function
 #End Region
@@ -166,6 +167,7 @@ Public Class F
             If Not _loadPref(pForceReload) Then Throw New Exception("")
             If Not _loadHist(pForceReload, pShowWait) Then Throw New Exception("")
             If Not _loadUsers(pForceReload, pShowWait) Then Throw New Exception("")
+            If Not _loadTC() Then Throw New Exception("")
         Catch ex As Exception
             If _appDebug Then MsgBox(ex.Message, MsgBoxStyle.OkOnly, "_loadData")
         End Try
@@ -208,6 +210,27 @@ Public Class F
             Return (False)
         End Try
         _cursorArrow()
+        Return True
+    End Function
+    ''' <summary>
+    ''' Reads the optional time clock file (lines uid, yyMMddHHmmss, io, loc) into _tc; the Time
+    ''' Clock page is offered only while the file is there.
+    ''' </summary>
+    Public Function _loadTC() As Boolean
+        Dim wF As String = _appDir & _fnamtc
+        ReDim _tc(-1)
+        btnP4.Visible = File.Exists(wF)
+        If Not btnP4.Visible Then Return True
+        Try
+            For Each wLine As String In System.Text.Encoding.Default.GetString(System.IO.File.ReadAllBytes(wF)).Split(CChar(vbCr))
+                If wLine.Contains(vbTab) Then
+                    ReDim Preserve _tc(_tc.Length) : _tc(_tc.Length - 1) = New _cDatTC(wLine.Replace(vbLf, "").Split(CChar(vbTab)))
+                End If
+            Next
+        Catch ex As Exception
+            If _appDebug Then MsgBox(ex.Message, MsgBoxStyle.OkOnly, "_loadTC")
+            Return False
+        End Try
         Return True
     End Function
     Public Function _prefGet(ByVal pTyp As String, ByVal pNam As String) As String
@@ -404,7 +427,7 @@ Public Class F
     End Sub
     Public Sub _setPage(ByVal pPage As Integer)
 		R.write("last_page", pPage)
-		btnP1.Image = My.Resources.it5_tab_noselect : btnP2.Image = My.Resources.it5_tab_noselect : btnP3.Image = My.Resources.it5_tab_noselect
+		btnP1.Image = My.Resources.it5_tab_noselect : btnP2.Image = My.Resources.it5_tab_noselect : btnP3.Image = My.Resources.it5_tab_noselect : btnP4.Image = My.Resources.it5_tab_noselect
 		p1.Visible = False : p2.Visible = False : p3.Visible = False : p4.Visible = False
 		pnlLine.Visible = False
 		Me.Refresh()

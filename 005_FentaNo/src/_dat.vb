@@ -536,6 +536,17 @@ Public Class _cDatLeaveDate
 
         End Set
     End Property
+    ''' <summary>
+    ''' One leave entry "yyMMdd:type", as F._LeaveSave and dlg_leaveEdit write them.
+    ''' </summary>
+    Public Sub New(ByVal pDat As String)
+        Try
+            s = pDat.Split(":"c)
+            _dt = F.G.dtsToDt(s(0))
+            _typ = s(1)
+        Catch ex As Exception
+        End Try
+    End Sub
 End Class
 Public Class _cDatLog
     Private _nam As String
@@ -818,6 +829,12 @@ Public Class _cDatTC
             _loc = value
         End Set
     End Property
+    ''' <summary>
+    ''' From the four fields that vals gives (uid, yyMMddHHmmss, io, loc), e.g. a NORTAREL_RS_TC line.
+    ''' </summary>
+    Public Sub New(ByVal pVals As String())
+        Me.New(pVals(0), F.G.dtsToDt(pVals(1)), pVals(2), pVals(3))
+    End Sub
     Public Sub New(ByVal pUid As String, ByVal pDT As Date, ByVal pIO As String, ByVal pLoc As String)
         Try
             _uid = pUid

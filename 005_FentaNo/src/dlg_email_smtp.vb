@@ -78,6 +78,8 @@ Public Class dlg_email_smtp
             Exit Sub
         End Try
         _mm.Sender = New MailAddress(tbFrom.Text)
+        ' A failed send leaves the dialog open; cleared so a retry does not add the recipients twice.
+        _mm.To.Clear()
         ' Entries that fail _emailIsValid are skipped without any message.
         If F.G._emailIsValid(tbTo1.Text) Then _mm.To.Add(tbTo1.Text)
         If F.G._emailIsValid(tbTo2.Text) Then _mm.To.Add(tbTo2.Text)
@@ -122,6 +124,13 @@ Public Class dlg_email_smtp
 
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
         _send()
+    End Sub
+
+    ''' <summary>
+    ''' The hidden accept button takes Enter for the form; the fields' KeyUp handlers move to the next
+    ''' field or offer to send, so it does nothing more.
+    ''' </summary>
+    Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
     End Sub
 
     Private Sub tbServ_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbServ.KeyUp

@@ -300,6 +300,10 @@ Public Class dlg_filter
 
     End Sub
 
+    Private Sub rbInc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbInc.CheckedChanged, rbExc.CheckedChanged
+        _inc = rbInc.Checked
+    End Sub
+
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
         _clearAll()
     End Sub

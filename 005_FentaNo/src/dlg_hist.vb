@@ -59,7 +59,8 @@ Public Class dlg_hist
         ' The login button shows only while F._leaveEditMgr is Nothing. Once a manager has logged
         ' in, later dialogs go straight to editing.
         btnLogin.Visible = F._leaveEditMgr Is Nothing
-        btnLeaveEdit.Visible = Not btnLogin.Visible
+        ' Read from F._leaveEditMgr too: a tool strip item reads as hidden while its form is not yet shown.
+        btnLeaveEdit.Visible = F._leaveEditMgr IsNot Nothing
         lTCDT.Visible = F._nciEna
         lTCDTl.Visible = F._nciEna
 
@@ -78,8 +79,8 @@ Public Class dlg_hist
             lTid.Text = u.tid
             lDep.Text = u.dep
             lShi.Text = u.shi
-            ' u.ret is read as HHMM. For example, "0130" gives "01 Hr. 30 Min."
-            lRet.Text = Mid(u.ret, 1, 2) & " Hr. " & Mid(u.ret, 3, 2) & " Min."
+            ' u.ret is read as HH:MM, as exp reads it. For example, "01:30" gives "01 Hr. 30 Min."
+            lRet.Text = Mid(u.ret, 1, 2) & " Hr. " & Mid(u.ret, 4, 2) & " Min."
             lPer.Text = IIf(u.per = "Y", "Yes", "No")
             lStatus.Text = u.sta
 
@@ -269,6 +270,10 @@ Public Class dlg_hist
 
     Private Sub btnLeave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnP2.Click
         Me._setPage(2)
+    End Sub
+
+    Private Sub btnTC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnP3.Click
+        Me._setPage(3)
     End Sub
 
     Sub _setPage(ByVal pPage As Integer)

@@ -14,6 +14,7 @@ Public Class dlg_login
     Private Sub dlg_login_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.btnDebug.Visible = F._appDebug
         Me.tbID.Text = F.R.read("id_last")
+        Me.cbxIDRemember.Checked = F.R.check("id_remember", "Y")
         If Me.tbID.Text = "" Then
             Me.tbID.TabStop = True
             Me.tbPIN.TabStop = True
@@ -32,7 +33,8 @@ Public Class dlg_login
     End Function
 
     Private Sub tbPIN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbPIN.KeyDown
-        If e.KeyValue = Keys.Enter Then Me._login1()
+        ' Enter logs in as the Login button does, so the dialog closes on success.
+        If e.KeyValue = Keys.Enter Then Me.btnLogin.PerformClick()
     End Sub
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         If Me.cbxIDRemember.Checked Then

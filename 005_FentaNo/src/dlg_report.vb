@@ -217,6 +217,12 @@ Public Class dlg_report
 
 
 
+    ''' <summary>
+    ''' The button part of the split button copies the first choice of its list, tab delimited text.
+    ''' </summary>
+    Private Sub tsCopy_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCopy.ButtonClick
+        clipIt(_cReport._typ.txt)
+    End Sub
     Private Sub btnClipTxt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClipTxt.Click
         clipIt(_cReport._typ.txt)
     End Sub

@@ -227,6 +227,8 @@ Public Class dlg_sort
         ' This is always written so the checkbox state comes back next time.
         F.R.write("Sort_" & _objName & "_save", IIf(cbxDefault.Checked, "Y", "N"))
 
+        F.R.write("sortcol", cb1.Text & "^" & cb2.Text & "^" & cb3.Text & "^" & cb4.Text)
+        F.R.write("sortdir", IIf(rbAsc.Checked, "A", "D"))
         dgo._sort(a)
 
         DialogResult = Windows.Forms.DialogResult.OK

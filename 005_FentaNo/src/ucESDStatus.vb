@@ -318,7 +318,7 @@ Public Class ucESDStatus
         Dim hidecols As String
         ' Names are colon-delimited with colons at both ends so each one can be matched as
         ' ":name:". uid/tid are only offered when not excluded.
-        hidecols = ":tdtS:expS:loc:req:ret:per:dep:shi:g1:g2:certs:"
+        hidecols = ":tdts:exps:loc:req:ret:per:dep:shi:g1:g2:certs:"
         hidecols &= IIf(F._exuid, "", "uid:")
         hidecols &= IIf(F._extid, "", "tid:")
 

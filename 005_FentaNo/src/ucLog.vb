@@ -1,8 +1,8 @@
 Public Class ucLog
     Private _hist() As _cDatHist
-    Private objName As String
-    Public _dtStart As DateTime
-    Public _dtEnd As DateTime
+    Private objName As String = "ESD_Log"
+    Public _dtStart As DateTime = Today
+    Public _dtEnd As DateTime = Today.AddDays(1).AddSeconds(-1)
 
     Private Sub ucLog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         dg.Height = split.SplitterDistance - ts.Height

@@ -1,9 +1,9 @@
 Public Class ucTC
     Private _tc() As _cDatTC
-    Private objName As String
-    Public _dtStart, _dtEnd As DateTime
+    Private objName As String = "ESD_TC"
+    Public _dtStart As DateTime = Today, _dtEnd As DateTime = Today.AddDays(1).AddSeconds(-1)
 
-    Private Sub ucTC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ucTC_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         dg.Height = split.SplitterDistance - ts.Height
         dg.Width = Me.Width - 2
     End Sub
@@ -18,6 +18,7 @@ Public Class ucTC
         lDTStart.Text = F.G.dtsDMYHMA(_dtStart)
         lDTEnd.Text = F.G.dtsDMYHMA(_dtEnd)
         For Each t As _cDatTC In F._tc
+            If t.dt < _dtStart OrElse t.dt > _dtEnd Then Continue For
             ReDim Preserve _tc(_tc.Length)
             ' Each entry is a new _cDatTC built from t.vals rather than the object held in F._tc.
             _tc(_tc.Length - 1) = New _cDatTC(t.vals)

@@ -174,7 +174,7 @@ get_out:
             _updateScanPage(pX3, scanTyp.idCount)
             ' Reset to "?" so the cell shows "?" unless _syncGet sets a value.
             pX3.lastsync = "?"
-            ' Only X4_X5 and later types report a last sync; older types show "NA".
+            ' Only SlV4 and later types report a last sync; older types show "NA".
             If pX3.DLType >= SmartlogDevice._DLTypeVal.SlV4 Then
                 pX3._syncGet(pPort)
             Else
