@@ -46,7 +46,7 @@ Public Class dlg_email_smtp
             cbxRemember.Checked = F.R.check("email_save", "Y")
             _mm.IsBodyHtml = True
             _mm.Body = _rep._htmlGet()
-            _mm.Subject = "LandaLin_" & F.G.dtsDMYHMA(Now()) & " " & _rep._name
+            _mm.Subject = F._appName & "_" & F.G.dtsDMYHMA(Now()) & " " & _rep._name
         Catch ex As Exception
 
         End Try

@@ -509,7 +509,7 @@ Public Class ucAttend
         Dim dlg As dlg_report
         Dim rpt As _cReport = Nothing
         dlg = New dlg_report
-        rpt = New _cReport(F.fl("ESD Status") + ": " + F.G.dtsDMYHMA(Now), dg.dg)
+        rpt = New _cReport(F.fl("Attendance Log") + ": " + F.G.dtsDMYHMA(Now), dg.dg)
         If dlg._init(rpt, dg) Then
             dlg.ShowDialog(Me)
         End If
