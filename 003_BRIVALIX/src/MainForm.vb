@@ -46,8 +46,8 @@ Public Class MainForm
       _loadData(True, True)
       Waiter._monClose()
       _cursorArrow()
-      Me.Height = 220
-      Me.Width = 270
+      Me.Height = 240
+      Me.Width = 300
       ' Starting with no user makes the first lookup begin with a zero retry count.
       CurrentUser = Nothing
       _showPanel(_panel.pnlLogin)

@@ -362,7 +362,7 @@ Public Class uo_DGV
         ' Try.
         For mCol = 0 To pTyp.Length - 1
             pDG.Item(mCol, 0).Value = pTyp(mCol)
-            pDG.Item(mCol, 0).Style.Padding = New Padding(0, 5, 0, 0)
+            pDG.Item(mCol, 0).Style.Padding = New Padding(0, 0, 0, 0) ' Mono draws no text in a row that it doesn't fit
             pDG.Item(mCol, 0).Style.BackColor = Color.WhiteSmoke
             pDG.Item(mCol, 0).Style.ForeColor = Color.Navy
         Next
