@@ -100,7 +100,6 @@ namespace Smartlog
             ["LE"] = (n, a) => { n.Ids.Clear(); n.IdCursor = 0; return n.Ids.Count.ToString("0000"); },  // erase the ID table
             ["K"] = (n, a) => { n.Ids.RemoveAll(e => e.Substring(0, e.Length - 3) == a); return n.Ids.Count.ToString("0000"); }, // K + ID: delete it, answer the count
             // transactions
-            ["X?"] = (n, a) => n.Transactions.Count.ToString("0000"),            // number of transactions
             ["X"] = (n, a) => Next(n.Transactions, ref n.TransactionCursor),     // next transaction, "E" past the last
             ["R"] = (n, a) => { n.Transactions.Clear(); n.TransactionCursor = 0; return n.Transactions.Count.ToString("0000"); }, // clear transactions
             // version and time commands: add here (state: Firmware, Clock/ClockOffset)
