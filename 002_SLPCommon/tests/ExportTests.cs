@@ -55,6 +55,18 @@ public class ExportTests : IClassFixture<OdbcFixture>
         Assert.True(File.Exists(g.appPathTxAccessControl + "hold/" + f));
     }
 
+    [Fact]
+    public void AFileWithoutIpGetsNoLocationOfThePreviousFile()
+    {
+        p.T5col = "locid,locname";
+        var t = new cTEAM5DB(ref g, ref p);
+        tx(V5TCP.V5TCP.enc("dt=240131070000,id2=1001,ip=127.0.0.1,overall=Pass,type=ESD"));
+        t.export();
+        tx(V5TCP.V5TCP.enc("dt=240131070000,id2=1001,overall=Pass,type=ESD"));
+        t.export();
+        Assert.EndsWith("esd_locid=\nesd_locname=\n", LocalOdbc.Row("T5", "select * from esd_status"));
+    }
+
     [Theory]
     [InlineData("overall=Pass,", "P", 15, 30)]
     [InlineData("overall=Fail,", "F", 7, 0)]

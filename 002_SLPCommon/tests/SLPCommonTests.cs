@@ -55,9 +55,10 @@ public class PrefTests
         Assert.Equal(("1", "1"), (p.noLoginTest, p.unknownIDTest));
         Assert.DoesNotContain("netPort=", p.hostString(false));
         Assert.Contains("|netPort=1000|", p.hostString(true));
+        p.logDeleteLast = new DateTime(2024, 1, 31, 8, 30, 0);
         var q = new ccPrefSLPXi();
         q.parse(p.hostString(true));
-        Assert.Equal(p.hostString(true), q.hostString(true));
+        Assert.Equal((p.hostString(true), p.logDeleteLast), (q.hostString(true), q.logDeleteLast));
     }
 
     [Fact]
@@ -116,6 +117,27 @@ public class IPListPingTests
         Assert.Equal(new[] { true, false }, r.selected.ToArray());
         r.clear();
         Assert.Equal((0, 0), (r.count, r.countSelected));
+    }
+
+    [Fact]
+    public void IPListLineWithoutCommaLoadsUnselected()
+    {
+        var g = new ccGlobal { appPath = Tmp.Dir() };
+        File.WriteAllLines(g.appPath + "ips.pref", new[] { "10.0.0.1,True", "10.0.0.2", "10.0.0.3,True" });
+        var l = new ccIPList(ref g, true);
+        Assert.Equal(new[] { true, false, true }, l.selected.ToArray());
+        Assert.Equal(2, l.countSelected);
+    }
+
+    [Fact]
+    public void IPListSortKeepsEachFlagWithItsAddress()
+    {
+        var g = new ccGlobal();
+        var l = new ccIPList(ref g, false);
+        l.add("10.0.0.3", true); l.add("10.0.0.2", false); l.add("10.0.0.1", true);
+        l.sort();
+        Assert.Equal(new[] { "10.0.0.1", "10.0.0.2", "10.0.0.3" }, l.ips.ToArray());
+        Assert.Equal(new[] { true, false, true }, l.selected.ToArray());
     }
 
     [Fact]

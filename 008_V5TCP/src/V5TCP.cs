@@ -117,7 +117,7 @@ namespace V5TCP
         // composite close
         public static bool cclose()
         {
-            if (sockV5 != null)
+            if (isIP)
             {
                 try
                 {

@@ -24,7 +24,7 @@ namespace V5TCP
             if (nic.Length > 35)
             {
                 s = s + "  NIC: " + nic.Substring(0,35) + cr;
-                s = s + "         " + nic.Substring(36) + cr;
+                s = s + "         " + nic.Substring(35) + cr;
             } else
             {
                 s = s + "  NIC: " + nic + cr;

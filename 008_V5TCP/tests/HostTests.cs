@@ -34,6 +34,13 @@ public class HostTests
     }
 
     [Fact]
+    public void NicSummaryWrapsALongNameWhole()
+    {
+        string nic = "Intel(R) Ethernet Connection I219-LM #2 abcdef";
+        Assert.StartsWith("  NIC: " + nic.Substring(0, 35) + "\r\n         " + nic.Substring(35) + "\r\n", new V5TCP.cNIC { nic = nic }.getNicSummary());
+    }
+
+    [Fact]
     public void IsIPValidTakesOnlyFourPartIPv4Addresses()
     {
         Assert.True(L.isIPValid("127.0.0.1"));

@@ -103,4 +103,13 @@ public class TesterTests
         Assert.Equal("13 bytes rec|port=" + tester.Pty + "|timeout=2000", L.cerror());
         L.cclose();
     }
+
+    [Fact]
+    public void CcloseClosesASerialSessionAfterATcpOne()
+    {
+        Assert.False(L.copen("127.0.0.9"));
+        Assert.True(L.copen(tester.Pty), L.cerror());
+        Assert.True(L.cclose());
+        Assert.False(L.csend(Esc + "G" + Cr));
+    }
 }

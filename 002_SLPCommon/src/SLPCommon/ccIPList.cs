@@ -38,11 +38,10 @@ namespace SLPCommon {
         lParts = lLine.Split(',');
         ips.Add(lParts[0]);
         try {
-          // A line with no comma has no second part, so the address is added without a flag and
-          // the two lists fall out of step.
+          // A line with no comma has no second part, so the address is added unselected.
           selected.Add(lParts[1] == g.bTrue);
 
-        } catch{}
+        } catch{ selected.Add(false); }
       }
     }
 
@@ -85,6 +84,11 @@ namespace SLPCommon {
     }
 
     public void sort () {
+      string[] lIps = ips.ToArray();
+      bool[] lSelected = selected.ToArray();
+      Array.Sort(lIps, lSelected);
+      ips = new List<string>(lIps);
+      selected = new List<bool>(lSelected);
     }
 
     public void add(string pIP, bool pSelected) {

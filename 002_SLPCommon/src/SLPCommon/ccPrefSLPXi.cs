@@ -450,9 +450,7 @@ namespace SLPCommon
             sTemp += hostStringAdd(p.levWL, this.levWL);
             sTemp += hostStringAdd(p.locationName, this.locationName);
             sTemp += hostStringAdd(p.logDays, this.logDays);
-            // DateTime.ToString() here follows the current culture, not the yyMMddHHmmss form that
-            // parse expects, so on a round trip parse cannot read it and gives default(DateTime).
-            sTemp += hostStringAdd(p.logDeleteLast, this.logDeleteLast);
+            sTemp += hostStringAdd(p.logDeleteLast, this.logDeleteLast.ToString("yyMMddHHmmss"));
             sTemp += hostStringAdd(p.loginTestID, this.loginTestID);
             sTemp += hostStringAdd(p.loginUserID, this.loginUserID);
             sTemp += hostStringAdd(p.loginUnknown, this.loginUnknown);

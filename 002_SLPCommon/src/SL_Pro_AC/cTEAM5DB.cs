@@ -49,6 +49,7 @@ namespace SL_Pro_AC
 
                     bool isEsd = false;
                     string machnID = "";
+                    proLocationName = "";
                     string tempOverall = "";
                     // Entries are handled in file order. A later "id2" clears u.uid before its
                     // lookup, so only the last user found counts.
@@ -174,10 +175,6 @@ namespace SL_Pro_AC
 
             return false;
         }
-        /// <summary>
-        /// Kept as a field, so a file without an "ip" entry reuses the location from the previous
-        /// file.
-        /// </summary>
         string proLocationName = "";
         string sqlReadProLocation(string pSql, params string[] pArgs)
         {
