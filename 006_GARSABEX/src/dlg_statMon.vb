@@ -125,7 +125,7 @@ Public Class dlg_statMon
     End Sub
     Private Sub _setDisp()
         F.pnlMon._sortByRow = rbSortByRow.Checked
-        F.R.write("statmonsortbyrow", CStr(IIf(rbSortByRow.Checked, "1", "0")))
+        F.R.write("statmonsortbyrow", CStr(IIf(rbSortByRow.Checked, "1", "2")))
         ' Columns are laid out again so the new sort order takes effect.
         F.pnlMon._setcols(CInt(lrColCount._getCode()))
     End Sub

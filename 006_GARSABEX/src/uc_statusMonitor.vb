@@ -496,7 +496,7 @@ Public Class uc_statusMonitor
             ' the nested call skips reloading and the recursion stops.
             _setcols(_colCount)
 
-            lTotal.Text = "Total:  " & (_us.Length - 1).ToString
+            lTotal.Text = "Total:  " & _us.Length.ToString
         End If
         ' Stamped on every call, whether or not the files were reloaded.
         _dtCheckLast = Now

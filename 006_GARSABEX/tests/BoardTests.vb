@@ -102,7 +102,7 @@ Public Class BoardTests
                        f.pnlMon._fnameUser = "GARSABEX_USER_TEST"
                        Ui.Start()
                        Dim p = f.pnlMon
-                       IO.File.WriteAllText(path, "F" & vbTab & "Zed" & vbTab & "Zulu" & vbTab & "Q" & vbCrLf & "P" & vbTab & "Amy" & vbTab & "Bond" & vbTab & "C" & vbCrLf & vbCrLf)
+                       IO.File.WriteAllText(path, "F" & vbTab & "Zed" & vbTab & "Zulu" & vbTab & "Q" & vbCrLf & "P" & vbTab & "Amy" & vbTab & "Bond" & vbTab & "C" & vbCrLf)
                        Ui.Pump(1300)
                        Assert.Equal("Smith John A ", p.dg(0, 0).Value)     ' not checked before _tsFileCheck
                        p._tsFileCheck = TimeSpan.Zero
@@ -182,7 +182,7 @@ Public Class BoardTests
                    Assert.Equal(5, p.dg.Columns.Cast(Of DataGridViewColumn)().Count(Function(c) c.Visible))
                    Assert.Equal("30", f.R.read("statmonfontsize"))
                    Assert.Equal(30.0F, p.dg.Columns(0).DefaultCellStyle.Font.Size)
-                   Assert.Equal("0", f.R.read("statmonsortbyrow"))
+                   Assert.Equal("2", f.R.read("statmonsortbyrow"))
                    Assert.Equal("Garcia Laura B ", p.dg(0, 1).Value)
                    Assert.Equal(New Size(800, 720), f.Size)
                    Assert.Equal("800", f.R.read("appWidth"))
@@ -196,6 +196,18 @@ Public Class BoardTests
                        Ui.Click(f.pnlMon.btnOptions)
                    End Using
                    Assert.True(f.IsDisposed OrElse Not f.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ByColumnChosenInOptionsSurvivesARestart()
+        Ui.Run(Sub()
+                   Dim f = Ui.Start()
+                   Using Ui.Steps(Sub() Ui.Click(f.pnlMon._dlg.rbSortByCol), Sub() Ui.Click(f.pnlMon._dlg.btnClose))
+                       Ui.Click(f.pnlMon.btnOptions)
+                   End Using
+                   Ui.Click(f.pnlMon.btnClose)
+                   Assert.False(Ui.Start().pnlMon._sortByRow)
                End Sub)
     End Sub
 
