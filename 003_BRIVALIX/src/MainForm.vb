@@ -661,7 +661,7 @@ Public Class MainForm
       If _dtUserLast <> New System.IO.FileInfo(_fnamUser).LastWriteTime Then _loadUsers()
 
       Dim PinRetryNum As Integer = 0
-      If Not CurrentUser Is Nothing Then PinRetryNum = CurrentUser.pinRetry
+      If Not CurrentUser Is Nothing AndAlso CurrentUser.tid = pID Then PinRetryNum = CurrentUser.pinRetry
       CurrentUser = Nothing
       For Each U As _cDatUser In _users
         If U.tid = IdBox.Text Then
@@ -671,17 +671,18 @@ Public Class MainForm
         End If
       Next
       If CurrentUser Is Nothing Then Return False
+      CurrentUser.pinRetry = PinRetryNum
 
       ' Any _F_ file for this ID in the shared folder locks the user, whatever the users file
       ' says. The lock lasts until that file is removed.
-      If System.IO.Directory.GetFiles(_appDir, "*" & pID & "_F_.t5t").Length > 0 Then
+      If System.IO.Directory.GetFiles(_appDir, "*_" & pID & "_F_.t5t").Length > 0 Then
         CurrentUser.pinD = "9999"
         Return True
       End If
 
       ' The newest _P_ file by write time wins. Its content is the station ID, a tab, then the new
       ' PIN value. The PIN date is pushed pinDays ahead of now.
-      Dim Ptlist As String() = System.IO.Directory.GetFiles(_appDir, "*" & pID & "_P_.t5t")
+      Dim Ptlist As String() = System.IO.Directory.GetFiles(_appDir, "*_" & pID & "_P_.t5t")
       If Ptlist.Length > 0 Then
         Dim dt As Date = Globals.dtFirst
         Dim fname As String = ""
@@ -702,9 +703,6 @@ Public Class MainForm
         End If
       End If
 
-      ' The retry count is restored only on this path. The lockout and PIN-file paths return
-      ' earlier.
-      CurrentUser.pinRetry = PinRetryNum
       Return True
     Catch ex As Exception
       _showEx(ex.Message, "_userFind")

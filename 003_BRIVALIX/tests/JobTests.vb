@@ -58,6 +58,41 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub SignIn_LockAndPinFilesKeepToTheirOwnId()
+        Dim f As MainForm = Start(Prefs, User("107", "A", "1234", 60, 480, 365), User("5107", "B", "1234", 60, 480, 365), User("101", "C", "1234", 60, 480, 365), User("5101", "D", "1234", 60, 480, 365))
+        For i As Integer = 1 To 3 : SignIn(f, "5107", "1111") : Next
+        Assert.Single(Tx("5107", "F"))
+        Assert.True(SignIn(f, "5101", "1234"))
+        NewPins.Enqueue("2468")
+        f.btnPINChange.PerformClick()
+        f.btnLogOut.PerformClick()
+        Assert.True(SignIn(f, "107", "1234"))
+        f.btnLogOut.PerformClick()
+        Assert.True(SignIn(f, "101", "1234"))
+    End Sub
+
+    <Fact>
+    Public Sub SignIn_UserWithChangedPinIsLockedAfterRetries()
+        Dim f As MainForm = Start(Prefs, User("5101", "D", "1234", 60, 480, 365))
+        Assert.True(SignIn(f, "5101", "1234"))
+        NewPins.Enqueue("2468")
+        f.btnPINChange.PerformClick()
+        f.btnLogOut.PerformClick()
+        For i As Integer = 1 To 3 : SignIn(f, "5101", "1111") : Next
+        Assert.Single(Tx("5101", "F"))
+    End Sub
+
+    <Fact>
+    Public Sub SignIn_WrongPinCountKeepsToOneId()
+        Dim f As MainForm = Start(Prefs, User("5101", "D", "1234", 60, 480, 365), User("5103", "E", "1234", 60, 480, 365))
+        Assert.False(SignIn(f, "5101", "1111"))
+        Assert.False(SignIn(f, "5103", "1111"))
+        Assert.False(SignIn(f, "5103", "1111"))
+        Assert.Empty(Tx("5103", "F"))
+        Assert.True(SignIn(f, "5103", "1234"))
+    End Sub
+
+    <Fact>
     Public Sub SignIn_ShowsStatus()
         Dim f As MainForm = Start(Prefs.Replace("checkESD=N", "checkESD=P").Replace("checkCert=N", "checkCert=P"), Alice)
         Assert.True(SignIn(f, "1001", "1234"))
