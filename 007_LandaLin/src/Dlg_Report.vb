@@ -36,7 +36,11 @@ Public Class dlg_report
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        wb.ShowPrintDialog()
+        Try
+            wb.ShowPrintDialog()
+        Catch ex As Exception
+            Exit Try
+        End Try
     End Sub
 
 

@@ -47,7 +47,11 @@ Public Class uc__log
         Grid.Columns.Item(0).Visible = pShowindex
     End Sub
     Private Sub uc__log_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Grid.DataSource = _ds
+        ' Columns of its own: each rebinding of _ds drops generated ones, with their width and Fill.
+        Grid.AutoGenerateColumns = False
+        Grid.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "Index"})
+        Grid.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "Text"})
+        _dgRefresh()
         Grid.RowHeadersVisible = False
         Grid.ColumnHeadersVisible = False
         Grid.Font = New Font("Lucida Console", 7, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
@@ -81,7 +85,7 @@ Public Class uc__log
             For Each r As DataGridViewRow In Grid.Rows
                 dgr._add(New Object() {r.Cells.Item(0).Value.ToString, r.Cells.Item(1).Value})
             Next
-            Dim rpt = New _cReport("S/R Log", dgr.dg, False)
+            Dim rpt = New _cReport("S-R Log", dgr.dg, False)
             Dim d As New dlg_report
             d._init(rpt)
             ' Restored before ShowDialog so the modal report does not show the wait cursor.

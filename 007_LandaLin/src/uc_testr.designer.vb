@@ -136,7 +136,6 @@ Partial Class uc_testr
         Me.ToolStrip4.GripMargin = New System.Windows.Forms.Padding(0)
         Me.ToolStrip4.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripLabel7, Me.btnAdd, Me.btnClearIds, Me.btn9TestIds})
-        Me.ToolStrip4.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.ToolStrip4.Location = New System.Drawing.Point(0, 83)
         Me.ToolStrip4.Name = "ToolStrip4"
         Me.ToolStrip4.RenderMode = System.Windows.Forms.ToolStripRenderMode.System

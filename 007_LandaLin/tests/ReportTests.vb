@@ -57,6 +57,31 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub LogReportSavesAsFile()
+        Ui.Run(Sub()
+                   Dim dir As String = IO.Path.Combine(Ui.Temp, "rptlog" & Guid.NewGuid.ToString("N"))
+                   IO.Directory.CreateDirectory(dir)
+                   Dim f As MainForm = Ui.Start()
+                   f._logIt("Start ID Download")
+                   Ui.Answer = Function(w)
+                                   If TypeOf w Is dlg_report Then
+                                       ' The folder dialog opens on the folder kept for the report's name.
+                                       MainForm.Registry.write("dir_rpt_" & w.Text, dir)
+                                       w.BeginInvoke(Sub()
+                                                         DirectCast(w, dlg_report).btnTxt.PerformClick()
+                                                         w.Close()
+                                                     End Sub)
+                                       Return True
+                                   End If
+                                   Return _okFolder(w)
+                               End Function
+                   f.logMain.btnReport.PerformClick()
+                   Assert.Contains("Save as Complete", Ui.Seen)
+                   Assert.Contains("Start ID Download", IO.File.ReadAllText(IO.Directory.GetFiles(dir, "*.txt").Single))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EmailSendsTheReportThroughTheLocalReceiverAndSavesSettings()
         Dim box As String = IO.Path.Combine(Ui.Temp, "mail-" & Guid.NewGuid().ToString("N"))
         Dim host As String = ""

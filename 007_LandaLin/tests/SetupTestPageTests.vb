@@ -146,6 +146,32 @@ Public Class SetupTestPageTests
                  Assert.Equal("007066,120066,045066|007|120", String.Join(",", _bus.Nodes(2).Ids.Skip(3)) & "|" & _bus.Nodes(2).IdMin & "|" & _bus.Nodes(2).IdMax)
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TestPage_AddDemoIDsIsReachableWithTheMouse()
+        _run(Sub()
+                 Dim f As MainForm = _open("test")
+                 Dim t As uc_testr = f._pnlTestr
+                 Dim s As ToolStrip = t.ToolStrip4
+                 If t.btn9TestIds.Placement = ToolStripItemPlacement.Overflow Then
+                     _mouseClick(s, s.OverflowButton)
+                     s = s.OverflowButton.DropDown
+                 End If
+                 _mouseClick(s, t.btn9TestIds)
+                 Assert.Equal(7, t.dgIDD._rowCount)
+             End Sub)
+    End Sub
+    ''' <summary>Moves the mouse onto pItem's middle in pStrip, which must show it there, and clicks.</summary>
+    Private Sub _mouseClick(ByVal pStrip As ToolStrip, ByVal pItem As ToolStripItem)
+        Dim p As New Point(pItem.Bounds.X + pItem.Width \ 2, pItem.Bounds.Y + pItem.Height \ 2)
+        Assert.True(pStrip.ClientRectangle.Contains(p), pItem.Text & " at " & p.ToString & " lies outside " & pStrip.ClientRectangle.ToString)
+        Dim m As New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)
+        For Each ev As String In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pStrip, New Object() {m})
+        Next
+        Pump(100)
+    End Sub
+
     ''' <summary>Types the path into Mono's file dialog and presses its Open button.</summary>
     Private Function _chooseFile(ByVal d As Form, ByVal pFile As String) As Boolean
         Dim all As New List(Of Control)
@@ -194,6 +220,23 @@ Public Class SetupTestPageTests
                  Answer = _answer("")
                  t.btnSLClearIDs.PerformClick()
                  Assert.Equal("|", _ids(1) & "|" & _ids(2))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestPage_DownloadOfAnIDStartingWithEKeepsTheOtherIDs()
+        _run(Sub()
+                 Dim f As MainForm = _open("test")
+                 Dim t As uc_testr = f._pnlTestr
+                 Dim fn As String = IO.Path.Combine(Temp, "ide.txt")
+                 IO.File.WriteAllLines(fn, New String() {"E2024"})
+                 Answer = Function(d As Form)
+                              If d.Text = "Open" Then Return _chooseFile(d, fn)
+                              If TypeOf d Is dlg_askAddDeleteReplace Then DirectCast(d, dlg_askAddDeleteReplace).btnAdd.PerformClick() : Return True
+                              Return _answer("")(d)
+                          End Function
+                 t.btnFileLoad.PerformClick()
+                 Assert.Matches("^00000101048,00000102066,00000103129,E2024\d{3}$", _ids(1))
              End Sub)
     End Sub
 

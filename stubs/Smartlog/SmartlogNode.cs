@@ -97,7 +97,7 @@ namespace Smartlog
                 if (a.Length > 3) { n.Ids.RemoveAll(e => e.Substring(0, e.Length - 3) == a.Substring(0, a.Length - 3)); n.Ids.Add(a); }
                 return n.Ids.Count.ToString("0000");
             },
-            ["LE"] = (n, a) => { n.Ids.Clear(); n.IdCursor = 0; return n.Ids.Count.ToString("0000"); },  // erase the ID table
+            ["LE"] = (n, a) => { if (a != "") return Commands["L"](n, "E" + a); n.Ids.Clear(); n.IdCursor = 0; return n.Ids.Count.ToString("0000"); },  // a bare "LE" erases the ID table; "LE2024036" adds ID E2024
             ["K"] = (n, a) => { n.Ids.RemoveAll(e => e.Substring(0, e.Length - 3) == a); return n.Ids.Count.ToString("0000"); }, // K + ID: delete it, answer the count
             // transactions
             ["X"] = (n, a) => Next(n.Transactions, ref n.TransactionCursor),     // next transaction, "E" past the last
