@@ -255,7 +255,7 @@ Public Class F
 			ReDim _fltReq(6) : _fltReq(0) = G.reqFootwearAndWrist : _fltReq(1) = G.reqFootwearOnly : _fltReq(2) = G.reqFootwearOrWrist : _fltReq(3) = G.reqFootwearWithWristOptional : _fltReq(4) = G.reqNoTestRequired : _fltReq(5) = G.reqUserChoice : _fltReq(6) = G.reqWristOnly
 			ReDim _fltNid(-1) : ReDim _fltLoc(-1)
 			ReDim _fltDep(-1) : ReDim _fltShi(-1)
-			ReDim _fltG1(-1) : ReDim _fltG2(-1)
+			ReDim _fltG1(-1) : ReDim _fltG2(-1) : ReDim _fltCert(-1)
 			_idl = 8 'default
 
             Dim wF As String = _appDir & _fnamPref
@@ -499,8 +499,8 @@ Public Class F
         _leaveTransactionCheck(pU)
         Try
             Dim wLV() As _cDatLeaveDate = {}
-            ' Each "|"-separated entry of the leave string becomes one grid row.
-            For Each wData As String In pU.leave.Split("|"c)
+            ' Each "|"-separated entry becomes one grid row; an empty leave string gives none.
+            For Each wData As String In pU.leave.Split({"|"c}, StringSplitOptions.RemoveEmptyEntries)
                 ReDim Preserve wLV(wLV.Length) : wLV(wLV.Length - 1) = New _cDatLeaveDate(wData)
             Next
             pDG._init(wLV) : pDG._colLastFill()

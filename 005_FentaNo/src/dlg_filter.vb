@@ -54,16 +54,17 @@ Public Class dlg_filter
         _dg = pDGO
         _cols = New String() {F.G.fl("Certification Expire Date"), F.G.fl("Department"), F._gr1, F._gr2, _
                               F.G.fl("Location"), F.G.fl("Periodic"), F.G.fl("Required Test"), F.G.fl("Status"), F.G.fl("Shift")}
-        _coln = New String() {"cert", "dep", "g1", "g2", "loc", "per", "req", "sta", "shi"}
+        _coln = New String() {"certs", "dep", "g1", "g2", "loc", "per", "req", "sta", "shi"}
 
         lbCols.Items.AddRange(_cols)
 
         ReDim _vals(8)
-        _addColVals(0, "cert", F._fltCert)
+        ' The values are those the grid shows: expiry dates as certs holds them, location codes.
+        _addColVals(0, "certs", F._fltCert)
         _addColVals(1, "dep", F._fltDep)
         _addColVals(2, "g1", F._fltG1)
         _addColVals(3, "g2", F._fltG2)
-        _addColVals(4, "loc", F._fltLoc)
+        _addColVals(4, "loc", F._fltNid)
         _addColVals(5, "per", New String() {"Y", "N"})
         _addColVals(6, "req", F._fltReq)
         _addColVals(7, "sta", F._fltSta)

@@ -11,8 +11,9 @@ Public Class dlg_leaveEdit
     End Sub
     Public _uNew As _cDatUser
     Public _u As _cDatUser = Nothing
-    Private Sub dlg_leaveEdit_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Activated fires on every refocus; this setup must run once.
+    Private Sub dlg_leaveEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Load runs once, before any click. (Activated needs a window manager, and there it came
+        ' with the click into the dialog and cleared the row that click picked.)
         If _isLoaded = True Then
             Exit Sub
         End If

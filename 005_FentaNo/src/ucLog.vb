@@ -64,6 +64,9 @@ Public Class ucLog
             End If
         Next
         dg._init(_hist)
+        ' The stored filter compares the result, type and fail code texts, so _summary turns the
+        ' codes into text first.
+        _summary()
         dg._filter(F.R.read("filter_" & objName & "_parms"))
         ' With no rows after the stored filter, column setup and titles are skipped, but the
         ' summary still runs so "No Records" and the dashes are shown.

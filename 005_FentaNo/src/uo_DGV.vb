@@ -234,7 +234,10 @@ Public Class uo_DGV
         If pFilter = "" Then Exit Sub
 
         Try
-            ' An invalid expression is swallowed and the previous filter stays.
+            ' A row still in edit from values written into its cells would be filtered on its old
+            ' values, so the edit is ended first. An invalid expression is swallowed and the
+            ' previous filter stays.
+            dg.BindingContext(_table).EndCurrentEdit()
             _table.DefaultView.RowFilter = pFilter
         Catch ex As Exception
 
@@ -261,12 +264,15 @@ Public Class uo_DGV
     '******************************************************************************
     'control data grid cell click
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
-        ' CellClick also fires for header cells, where RowIndex is -1, so handlers must check the
-        ' row before using it as an index.
+        ' .NET also raises CellClick for header cells (RowIndex -1), Mono does not; a column header
+        ' click reaches _dgCellClick once, with row -1, from dg_ColumnHeaderMouseClick, so
+        ' handlers must check the row before using it as an index.
+        If e.RowIndex < 0 Then Exit Sub
         RaiseEvent _dgCellClick(e.ColumnIndex, e.RowIndex)
     End Sub
     Private Sub dg_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dg.ColumnHeaderMouseClick
         RaiseEvent _dgColHeadClick(e.ColumnIndex)
+        RaiseEvent _dgCellClick(e.ColumnIndex, -1)
     End Sub
 
     Public Event _dgCellClick(ByVal pCol As Integer, ByVal pRow As Integer)

@@ -72,12 +72,58 @@ Public Module Fx
         Return f
     End Function
 
-    ''' <summary>Calls a private member of pObj by name.</summary>
-    Public Function Invoke(ByVal pObj As Object, ByVal pName As String, ParamArray pArgs() As Object) As Object
-        Return pObj.GetType.GetMethod(pName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(pObj, pArgs)
+    ''' <summary>
+    ''' Clicks, as the user does, the control or tool strip item of pObj that handler pHandler is named
+    ''' after: "btnSave_Click" clicks btnSave, "tsCopy_ButtonClick" the button part of split button tsCopy.
+    ''' </summary>
+    Public Sub Click(ByVal pObj As Control, ByVal pHandler As String)
+        Dim n As String = pHandler.Substring(0, pHandler.LastIndexOf("_"c))
+        Dim c As Control = pObj.Controls.Find(n, True).FirstOrDefault
+        If c IsNot Nothing Then Click(c) : Exit Sub
+        Dim it As ToolStripItem = _all(pObj).OfType(Of ToolStrip).SelectMany(Function(s) _items(s.Items)).FirstOrDefault(Function(i) i.Name = n)
+        If it Is Nothing Then Throw New ArgumentException(n & " not found on " & pObj.Name)
+        If Not pHandler.EndsWith("_ButtonClick") Then Click(it) : Exit Sub
+        _clickable(it)
+        CType(it, ToolStripSplitButton).PerformButtonClick()
+    End Sub
+    ''' <summary>Clicks a button or tool strip item (PerformClick) or another control (the mouse).</summary>
+    Public Sub Click(ByVal pItem As Object)
+        If TypeOf pItem Is ToolStripItem Then
+            _clickable(CType(pItem, ToolStripItem))
+            CType(pItem, ToolStripItem).PerformClick()
+            Exit Sub
+        End If
+        Dim c As Control = CType(pItem, Control)
+        If Not c.Visible OrElse Not c.Enabled Then Throw New InvalidOperationException(c.Name & " is hidden or disabled")
+        If TypeOf c Is IButtonControl Then CType(c, IButtonControl).PerformClick() Else MouseClick(c, New Point(2, 2))
+    End Sub
+    Private Sub _clickable(ByVal pItem As ToolStripItem)
+        ' Mono's PerformClick clicks even a hidden or disabled item; the user cannot.
+        If Not pItem.Enabled OrElse Not pItem.Available OrElse (TypeOf pItem.Owner IsNot ToolStripDropDown AndAlso Not pItem.Owner.Visible) Then
+            Throw New InvalidOperationException(pItem.Name & " is hidden or disabled")
+        End If
+    End Sub
+    Private Iterator Function _items(ByVal pItems As ToolStripItemCollection) As IEnumerable(Of ToolStripItem)
+        For Each i As ToolStripItem In pItems
+            Yield i
+            If TypeOf i Is ToolStripDropDownItem Then
+                For Each j In _items(CType(i, ToolStripDropDownItem).DropDownItems) : Yield j : Next
+            End If
+        Next
     End Function
-    Public Sub Click(ByVal pObj As Object, ByVal pHandler As String)
-        Invoke(pObj, pHandler, Nothing, EventArgs.Empty)
+    ''' <summary>A left click at client point pAt as it reaches the control: the button down and up messages.</summary>
+    Public Sub MouseClick(ByVal pC As Control, ByVal pAt As Point)
+        For Each m As Integer In {&H201, &H202} ' WM_LBUTTONDOWN, WM_LBUTTONUP
+            Dim msg As Message = Message.Create(pC.Handle, m, New IntPtr(If(m = &H201, 1, 0)), New IntPtr((pAt.Y << 16) Or pAt.X))
+            pC.WindowTarget.OnMessage(msg)
+        Next
+    End Sub
+    ''' <summary>Clicks a grid's cell in column pCol, row pRow (-1: the column header), scrolled into view.</summary>
+    Public Sub ClickCell(ByVal pDG As DataGridView, ByVal pCol As String, ByVal pRow As Integer)
+        If pRow >= 0 AndAlso Not pDG.Rows(pRow).Displayed Then pDG.FirstDisplayedScrollingRowIndex = pRow
+        Dim r As Rectangle = pDG.GetCellDisplayRectangle(pDG.Columns(pCol).Index, pRow, True)
+        If r.IsEmpty Then Throw New InvalidOperationException("cell " & pCol & "," & pRow & " is not shown")
+        MouseClick(pDG, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
     End Sub
 
     ''' <summary>

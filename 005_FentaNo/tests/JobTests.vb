@@ -102,6 +102,29 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub TestLog_FilterOnResult_KeepsEveryMatchAlsoAfterRestart()
+        Fx.Run(Sub()
+                   Dim f As F = Fx.Start()
+                   Fx.Click(f, "btnP2_Click")
+                   Dim a As Date = Today.AddDays(-15), b As Date = Today.AddDays(-1)
+                   Fx.Modal(Sub() Fx.Click(f.p2, "btnDateRange_Click"), , Sub(d) PickRange(d, a, b))
+                   ' the result of the row that was current while the codes became text
+                   Dim tr As String = CStr(f.p2.dg.dg.CurrentRow.Cells("tr").Value)
+                   Dim n As Integer = f.p2.dg.dg.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("tr").Value) = tr)
+                   Fx.Click(f.p2, "btnFilter_Click")
+                   Dim fd As dlg_filter = Application.OpenForms.OfType(Of dlg_filter).Single
+                   fd.lbCols.SelectedIndex = 5 ' Test Result
+                   Fx.ClickCell(fd.dgV, "val", fd.dgV.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("val").Value) = tr).Index)
+                   Fx.Click(fd, "btnFilter_Click")
+                   Assert.Equal(n, f.p2.dg.RowCount)
+                   fd.Close() : f.Close()
+                   f = Fx.Start()
+                   Fx.Modal(Sub() Fx.Click(f.p2, "btnDateRange_Click"), , Sub(d) PickRange(d, a, b))
+                   Assert.Equal(n, f.p2.dg.RowCount)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Attendance_MonthGridWithTestCountsSaved()
         Fx.Run(Sub()
                    Dim f As F = Fx.Start()
@@ -116,7 +139,6 @@ Public Class JobTests
                    Assert.Equal(day.Month, f.p3.m)
                    Dim alice As Integer = Array.IndexOf(Names(f.p3.dg), "Alice Pass")
                    Assert.Equal("T", f.p3.dg.dg.Item("d" & day.Day, alice).Value)
-                   f.p3.btnShowTestCount.Checked = True
                    Fx.Click(f.p3, "btnShowTestCount_Click")
                    Assert.Equal("Y", R.read("attlog_showtestcount"))
                    Assert.Equal("1", f.p3.dg.dg.Item("d" & day.Day, alice).Value)
@@ -147,7 +169,7 @@ Public Class JobTests
                    Dim uf As String = Fx.AppDir() & "NORTAREL_RS_USER"
                    File.AppendAllText(uf, "Ivy New	P	F	" & Now.AddHours(-1).ToString("yyMMddHHmmss") & "	01	21	12:00	N	Test	Day	Red	North	-	U009	T009		" & vbCrLf)
                    File.SetLastWriteTime(uf, Now.AddMinutes(1))
-                   Fx.Invoke(f, "tRefresh_Tick", Nothing, EventArgs.Empty)
+                   Fx.Pump(1500) ' the auto refresh timer ticks each second
                    Assert.Contains("Ivy New", Names(f.p1.dg))
                    Assert.Equal("9", Sum(f.p1.dgS, "Users Displayed"))
                    Fx.Click(f, "btnSumShowHide_Click")
@@ -166,7 +188,7 @@ Public Class JobTests
                    d.lbCols.SelectedIndex = 7 ' Status
                    For Each v In {"Pass", "Fail"}
                        Dim i As Integer = d.dgV.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("val").Value) = v).Index
-                       Fx.Invoke(d, "dgv_CellClick", d.dgV, New DataGridViewCellEventArgs(0, i))
+                       Fx.ClickCell(d.dgV, "val", i)
                    Next
                    Fx.Click(d, "btnFilter_Click")
                    Assert.Equal({"Alice Pass", "Bob Fail"}, Names(f.p1.dg))
@@ -178,6 +200,28 @@ Public Class JobTests
                    d.Close() : f.Close()
                    f = Fx.Start()
                    Assert.Equal(6, f.p1.dg.RowCount)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Filter_LocationAndCertification_OfferTheValuesTheGridHolds()
+        Fx.Run(Sub()
+                   Dim uf As String = Fx.AppDir() & "NORTAREL_RS_USER"
+                   File.WriteAllText(uf, File.ReadAllText(uf).Replace("North	-	U001", "North	301231	U001"))
+                   File.AppendAllText(Fx.AppDir() & "NORTAREL_RS_PREF", "cert	301231" & vbCrLf)
+                   Dim f As F = Fx.Start()
+                   Fx.Click(f.p1, "btnRefresh_Click")
+                   Fx.Click(f.p1, "btnFilter_Click")
+                   Dim d As dlg_filter = Application.OpenForms.OfType(Of dlg_filter).Single
+                   Dim pick = Sub(pCol As Integer, pVal As String)
+                                  d.lbCols.SelectedIndex = pCol
+                                  Fx.ClickCell(d.dgV, "val", d.dgV.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("val").Value) = pVal).Index)
+                              End Sub
+                   pick(4, "01") ' Location
+                   pick(0, "31-Dec-2030") ' Certification Expire Date, each value once after the reload
+                   Assert.Equal({"-", "31-Dec-2030"}, d.dgV.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("val").Value)).ToArray)
+                   Fx.Click(d, "btnFilter_Click")
+                   Assert.Equal({"Alice Pass"}, Names(f.p1.dg))
                End Sub)
     End Sub
 
@@ -200,8 +244,7 @@ Public Class JobTests
                    f.Close()
                    f = Fx.Start()
                    Assert.Equal(want, Names(f.p1.dg))
-                   Dim c As Integer = f.p1.dg.dg.Columns("tdts").Index
-                   f.p1._showDetail(c, -1)
+                   Fx.ClickCell(f.p1.dg.dg, "tdts", -1)
                    Assert.Equal("Gina NotRequired", Names(f.p1.dg)(0))
                    Assert.Equal("Bob Fail", Names(f.p1.dg).Last)
                End Sub)
@@ -242,7 +285,7 @@ Public Class JobTests
                    Fx.Modal(Sub() Fx.Click(f.p1, "btnShowHide_Click"), , Sub(x)
                                                                            Dim d As dlg_colHideShow = CType(x, dlg_colHideShow)
                                                                            For i As Integer = 0 To d.dgC.RowCount - 1
-                                                                               If {"dep", "tdts"}.Contains(CStr(d.dgC._getVal("col", i))) Then Fx.Invoke(d, "dgC__dgCellClick", 0, i)
+                                                                               If {"dep", "tdts"}.Contains(CStr(d.dgC._getVal("col", i))) Then Fx.ClickCell(d.dgC.dg, "val", i)
                                                                            Next
                                                                        End Sub)
                    Assert.False(f.p1.dg.dg.Columns("dep").Visible)
@@ -260,10 +303,10 @@ Public Class JobTests
                    Dim f As F = Fx.Start()
                    Dim row As Integer = Array.IndexOf(Names(f.p1.dg), "Dan Leave")
                    Dim h As dlg_hist = Nothing, hist As Integer, leave As Integer
-                   Fx.Modal(Sub() f.p1._showDetail(f.p1.dg.dg.Columns("nam").Index, row), , Sub(x)
-                                                                                                  h = CType(x, dlg_hist)
-                                                                                                  hist = h.dg.RowCount : leave = h.dgl.RowCount
-                                                                                              End Sub)
+                   Fx.Modal(Sub() Fx.ClickCell(f.p1.dg.dg, "nam", row), , Sub(x)
+                                                                              h = CType(x, dlg_hist)
+                                                                              hist = h.dg.RowCount : leave = h.dgl.RowCount
+                                                                          End Sub)
                    Assert.Equal("Leave", h.lStatus.Text)
                    Assert.Equal("U004", h.lUid.Text)
                    Assert.Equal("12 Hr. 00 Min.", h.lRet.Text)

@@ -21,8 +21,8 @@ Public Class ManagerTests
     Private Shared ReadOnly _dlgs As New List(Of Object)
     ''' <summary>
     ''' Runs pOpen; each modal dialog it opens goes to pOn (message boxes are answered by their button
-    ''' pAnswer, their text kept in Fx.Msgs). Calls nest: a dialog opened while pOn runs goes to the Dlg
-    ''' that pOn called. A failure inside pOn is thrown here, after the dialog is closed.
+    ''' pAnswer, else their first, their text kept in Fx.Msgs). Calls nest: a dialog opened while pOn
+    ''' runs goes to the Dlg that pOn called. A failure inside pOn is thrown here, after the dialog is closed.
     ''' </summary>
     Private Shared Sub Dlg(ByVal pOpen As Action, Optional ByVal pOn As Action(Of Form) = Nothing, Optional ByVal pAnswer As String = "OK")
         Dim me_ As New Object, err As Exception = Nothing
@@ -35,7 +35,9 @@ Public Class ManagerTests
                 seen.Add(f)
                 If f.GetType.Name.Contains("MessageBox") Then
                     Fx.Msgs.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                    f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = pAnswer).PerformClick()
+                    Dim bs() As Button = f.Controls.OfType(Of Button).ToArray
+                    Dim ok As Button = If(bs.FirstOrDefault(Function(b) b.Text.Replace("&", "") = pAnswer), bs.First)
+                    ok.PerformClick()
                 Else
                     Try
                         If err Is Nothing Then pOn(f)
@@ -57,7 +59,23 @@ Public Class ManagerTests
     ''' <summary>Opens User Detail for pName from the ESD Status page.</summary>
     Private Shared Sub Detail(ByVal f As F, ByVal pName As String, ByVal pOn As Action(Of dlg_hist))
         Dim row As Integer = f.p1.dg.dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("nam").Value) = pName).Index
-        Dlg(Sub() f.p1._showDetail(f.p1.dg.dg.Columns("nam").Index, row), Sub(x) pOn(CType(x, dlg_hist)))
+        Fx.Click(f, "btnP1_Click")
+        Dlg(Sub() Fx.ClickCell(f.p1.dg.dg, "nam", row), Sub(x) pOn(CType(x, dlg_hist)))
+    End Sub
+    ''' <summary>From User Detail: Leave Time, then login as M01; the leave edit dialog goes to pOn.</summary>
+    Private Shared Sub EditLeave(ByVal h As dlg_hist, ByVal pOn As Action(Of dlg_leaveEdit))
+        Fx.Click(h.btnP2)
+        Dlg(Sub() Fx.Click(h, "btnLogin_Click"), Sub(d)
+            If TypeOf d Is dlg_login Then LogIn(CType(d, dlg_login), "M01", "1357") Else pOn(CType(d, dlg_leaveEdit))
+        End Sub)
+    End Sub
+    ''' <summary>Add Date(s) in the leave edit dialog: pFrom to pTo of type pTyp.</summary>
+    Private Shared Sub AddLeave(ByVal e As dlg_leaveEdit, ByVal pFrom As Date, ByVal pTo As Date, ByVal pTyp As String)
+        Dlg(Sub() Fx.Click(e, "btnAdd_Click"), Sub(x)
+            Dim a As dlg_leaveAdd = CType(x, dlg_leaveAdd)
+            a.cbDTB.Value = pFrom : a.cbDTE.Value = pTo : a.tbTyp.Text = pTyp
+            Fx.Click(a, "btnSave_Click")
+        End Sub)
     End Sub
     ''' <summary>Fills a login dialog and clicks pButton; other dialogs go to pOn.</summary>
     Private Shared Sub LogIn(ByVal d As dlg_login, ByVal pID As String, ByVal pPIN As String, Optional ByVal pOn As Action(Of Form) = Nothing, Optional ByVal pButton As String = "btnLogin_Click")
@@ -79,7 +97,7 @@ Public Class ManagerTests
             Dim p As dlg_pinChange = CType(x, dlg_pinChange)
             For i As Integer = 0 To pPairs.Length - 1 Step 2
                 p.tbPINNew1.Text = pPairs(i) : p.tbPINNew2.Text = pPairs(i + 1)
-                Dlg(Sub() Fx.Click(p, "btnChangePIN_Click"))
+                Dlg(Sub() Fx.Click(p.btnPINChange))
             Next
         End Sub
     End Function
@@ -112,7 +130,7 @@ Public Class ManagerTests
             Dim f As F = Fx.Start()
             Dim seen As New List(Of String)
             Detail(f, "Dan Leave", Sub(h)
-                Fx.Click(h, "btnLeave_Click")
+                Fx.Click(h.btnP2)
                 Assert.True(h.tsLeaveEdit.Visible And h.btnLogin.Visible) : Assert.False(h.btnLeaveEdit.Visible)
                 Dlg(Sub() Fx.Click(h, "btnLogin_Click"), Sub(d)
                     seen.Add(d.Name)
@@ -195,34 +213,42 @@ Public Class ManagerTests
             Dim f As F = Fx.Start()
             Dim shown() As String = Nothing
             Detail(f, "Dan Leave", Sub(h)
-                Fx.Click(h, "btnLeave_Click")
-                Dlg(Sub() Fx.Click(h, "btnLogin_Click"), Sub(d)
-                    If TypeOf d Is dlg_login Then LogIn(CType(d, dlg_login), "M01", "1357") : Exit Sub
-                    Dim e As dlg_leaveEdit = CType(d, dlg_leaveEdit)
+                EditLeave(h, Sub(e)
                     Assert.Equal(5, e.dg.RowCount)
-                    Dlg(Sub() Fx.Click(e, "btnAdd_Click"), Sub(x)
-                        Dim a As dlg_leaveAdd = CType(x, dlg_leaveAdd)
-                        a.cbDTB.Value = Today.AddDays(10) : a.cbDTE.Value = Today.AddDays(12) : a.tbTyp.Text = "Sick"
-                        Fx.Click(a, "btnSave_Click")
-                    End Sub)
+                    AddLeave(e, Today.AddDays(10), Today.AddDays(12), "Sick")
                     Assert.Equal(8, e.dg.RowCount)
-                    ' as the first click into the dialog does (Xvfb has no window manager to activate it)
-                    Fx.Invoke(e, "dlg_leaveEdit_Activated", e, EventArgs.Empty)
                     ' the rows come sorted by type, then date: the new range, then the five Vacation days
-                    e.dg.dg.Rows(3).Selected = True : e.dg.dg.Rows(4).Selected = True
+                    Fx.ClickCell(e.dg.dg, "dts", 3)
                     Dlg(Sub() Fx.Click(e, "btnDelete_Click"), Nothing, "Yes")
-                    Assert.Equal(6, e.dg.RowCount)
+                    Assert.Equal(7, e.dg.RowCount)
                     Fx.Click(e, "btnSave_Click")
                 End Sub)
                 shown = h.dgl.dg.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dt").Value).Substring(0, 6) & ":" & CStr(r.Cells("typ").Value)).ToArray
             End Sub)
-            Dim want() As String = Enumerable.Range(10, 3).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Sick").Concat(Enumerable.Range(0, 3).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Vacation")).ToArray
+            Dim want() As String = Enumerable.Range(10, 3).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Sick").Concat(Enumerable.Range(-1, 4).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Vacation")).ToArray
             Assert.Equal(want, shown)
             Dim lf As String = Directory.GetFiles(Fx.AppDir(), "T5RS_*_T004_L.t5t").Single
             Assert.Matches("T5RS_\d{12}_\d{3}_T004_L\.t5t$", lf)
             Assert.Equal("T004	M01	" & String.Join("|", want), File.ReadAllText(lf))
             ' User Detail opened again shows the saved leave
-            Detail(f, "Dan Leave", Sub(h) Assert.Equal(6, h.dgl.RowCount))
+            Detail(f, "Dan Leave", Sub(h) Assert.Equal(7, h.dgl.RowCount))
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LeaveEdit_UserWithoutLeave_ShowsNoRowsAndAddsDates()
+        Fx.Run(Sub()
+            MgrPref()
+            Dim f As F = Fx.Start()
+            Detail(f, "Alice Pass", Sub(h)
+                Assert.Equal(0, h.dgl.RowCount)
+                EditLeave(h, Sub(e)
+                    Assert.Equal(0, e.dg.RowCount)
+                    AddLeave(e, Today, Today.AddDays(1), "Sick")
+                    Fx.Click(e, "btnSave_Click")
+                End Sub)
+                Assert.Equal(2, h.dgl.RowCount)
+            End Sub)
         End Sub)
     End Sub
 
