@@ -170,9 +170,10 @@ Public Class dlg_hist
     Private Sub dg__dgCellClick(ByVal pCol As Integer, ByVal pRow As Integer) Handles dg._dgCellClick
         If pCol < 0 Then Exit Sub
         If pRow < 0 Then
-            ' The first letter of SortOrder is "A" only for Ascending, so a column with no sort
-            ' yet goes Asc on the first click.
-            Dim sod As String = Mid(dg.dg.SortOrder.ToString, 1, 1)
+            ' The first letter of the clicked column's glyph (set at each sort below; Mono leaves the
+            ' grid's SortOrder at None) is "A" only for Ascending, so a column with no sort yet goes
+            ' Asc on the first click.
+            Dim sod As String = Mid(dg.dg.Columns(pCol).HeaderCell.SortGlyphDirection.ToString, 1, 1)
             Select Case dg.dg.Columns(pCol).Name.ToLower
                 Case "tdts"
                     ' Sorting uses the hidden "tdt" column, not the displayed "tdts" text. Because
@@ -190,7 +191,7 @@ Public Class dlg_hist
     Private Sub dgl__dgCellClick(ByVal pCol As Integer, ByVal pRow As Integer) Handles dgl._dgCellClick
         If pCol < 0 Then Exit Sub
         If pRow < 0 Then
-            Dim sod As String = Mid(dgl.dg.SortOrder.ToString, 1, 1)
+            Dim sod As String = Mid(dgl.dg.Columns(pCol).HeaderCell.SortGlyphDirection.ToString, 1, 1)
             Select Case dgl.dg.Columns(pCol).Name.ToLower
                 Case "dts"
                     dgl._sort("dt " & IIf(sod = "A", "Desc", "Asc"))

@@ -87,9 +87,14 @@ Public Class dlg_leaveEdit
         If F.mb(F.fl("Do you want to delete") & " " & iC.ToString & " " & F.fl("item(s)") & "?", MsgBoxStyle.YesNo, "Confirm Delete") <> DialogResult.Yes Then
             Exit Sub
         End If
+        ' The picks are read before any delete: on Mono a delete moves the selection to a neighbouring row.
+        Dim aSel(dg.RowCount - 1) As Boolean
+        For I = 0 To dg.RowCount - 1
+            aSel(I) = dg.Rows(I).Selected
+        Next
         ' Going backwards keeps the indices still to be checked valid after each delete.
         For I = dg.RowCount - 1 To 0 Step -1
-            If dg.Rows(I).Selected = True Then
+            If aSel(I) = True Then
                 ' The row is deleted from the bound view, as RemoveAt does on .NET; Mono's RemoveAt on a
                 ' bound grid drops the wrong row and leaves the data as it was.
                 CType(dg.Rows(I).DataBoundItem, System.Data.DataRowView).Delete()

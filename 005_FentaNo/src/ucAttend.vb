@@ -449,11 +449,12 @@ Public Class ucAttend
     Sub _showDetail(ByVal pCol As Integer, ByVal pRow As Integer)
         If pCol < 0 Then Exit Sub
         If pRow < 0 Then
-            ' Takes the first letter of the grid's current sort order. "A" means ascending and
-            ' flips to descending. Anything else, including no sort, sorts ascending. The sort
+            ' Takes the first letter of the clicked column's sort glyph, which each sort below sets
+            ' (Mono leaves the grid's SortOrder at None). "A" means ascending and flips to
+            ' descending. Anything else, including no sort, sorts ascending. The sort
             ' uses the underlying field (tdt, exp, cert) while the glyph goes on the displayed
             ' column.
-            Dim sOrd As String = Mid(dg.dg.SortOrder.ToString, 1, 1)
+            Dim sOrd As String = Mid(dg.dg.Columns(pCol).HeaderCell.SortGlyphDirection.ToString, 1, 1)
             Select Case dg.dg.Columns(pCol).Name.ToLower
                 Case "tdts"
                     dg._sort("tdt " + IIf(sOrd = "A", "Desc", "Asc"))

@@ -270,8 +270,9 @@ Public Class ucESDStatus
         If pCol < 0 Then Exit Sub
         If pRow < 0 Then
             ' This holds "A", "D" or "N". Any value but "A" sorts ascending, so an unsorted column
-            ' starts ascending and then toggles.
-            Dim dir As String = Mid(dg.dg.SortOrder.ToString, 1, 1)
+            ' starts ascending and then toggles. It is read from the clicked column's glyph, which each
+            ' sort below sets: Mono leaves the grid's SortOrder at None after a sort of the view.
+            Dim dir As String = Mid(dg.dg.Columns(pCol).HeaderCell.SortGlyphDirection.ToString, 1, 1)
             Select Case dg.dg.Columns(pCol).Name.ToLower
                 Case "tdts" 'last test time
                     dg._sort("tdt " & IIf(dir = "A", "Desc", "Asc"))

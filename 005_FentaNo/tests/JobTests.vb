@@ -247,6 +247,9 @@ Public Class JobTests
                    Fx.ClickCell(f.p1.dg.dg, "tdts", -1)
                    Assert.Equal("Gina NotRequired", Names(f.p1.dg)(0))
                    Assert.Equal("Bob Fail", Names(f.p1.dg).Last)
+                   Fx.ClickCell(f.p1.dg.dg, "tdts", -1)
+                   Assert.Equal("Bob Fail", Names(f.p1.dg)(0))
+                   Assert.Equal(SortOrder.Descending, f.p1.dg.dg.Columns("tdts").HeaderCell.SortGlyphDirection)
                End Sub)
     End Sub
 

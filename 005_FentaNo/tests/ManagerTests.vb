@@ -218,20 +218,25 @@ Public Class ManagerTests
                     AddLeave(e, Today.AddDays(10), Today.AddDays(12), "Sick")
                     Assert.Equal(8, e.dg.RowCount)
                     ' the rows come sorted by type, then date: the new range, then the five Vacation days
-                    Fx.ClickCell(e.dg.dg, "dts", 3)
+                    Fx.ClickCell(e.dg.dg, "dts", 7)
                     Dlg(Sub() Fx.Click(e, "btnDelete_Click"), Nothing, "Yes")
                     Assert.Equal(7, e.dg.RowCount)
+                    ' two dates: a click, then the next row added as Shift+click does (Mono reads Shift from the keyboard)
+                    Fx.ClickCell(e.dg.dg, "dts", 3) : e.dg.dg.Rows(4).Selected = True
+                    Dlg(Sub() Fx.Click(e, "btnDelete_Click"), Nothing, "Yes")
+                    Assert.Equal("Do you want to delete 2 item(s)?", Fx.Msgs.Last)
+                    Assert.Equal(5, e.dg.RowCount)
                     Fx.Click(e, "btnSave_Click")
                 End Sub)
                 shown = h.dgl.dg.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dt").Value).Substring(0, 6) & ":" & CStr(r.Cells("typ").Value)).ToArray
             End Sub)
-            Dim want() As String = Enumerable.Range(10, 3).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Sick").Concat(Enumerable.Range(-1, 4).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Vacation")).ToArray
+            Dim want() As String = Enumerable.Range(10, 3).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Sick").Concat(Enumerable.Range(0, 2).Select(Function(k) Today.AddDays(k).ToString("yyMMdd") & ":Vacation")).ToArray
             Assert.Equal(want, shown)
             Dim lf As String = Directory.GetFiles(Fx.AppDir(), "T5RS_*_T004_L.t5t").Single
             Assert.Matches("T5RS_\d{12}_\d{3}_T004_L\.t5t$", lf)
             Assert.Equal("T004	M01	" & String.Join("|", want), File.ReadAllText(lf))
             ' User Detail opened again shows the saved leave
-            Detail(f, "Dan Leave", Sub(h) Assert.Equal(7, h.dgl.RowCount))
+            Detail(f, "Dan Leave", Sub(h) Assert.Equal(5, h.dgl.RowCount))
         End Sub)
     End Sub
 
