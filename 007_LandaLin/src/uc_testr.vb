@@ -25,6 +25,11 @@ Public Class uc_testr
             dgIDD._colHide("cd")
             dgIDD._colAlign("id", DataGridViewContentAlignment.MiddleRight)
             dgIDD._colAlign("des", DataGridViewContentAlignment.MiddleLeft)
+            ' Mono sizes a column to its text without the cell padding, which cuts a right-aligned ID
+            ' unless its right padding goes. A Fill column never scrolls, so the test names size to
+            ' their text instead.
+            dgIDD._padCol("id", 2, 1, 0, 1)
+            dgIDD._colResizeAuto("des")
             ' Rows are added without AutoResizeRows; Mono draws no text in a row lower than this.
             dgIDD.dg.RowTemplate.Height = 20
             '''********************************
@@ -33,6 +38,8 @@ Public Class uc_testr
             dgIDR._colHeadSet("des", "Required Test")
             dgIDR._footSet("")
             dgIDR._colHide("cd")
+            dgIDR._padCol("id", 2, 1, 0, 1)
+            dgIDR._colResizeAuto("des")
             '''''''''''''''''''''''''''''''''''''''
             dgTR._formatGrid("cnt^id^dt^dat^raw")
             dgTR._colHeadSet("cnt", "#")
@@ -190,6 +197,8 @@ Public Class uc_testr
         ' context menu is attached only while rows exist.
         dgIDD._footSet("ID Count = " + dgIDD._rowCount.ToString)
         MainForm._cursorArrow()
+        ' Mono sizes the columns as each row is added but before it counts that row.
+        dgIDD.dg.AutoResizeColumns()
         dgIDD.dg.ResumeLayout()
         Me.ResumeLayout()
         dgIDD.ContextMenuStrip = IIf(dgIDD._rowCount > 0, Me.cmIDD, Nothing)
@@ -512,6 +521,7 @@ Public Class uc_testr
         Next
         dgIDD._footSet("ID Count = " + dgIDD._rowCount.ToString)
         MainForm._cursorArrow()
+        dgIDD.dg.AutoResizeColumns()
         dgIDD.dg.ResumeLayout()
         Me.ResumeLayout()
         dgIDD.ContextMenuStrip = IIf(dgIDD._rowCount > 0, Me.cmIDD, Nothing)
@@ -544,7 +554,6 @@ Public Class uc_testr
         dgIDR.dg.AutoResizeRows()
         ' Alignment is applied again after the autosize.
         dgIDR._colAlign("id", DataGridViewContentAlignment.MiddleRight)
-        dgIDR._resize()
     End Sub
 
 #End Region
@@ -645,6 +654,7 @@ Public Class uc_testr
             If l2.Length < weh Then l2 = RSet(l2, weh).Replace(" ", "0")
             dgIDD._addNoRefresh(New String() {l2, ts, cbDef.Text})
         Next
+        dgIDD.dg.AutoResizeColumns()
         MainForm._cursorArrow()
         Me.lStat.Text = ""
         Me.lStat.Visible = False

@@ -268,11 +268,14 @@ Public Class SetupTestPageTests
                  Dim f As MainForm = _open("test")
                  Dim t As uc_testr = f._pnlTestr
                  Answer = _answer("02")
-                 _list(t, 1, 2, "Footwear And Wrist")
+                 ' The 8-character ID comes last.
+                 _list(t, 9999999, 10000000, "Footwear And Wrist")
+                 _idsWhole(t.dgIDD)
                  t.btnDebugAdd10AlphaIDs.PerformClick()
                  t.btnDownloadReplace.PerformClick()
                  t.btnSLReadIDs.PerformClick()
                  Assert.Equal(14, t.dgIDR._rowCount)
+                 _idsWhole(t.dgIDR)
                  For r As Integer = 0 To t.dgIDD._rowCount - 1
                      Assert.Equal(t.dgIDD._getValue("id", r) & "|" & t.dgIDD._getValue("des", r), t.dgIDR._getValue("id", r) & "|" & t.dgIDR._getValue("des", r))
                  Next
@@ -286,6 +289,14 @@ Public Class SetupTestPageTests
                  Assert.StartsWith("ID Read - Smartlog 02", rpt)
                  Assert.Contains("ABC010", rpt)
              End Sub)
+    End Sub
+
+    ''' <summary>Each ID of pList fits in its Test ID column, inside the cell's padding.</summary>
+    Private Sub _idsWhole(ByVal pList As uc__ancestor_dg)
+        For Each r As DataGridViewRow In pList.dg.Rows
+            Dim c As DataGridViewCell = r.Cells("id")
+            Assert.True(c.OwningColumn.Width >= TextRenderer.MeasureText(CStr(c.Value), c.InheritedStyle.Font).Width + c.InheritedStyle.Padding.Horizontal, CStr(c.Value) & " cut at width " & c.OwningColumn.Width)
+        Next
     End Sub
 
     <Fact>
