@@ -392,6 +392,13 @@ Public Class uc_statusMonitor
             Next
         End If
     End Sub
+    Private Sub dg_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dg.Resize
+        'Mono's grid draws from its first visible row at each resize, never from a row above it;
+        'show every row first so the scroll starts again from the top
+        For Each r As DataGridViewRow In dg.Rows
+            r.Visible = True
+        Next
+    End Sub
     Private Sub _parseUser(ByVal pDat As String)
         ' This grows the array by one slot and needs _us to be an array, not Nothing. That is why
         ' _getData does ReDim _us(-1) before reading.

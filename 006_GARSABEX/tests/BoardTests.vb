@@ -88,6 +88,32 @@ Public Class BoardTests
                    Assert.Equal(lastTop, tops.Max())
                    Assert.Contains(0, tops.Skip(tops.IndexOf(lastTop)))
                End Sub)
+        ' A new font and size chosen in Options while rows are scrolled away: the grid still draws
+        ' from the top row each tick leaves, through the wrap.
+        Ui.Run(Sub()
+                   Dim f = Ui.MainForm()
+                   f.R.write("statmonfreq", "0.1")
+                   Dim p = Ui.Start().pnlMon
+                   Dim d = p._dlg
+                   Using Ui.Steps(Sub()
+                                      Ui.Mouse(d.lrFontSize.btnDefESDRight, True)
+                                      Ui.Mouse(d.lrFontSize.btnDefESDRight, False)
+                                  End Sub,
+                                  Sub() Ui.PumpUntil(Function() Ui.TopRow(p.dg) > 0, 2000),
+                                  Sub() d.rbDS1280.Checked = True,
+                                  Sub() Ui.Click(d.btnClose))
+                       Ui.Click(p.btnOptions)
+                   End Using
+                   Dim tops As New List(Of Integer)
+                   Dim drawn As New List(Of Boolean)
+                   AddHandler p.Timer1.Tick, Sub()
+                                                 tops.Add(Ui.TopRow(p.dg))
+                                                 drawn.Add(p.dg.GetRowDisplayRectangle(tops.Last(), True).Height > 0)
+                                             End Sub
+                   Ui.PumpUntil(Function() tops.LastIndexOf(0) > 0 AndAlso tops.Last() > 1, 10000)
+                   Assert.True(tops.Max() > 1 AndAlso tops.LastIndexOf(0) > 0, String.Join(" ", tops))
+                   Assert.DoesNotContain(False, drawn)
+               End Sub)
     End Sub
 
     <Fact>
