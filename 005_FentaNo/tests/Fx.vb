@@ -181,20 +181,22 @@ Public Module Fx
     Public Sub WriteData(ByVal pNow As Date)
         Dim d As Func(Of Date, String) = Function(x) x.ToString("yyMMddHHmmss")
         Dim n As Date = pNow
+        ' the newest tests and clock-ins stay within today: before 05:00 their hours ago shrink with the time since midnight
+        Dim f As Double = Math.Min(1, (n - n.Date).TotalHours / 5)
         Dim pref As String = "stat24	Y" & vbCrLf & "loc	01	Line 1" & vbCrLf & "loc	02	Line 2" & vbCrLf & "loc	03	Lab" & vbCrLf &
             "dep	Assembly" & vbCrLf & "dep	Test" & vbCrLf & "dep	Stores" & vbCrLf & "shi	Day" & vbCrLf & "shi	Night" & vbCrLf & "gr1	Red" & vbCrLf & "gr1	Blue" & vbCrLf & "gr2	North" & vbCrLf &
             "gr1name	Team" & vbCrLf & "gr2name	Area" & vbCrLf & "cert	-" & vbCrLf & "nci_ena	N" & vbCrLf
         Dim leave As String = String.Join("|", Enumerable.Range(-2, 5).Select(Function(k) n.AddDays(k).ToString("yyMMdd") & ":Vacation"))
         ' name, status code, test type, last test, loc, required, retest, periodic, dep, shift
         Dim us()() As Object = {
-            New Object() {"Alice Pass", "P", "F", n.AddHours(-2), "01", "21", "12:00", "N", "Assembly", "Day"},
-            New Object() {"Bob Fail", "F", "W", n.AddHours(-1), "02", "01", "12:00", "N", "Test", "Night"},
+            New Object() {"Alice Pass", "P", "F", n.AddHours(-2 * f), "01", "21", "12:00", "N", "Assembly", "Day"},
+            New Object() {"Bob Fail", "F", "W", n.AddHours(-f), "02", "01", "12:00", "N", "Test", "Night"},
             New Object() {"Carol Expired", "P", "F", n.AddHours(-14), "01", "20", "08:00", "N", "Assembly", "Day"},
             New Object() {"Dan Leave", "P", "F", n.AddDays(-5), "03", "21", "12:00", "N", "Stores", "Day"},
             New Object() {"Eve Untested", "P", "W", n.AddDays(-10), "02", "00", "12:00", "N", "Test", "Night"},
             New Object() {"Frank Periodic", "P", "F", n.AddDays(-9), "01", "95", "12:00", "Y", "Assembly", "Night"},
             New Object() {"Gina NotRequired", "P", "F", n.AddDays(-20), "03", "33", "12:00", "N", "Stores", "Day"},
-            New Object() {"Hank Timeout", "TO", "F", n.AddHours(-3), "02", "99", "12:00", "N", "Test", "Day"}}
+            New Object() {"Hank Timeout", "TO", "F", n.AddHours(-3 * f), "02", "99", "12:00", "N", "Test", "Day"}}
         Dim user As String = "", hist As String = "", tc As String = ""
         For i As Integer = 0 To us.Length - 1
             Dim u() As Object = us(i)
@@ -208,9 +210,9 @@ Public Module Fx
                 tc &= String.Join(vbTab, {uid, d(t.AddMinutes(-10)), "I", u(4)}) & vbCrLf
             Next
             If CDate(u(3)) > n.AddDays(-1) Then hist &= String.Join(vbTab, {uid, tid, d(u(3)), u(2), u(1), IIf(u(1) = "F", "L", "N"), u(4)}) & vbCrLf
-            If CDate(u(3)) > n.AddDays(-1) Then tc &= String.Join(vbTab, {uid, d(CDate(u(3)).AddMinutes(-10)), "I", u(4)}) & vbCrLf
+            If CDate(u(3)) > n.AddDays(-1) Then tc &= String.Join(vbTab, {uid, d(CDate(u(3)).AddMinutes(-10 * f)), "I", u(4)}) & vbCrLf
         Next
-        hist &= String.Join(vbTab, {"U099", "T099", d(n.AddHours(-4)), "W", "P", "N", "09"}) & vbCrLf
+        hist &= String.Join(vbTab, {"U099", "T099", d(n.AddHours(-4 * f)), "W", "P", "N", "09"}) & vbCrLf
         For Each p In {"PREF", pref, "USER", user, "HIST", hist, "TC", tc}.Select(Function(x, ix) New With {x, ix}).GroupBy(Function(a) a.ix \ 2)
             File.WriteAllText(AppDir() & "NORTAREL_RS_" & p(0).x, p(1).x)
         Next

@@ -269,7 +269,8 @@ Public Class ManagerTests
                 Assert.Contains("Total: 8", txt)
                 ' the folder is remembered for the next Save As
                 Dim fixd As String = File.ReadAllText(SaveAs(rd, "btnFixed_Click"))
-                Assert.Matches("(?m)^1  Alice Pass +Pass +15-", fixd)
+                Dim alice As Date = Date.ParseExact(File.ReadLines(Fx.AppDir() & "NORTAREL_RS_USER").First.Split(vbTab)(3), "yyMMddHHmmss", Nothing)
+                Assert.Matches("(?m)^1  Alice Pass +Pass +" & alice.ToString("dd-MMM-yyyy hh:mm:ss tt") & " ", fixd)
                 Assert.DoesNotContain(vbTab, fixd)
                 Dim xls As String = SaveAs(rd, "btnExcel_Click")
                 Assert.Matches("ESD_Status-_.*_\d{6}_\d{6}\.xls$", xls)
