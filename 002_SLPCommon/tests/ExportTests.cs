@@ -56,6 +56,33 @@ public class ExportTests : IClassFixture<OdbcFixture>
     }
 
     [Fact]
+    public void AUserWithoutMiddleInitialIsExportedWhole()
+    {
+        LocalOdbc.Exec("nortarel.mdb", "update dl_user set user_mi = NULL");
+        p.T5col = "mn,de";
+        string f = tx(V5TCP.V5TCP.enc("dt=240131070000,id2=1001,overall=Pass,type=ESD"));
+        export();
+        Assert.Equal("esd_status=P\nesd_dtexpire=" + new DateTime(2024, 1, 31, 15, 30, 0) + "\nesd_namem=\nesd_dept=Assembly\n",
+            LocalOdbc.Row("T5", "select esd_status, esd_dtexpire, esd_namem, esd_dept from esd_status"));
+        Assert.True(File.Exists(g.appPathTxAccessControl + "hold/" + f));
+    }
+
+    [Fact]
+    public void AFileStaysUntilItsRowIsWrittenAndReplacesAnOlderCopyInHold()
+    {
+        string f = tx(V5TCP.V5TCP.enc("dt=240131070000,id2=1001,overall=Pass,type=ESD"));
+        p.T5dsn = "NoSuchDsn";
+        export();
+        Assert.True(File.Exists(g.appPathTxAccessControl + f));
+        p.T5dsn = "T5";
+        Directory.CreateDirectory(g.appPathTxAccessControl + "hold");
+        File.WriteAllText(g.appPathTxAccessControl + "hold/" + f, "older");
+        Assert.StartsWith("esd_iduser=E1001\nesd_status=P\n", export());
+        Assert.False(File.Exists(g.appPathTxAccessControl + f));
+        Assert.StartsWith("AC|", File.ReadAllText(g.appPathTxAccessControl + "hold/" + f));
+    }
+
+    [Fact]
     public void AFileWithoutIpGetsNoLocationOfThePreviousFile()
     {
         p.T5col = "locid,locname";
