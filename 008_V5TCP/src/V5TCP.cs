@@ -397,7 +397,9 @@ namespace V5TCP
         // returns the int conversion of rGet()
         public int rGetInt(string pKey)
         {
-            return Convert.ToInt32(rGet(pKey));
+            string s = rGet(pKey);
+            if (s == "") return 0;
+            return Convert.ToInt32(s);
         }
 
         // set the value of pKey to pVal

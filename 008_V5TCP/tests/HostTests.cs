@@ -61,7 +61,7 @@ public class HostTests
         Assert.True(v.rCheck("port", "com3"));
         Assert.False(v.rCheck("port", "COM4"));
         Assert.Equal(2000, v.rGetInt("wait"));
-        Assert.Throws<FormatException>(() => v.rGetInt("missing"));
+        Assert.Equal(0, v.rGetInt("missing"));
         Assert.True(Directory.EnumerateFiles(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "*", SearchOption.AllDirectories).Any());
     }
 }
