@@ -47,7 +47,7 @@ namespace SL_Pro_AC
                         // The fourth '|'-separated field holds the encoded key=value list. A shorter
                         // file throws, and the catch below skips that file for this run.
                         string decoded = g.dec(fields[3]);
-                        string[] splie = decoded.Split(',');
+                        string[] entries = decoded.Split(',');
 
                         bool isEsd = false;
                         string machnID = "";
@@ -55,7 +55,7 @@ namespace SL_Pro_AC
                         string tempOverall = "";
                         // Entries are handled in file order. A later "id2" clears u.uid before its
                         // lookup, so only the last user found counts.
-                        foreach (string s in splie)
+                        foreach (string s in entries)
                         {
                             string[] ss = s.Split('=');
                             switch (ss[0])
