@@ -118,10 +118,10 @@ Public Class _cReport
         Dim currentColumn As Integer
         Dim i_cell As Integer
         Dim myArray()() As String
-        Dim myMaxColLen As Integer
+        Dim maxHeaderLines As Integer
         Dim myMaxColNum As Integer
-        Dim myRow As Integer
-        Dim myColIndex As Integer
+        Dim shownCol As Integer
+        Dim headerLine As Integer
         Dim myColLen() As Integer
         Dim myDelim As Boolean
         Dim myLine As String
@@ -153,7 +153,7 @@ Public Class _cReport
             ' myColLen.
             myMaxColNum = -1
             'DETERMINE MAX NUMBER OF ROWS
-            myColIndex = -1
+            headerLine = -1
             Dim dgc As DataGridViewColumn
             For Each dgc In dg.Columns
                 currentColumn += 1
@@ -161,29 +161,27 @@ Public Class _cReport
                     myMaxColNum += 1
                     ReDim Preserve myArray(myMaxColNum)
                     i_cell = currentColumn
-                    myColIndex = -1
+                    headerLine = -1
                     ' Only CR splits here; the LF of a CRLF break stays at the start of the next
                     ' piece and Trim removes it.
                     For Each myColHead As String In dgc.HeaderText.Split(vbCr)
-                        myColIndex += 1
-                        ReDim Preserve myArray(myMaxColNum)(myColIndex)
-                        myArray(myMaxColNum)(myColIndex) = myColHead.Trim
-                        ' myMaxColLen ends up as the largest number of header lines in any shown
-                        ' column, not a character width.
-                        If myMaxColLen < myArray(myMaxColNum).Length Then myMaxColLen = myArray(myMaxColNum).Length
+                        headerLine += 1
+                        ReDim Preserve myArray(myMaxColNum)(headerLine)
+                        myArray(myMaxColNum)(headerLine) = myColHead.Trim
+                        If maxHeaderLines < myArray(myMaxColNum).Length Then maxHeaderLines = myArray(myMaxColNum).Length
                     Next
                 End If
             Next
             ' One output line per header line, and a column with fewer lines gets empty cells
             ' below. Headers "Qty" CR "Sold" and "Name" give "Qty<tab>Name<tab>" and then
             ' "Sold<tab><tab>".
-            For myColIndex = 0 To myMaxColLen - 1
-                For myRow = 0 To myArray.Length - 1
-                    If myArray(myRow).Length - 1 >= myColIndex Then
-                        j = myArray(myRow)(myColIndex)
-                        ' myRow here is the shown-column position; myColLen keeps the widest
-                        ' header line per column, and the body widens it further.
-                        If j.Length > myColLen(myRow) Then myColLen(myRow) = j.Length
+            For headerLine = 0 To maxHeaderLines - 1
+                For shownCol = 0 To myArray.Length - 1
+                    If myArray(shownCol).Length - 1 >= headerLine Then
+                        j = myArray(shownCol)(headerLine)
+                        ' myColLen keeps the widest header line per shown column, and the body
+                        ' widens it further.
+                        If j.Length > myColLen(shownCol) Then myColLen(shownCol) = j.Length
                         v &= j & tabDelim
                     Else
                         v &= tabDelim
@@ -229,9 +227,9 @@ Public Class _cReport
             For i_l = 0 To vallrow.Length - 1
                 vallcol = vallrow(i_l).Split(tabDelim)
                 ' Piece 0 is the empty text before v's leading line break, and pieces 1 to
-                ' myMaxColLen are header lines, so the dash rule lands before the first data row.
+                ' maxHeaderLines are header lines, so the dash rule lands before the first data row.
                 ' With 2 header lines it goes before piece 3.
-                If i_l = myMaxColLen + 1 Then
+                If i_l = maxHeaderLines + 1 Then
                     For i_c = 0 To myColLen.Length - 1
                         valline &= "".PadRight(myColLen(i_c), "-"c) & "  "
                     Next
@@ -407,8 +405,8 @@ Public Class _cReport
         '----------------------------------------------------------------------begin variables
         Dim currentColumn As Integer
         Dim rightSideCol As Integer
-        Dim columnStartWidth() As Integer
-        Dim myDelim As Boolean
+        Dim columnMaxLen() As Integer
+        Dim anyMultiLineHeader As Boolean
         Dim myColumn As String
         Dim v As String = cr
         '----------------------------------------------------------------------end variables
@@ -420,14 +418,14 @@ Public Class _cReport
         v &= "<table width=100% border=0 cellspacing=0 cellpadding=2>" & cr
         v &= " <tr>"
         myColumn = ""
-        myDelim = False
+        anyMultiLineHeader = False
         For Each dc As DataGridViewColumn In dg.Columns
             currentColumn += 1
             If _colShow(currentColumn) Then
                 ' The last shown column gets width 100% below, so it takes the spare table width
                 ' and the others shrink to their content.
                 rightSideCol = currentColumn
-                If dc.HeaderText.Contains(vbCr) Then myDelim = True
+                If dc.HeaderText.Contains(vbCr) Then anyMultiLineHeader = True
             End If
         Next
         currentColumn = -1
@@ -436,7 +434,7 @@ Public Class _cReport
             If _colShow(currentColumn) Then
                 ' When any shown header has a line break, single-line headers get a blank first
                 ' line so they end on the same row as two-line headers.
-                If myDelim Then
+                If anyMultiLineHeader Then
                     If dc.HeaderText.Contains(vbCr) Then
                         myColumn = Replace(dc.HeaderText, vbCr, "<br>")
                     Else
@@ -458,10 +456,10 @@ Public Class _cReport
         'BODY ROWS/CELLS
         Dim j As String
         Dim cellValue As String = ""
-        ReDim columnStartWidth(-1)
+        ReDim columnMaxLen(-1)
         ' One slot per column index plus one; each holds the longest trimmed value seen in that
         ' column.
-        ReDim columnStartWidth(dg.Columns.Count)
+        ReDim columnMaxLen(dg.Columns.Count)
         For Each dgr As DataGridViewRow In dg.Rows
             v &= " <tr>"
             currentColumn = -1
@@ -473,7 +471,7 @@ Public Class _cReport
                     Catch ex As Exception
                         cellValue = ""
                     End Try
-                    If columnStartWidth(dgc.ColumnIndex) < cellValue.Length Then columnStartWidth(dgc.ColumnIndex) = cellValue.Length
+                    If columnMaxLen(dgc.ColumnIndex) < cellValue.Length Then columnMaxLen(dgc.ColumnIndex) = cellValue.Length
                     v &= "<td class=lb>" & cellValue & "</td>"
                 End If
             Next
@@ -485,14 +483,14 @@ Public Class _cReport
         currentColumn = -1
         Dim x, z As Integer
         ' Stops at Columns.Count - 1, so x runs over every column and always equals currentColumn.
-        For x = 0 To columnStartWidth.Length - 2
+        For x = 0 To columnMaxLen.Length - 2
             currentColumn += 1
             If _colShow(currentColumn) Then
                 j = ""
                 ' Runs from 0 to the width inclusive, so a longest value of 4 characters gives 5
                 ' non-breaking spaces. This spacer row keeps each nowrap monospaced column at
                 ' least that wide.
-                For z = 0 To columnStartWidth(x)
+                For z = 0 To columnMaxLen(x)
                     j &= "&nbsp;"
                 Next
                 v &= "<td class=lb>" & j & "</td>"
