@@ -682,21 +682,21 @@ Public Class MainForm
 
       ' The newest _P_ file by write time wins. Its content is the station ID, a tab, then the new
       ' PIN value. The PIN date is pushed pinDays ahead of now.
-      Dim Ptlist As String() = System.IO.Directory.GetFiles(_appDir, "*_" & pID & "_P_.t5t")
-      If Ptlist.Length > 0 Then
+      Dim pinFiles As String() = System.IO.Directory.GetFiles(_appDir, "*_" & pID & "_P_.t5t")
+      If pinFiles.Length > 0 Then
         Dim dt As Date = Globals.dtFirst
         Dim fname As String = ""
-        For Each Line As String In Ptlist
-          Dim fi As New System.IO.FileInfo(Line)
+        For Each pinFile As String In pinFiles
+          Dim fi As New System.IO.FileInfo(pinFile)
           If fi.LastWriteTime > dt Then
             dt = fi.LastWriteTime
-            fname = Line
+            fname = pinFile
           End If
         Next
         If fname <> "" Then
-          Dim lins As String() = System.Text.Encoding.Default.GetString(System.IO.File.ReadAllBytes(fname)).Split(vbTab)
-          If lins.Length > 1 Then
-            CurrentUser.pinE = lins(1)
+          Dim fields As String() = System.Text.Encoding.Default.GetString(System.IO.File.ReadAllBytes(fname)).Split(vbTab)
+          If fields.Length > 1 Then
+            CurrentUser.pinE = fields(1)
             CurrentUser.pinDT = Now.AddDays(_prefGetI("pinDays"))
             Return True
           End If
