@@ -19,10 +19,10 @@ Public Class dlg_filter
             Me.btnClear.Text = F.fl("Clear All")
             Me.btnFilter.Text = F.fl("Apply") & " " & F.fl("Filter") & "  "
 
-            ' Despite its name, this string lists the columns to show. Each index has "^" on both
+            ' This string lists the columns to show. Each index has "^" on both
             ' sides, so columns 0 and 3 give "^0^3^", and a lookup for "^3^" can never match
             ' inside "^13^".
-            Dim hiddens As String = "^"
+            Dim shownCols As String = "^"
             Dim colName As String = ""
             For ix As Integer = 0 To pDg.dg.Columns.Count - 1
                 colName = pDg.dg.Columns(ix).Name.ToLower()
@@ -30,12 +30,12 @@ Public Class dlg_filter
                     And Not colName = "cbx" _
                     And Not colName = "" _
                 Then
-                    hiddens &= ix.ToString & "^"
+                    shownCols &= ix.ToString & "^"
                 End If
             Next
             ' The overload fills the lists first. The saved screen position is restored only after
             ' that.
-            _loadIt(pDg, hiddens)
+            _loadIt(pDg, shownCols)
             F.R.frmLocGet(Me, False)
         Catch ex As Exception
         End Try

@@ -99,37 +99,37 @@ Public Class uc__ancestor_dg
             ReDim arrColValues(dg.RowCount - 1)
             Dim arrRowValues(-1) As Object
             ReDim arrRowValues(dg.RowCount - 1)
-            Dim intEmp As Integer = -1
+            Dim intRow As Integer = -1
             For Each row As DataGridViewRow In dg.Rows
-                intEmp += 1
-                arrRowValues(intEmp) = row.DataBoundItem._getValues
+                intRow += 1
+                arrRowValues(intRow) = row.DataBoundItem._getValues
             Next
             objDG = dg.DataSource
             Dim arrColVal() As String = {}
             ReDim arrColVal(dg.RowCount - 1)
             ReDim arrCol(dg.RowCount - 1)
-            intEmp = -1
+            intRow = -1
             For Each item In objDG
-                Dim arrControlnames() As String = item._getColumnNames
-                intEmp += 1
-                arrCol(intEmp) = intEmp.ToString
+                Dim arrColNames() As String = item._getColumnNames
+                intRow += 1
+                arrCol(intRow) = intRow.ToString
                 arrColValues = item._getValues
-                For i = 0 To arrControlnames.Length - 1
-                    If pColumnNames(0) = arrControlnames(i) Then arrColVal(intEmp) += arrColValues(i) : Exit For
+                For i = 0 To arrColNames.Length - 1
+                    If pColumnNames(0) = arrColNames(i) Then arrColVal(intRow) += arrColValues(i) : Exit For
                 Next i
                 If pColumnNames.Length > 1 Then
-                    For i = 0 To arrControlnames.Length - 1
-                        If pColumnNames(1) = arrControlnames(i) Then arrColVal(intEmp) += arrColValues(i) : Exit For
+                    For i = 0 To arrColNames.Length - 1
+                        If pColumnNames(1) = arrColNames(i) Then arrColVal(intRow) += arrColValues(i) : Exit For
                     Next i
                 End If
                 If pColumnNames.Length > 2 Then
-                    For i = 0 To arrControlnames.Length - 1
-                        If pColumnNames(2) = arrControlnames(i) Then arrColVal(intEmp) += arrColValues(i) : Exit For
+                    For i = 0 To arrColNames.Length - 1
+                        If pColumnNames(2) = arrColNames(i) Then arrColVal(intRow) += arrColValues(i) : Exit For
                     Next i
                 End If
                 If pColumnNames.Length > 3 Then
-                    For i = 0 To arrControlnames.Length - 1
-                        If pColumnNames(3) = arrControlnames(i) Then arrColVal(intEmp) += arrColValues(i) : Exit For
+                    For i = 0 To arrColNames.Length - 1
+                        If pColumnNames(3) = arrColNames(i) Then arrColVal(intRow) += arrColValues(i) : Exit For
                     Next i
                 End If
             Next
