@@ -222,19 +222,15 @@ Public Class RowComparer : Implements IComparer
         If rx.Cells.Count < 3 Then cc(2) = -1
         If rx.Cells.Count < 4 Then cc(3) = -1
         Dim nResult As Integer = 0
-        Dim ssx As String = rx.Cells(cc(0)).Value.ToString
-        Dim ssy As String = ry.Cells(cc(0)).Value.ToString
         ' This is a culture-aware text compare, so numbers sort as text: "10" comes before
         ' "9".
-        nResult = CInt(String.Compare(rx.Cells(cc(0)).Value.ToString, ry.Cells(cc(0)).Value.ToString))
+        nResult = String.Compare(rx.Cells(cc(0)).Value.ToString, ry.Cells(cc(0)).Value.ToString)
         ' Later keys only break ties left by the earlier ones.
         If nResult = 0 And cc(1) > -1 Then
-            ssx = rx.Cells(cc(1)).Value.ToString
-            ssy = ry.Cells(cc(1)).Value.ToString
-            nResult = CInt(String.Compare(rx.Cells(cc(1)).Value.ToString, ry.Cells(cc(1)).Value.ToString))
+            nResult = String.Compare(rx.Cells(cc(1)).Value.ToString, ry.Cells(cc(1)).Value.ToString)
         End If
-        If nResult = 0 And cc(2) > -1 Then nResult = CInt(String.Compare(rx.Cells(cc(2)).Value.ToString, ry.Cells(cc(2)).Value.ToString))
-        If nResult = 0 And cc(3) > -1 Then nResult = CInt(String.Compare(rx.Cells(cc(3)).Value.ToString, ry.Cells(cc(3)).Value.ToString))
+        If nResult = 0 And cc(2) > -1 Then nResult = String.Compare(rx.Cells(cc(2)).Value.ToString, ry.Cells(cc(2)).Value.ToString)
+        If nResult = 0 And cc(3) > -1 Then nResult = String.Compare(rx.Cells(cc(3)).Value.ToString, ry.Cells(cc(3)).Value.ToString)
         Compare = nResult * sortOrderModifier
     End Function
 

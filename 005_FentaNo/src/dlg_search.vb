@@ -107,7 +107,7 @@ Public Class dlg_search
 
         Dim ColName As String = F.G.dg_col_name_from_headerText(dg, cb1.Text)
 
-        Dim fndCol As Integer = -1
+        Dim fndRow As Integer = -1
 
         Dim colStartIdx As Integer = -1
         ' FirstDisplayedCell must be a visible cell, so scrolling uses the first visible column.
@@ -122,13 +122,13 @@ Public Class dlg_search
             r = dg.Rows(i)
             If rbExact.Checked Then
                 If r.Cells(ColName).Value.ToString.ToLower = tbVal.Text.ToLower Then
-                    fndCol = i
+                    fndRow = i
                     dg.FirstDisplayedCell = r.Cells(colStartIdx)
                     Exit For
                 End If
             Else
                 If r.Cells(ColName).Value.ToString.ToLower.Contains(tbVal.Text.ToLower) Then
-                    fndCol = i
+                    fndRow = i
 
                     dg.FirstDisplayedCell = r.Cells(colStartIdx)
                     Exit For
@@ -136,33 +136,33 @@ Public Class dlg_search
             End If
         Next
 
-        If fndCol > -1 Then
+        If fndRow > -1 Then
             dg.ClearSelection()
             dg.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            dg.Rows(fndCol).Selected = True
-            startRow = fndCol
+            dg.Rows(fndRow).Selected = True
+            startRow = fndRow
         End If
 
         ' Nothing was found while searching from the top, so there is no match anywhere.
-        If fndCol = -1 And startRow = -1 Then
+        If fndRow = -1 And startRow = -1 Then
             dg.ClearSelection()
             F.mb("Search value not found", , "Search Complete")
             Exit Sub
         End If
 
         ' Either the match is the last row, or no new match was found after the previous one.
-        If (fndCol = dg.RowCount - 1) Or (startRow = lastRow) Then
+        If (fndRow = dg.RowCount - 1) Or (startRow = lastRow) Then
             If F.mb(F.fl("Search reached end of list.") & vbCrLf & vbCrLf & F.fl("Do you want to continue search from beginning of list?"), MsgBoxStyle.YesNo, "End of List") <> DialogResult.Yes Then Exit Sub
 
             dg.FirstDisplayedCell = dg.Rows(0).Cells(F.G.dg_first_displayed_column_idx(dg))
 
-            fndCol = -1
+            fndRow = -1
             startRow = -1
             lastRow = -1
             ' Repeats the search from row 0 with the same settings.
             _search()  'search beginning to end
         Else
-            lastRow = fndCol
+            lastRow = fndRow
         End If
     End Sub
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click

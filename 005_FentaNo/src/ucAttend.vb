@@ -267,7 +267,7 @@ Public Class ucAttend
         ' The stored setting is read back on every refresh, so it overrides the menu's current
         ' check state.
         btnShowTestCount.Checked = F.R.check("attlog_showtestcount", "Y")
-        Dim mname As String
+        Dim dayMark As String
         lMonthYear.Text = New Date(y, m, 1, 0, 0, 0).ToString("MMM / yyyy")
         ' Remembers the name in the top visible row so the view can scroll back to it after the
         ' grid is rebuilt. On an empty grid FirstDisplayedCell fails, and curVal stays Nothing.
@@ -281,7 +281,7 @@ Public Class ucAttend
         Catch ex As Exception
         End Try
         Dim sDat, eDat As Date
-        mname = "."
+        dayMark = "."
         Dim lastMonthDay As Integer = 31
         ' Finds the month length by trying day 31, then 30, then 29, and falling back to 28. Feb
         ' 2024 stops at 29, Feb 2023 reaches 28, and April stops at 30.
@@ -319,7 +319,7 @@ Public Class ucAttend
             _a(i).g1 = vU.g1
             _a(i).g2 = vU.g2
             For v As Integer = 1 To lastMonthDay
-                mname = "."
+                dayMark = "."
                 Try
                     sDat = New Date(y, m, v, 0, 0, 0)
                     eDat = New Date(y, m, v, 23, 59, 59)
@@ -329,9 +329,9 @@ Public Class ucAttend
                     For Each vT As _cDatHist In F._hist
                         If vT.uid = vU.uid Then
                             If vT.tdts > sDat AndAlso vT.tdts < eDat Then
-                                mname = "T"
+                                dayMark = "T"
                                 If btnShowTestCount.Checked Then
-                                    _SetDay(_a(i), v, mname, btnShowTestCount.Checked)
+                                    _SetDay(_a(i), v, dayMark, btnShowTestCount.Checked)
                                 Else
                                     Exit For
                                 End If
@@ -341,7 +341,7 @@ Public Class ucAttend
                     ' In mark mode each day is written once, as "T" or ".". In count mode days
                     ' without a test are never written.
                     If Not btnShowTestCount.Checked Then
-                        _SetDay(_a(i), v, mname, btnShowTestCount.Checked)
+                        _SetDay(_a(i), v, dayMark, btnShowTestCount.Checked)
                     End If
                 Catch ex As Exception
                 End Try

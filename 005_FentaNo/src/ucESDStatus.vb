@@ -316,15 +316,15 @@ Public Class ucESDStatus
     End Sub
     Private Sub btnShowHide_Click(sender As Object, e As EventArgs) Handles btnShowHide.Click
         If _noRows(F.fl("Column Show/Hide")) Then Exit Sub
-        Dim hidecols As String
+        Dim showName As String
         ' Names are colon-delimited with colons at both ends so each one can be matched as
         ' ":name:". uid/tid are only offered when not excluded.
-        hidecols = ":tdts:exps:loc:req:ret:per:dep:shi:g1:g2:certs:"
-        hidecols &= IIf(F._exuid, "", "uid:")
-        hidecols &= IIf(F._extid, "", "tid:")
+        showName = ":tdts:exps:loc:req:ret:per:dep:shi:g1:g2:certs:"
+        showName &= IIf(F._exuid, "", "uid:")
+        showName &= IIf(F._extid, "", "tid:")
 
         Dim dl As New dlg_colHideShow
-        dl._init(objName, dg, hidecols)
+        dl._init(objName, dg, showName)
         dl.ShowDialog(Me)
         _summary()
     End Sub

@@ -115,17 +115,16 @@ Public Class ucTC
             Dim tUniqStr As String = ":"
             Dim tUniqLen As Integer = 0
 
-            Dim dMax As DateTime = F.G.dtMax
-            Dim dMin As DateTime = F.G.dtMin
+            Dim dEarliest As DateTime = F.G.dtMax
+            Dim dLatest As DateTime = F.G.dtMin
             Dim dTmp As DateTime
             For Each r As DataGridViewRow In dg.Rows
                 Try
                     dTmp = F.G.dtsToDt(r.Cells("tdt").Value)
-                    ' dMax starts at the latest possible date and is lowered to the earliest
-                    ' record, and dMin is raised to the latest record. This is why the "Min Date"
-                    ' cell gets dMax and the "Max Date" cell gets dMin.
-                    If dTmp < dMax Then dMax = dTmp
-                    If dTmp > dMin Then dMin = dTmp
+                    ' dEarliest starts at the latest possible date and is lowered to the earliest
+                    ' record, and dLatest is raised to the latest record.
+                    If dTmp < dEarliest Then dEarliest = dTmp
+                    If dTmp > dLatest Then dLatest = dTmp
                 Catch ex As Exception
                 End Try
 
@@ -160,8 +159,8 @@ Public Class ucTC
             If dg.RowCount > 0 Then
                 val(idxTotTests) = dg.RowCount
                 val(idxTotUsers) = tUniqLen
-                val(idxMinDt) = F.G.dtsDMYHMSA(dMax)
-                val(idxMaxDt) = F.G.dtsDMYHMSA(dMin)
+                val(idxMinDt) = F.G.dtsDMYHMSA(dEarliest)
+                val(idxMaxDt) = F.G.dtsDMYHMSA(dLatest)
                 val(idxUpDate) = F.G.dtsDMYHMA(F._dtLastUpdate)
             Else
                 ' With no rows, every summary cell shows "-" instead of counts and dates.
@@ -224,13 +223,13 @@ Public Class ucTC
 
     Private Sub btnShowHide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowHide.Click
         If _noRows(F.fl("Column Show/Hide")) Then Exit Sub
-        ' This is a colon-delimited list of column names that the dialog must keep. uid and tid
+        ' This is a colon-delimited list of the columns offered in the dialog. uid and tid
         ' are added only when F._exuid or F._extid is False.
-        Dim mustKeep As String = ":nam:day:tdts:tt:tr:fc:loc:dep:shi:g1:g2:"
-        mustKeep += IIf(F._exuid, "", "uid:")
-        mustKeep += IIf(F._extid, "", "tid:")
+        Dim showName As String = ":nam:day:tdts:tt:tr:fc:loc:dep:shi:g1:g2:"
+        showName += IIf(F._exuid, "", "uid:")
+        showName += IIf(F._extid, "", "tid:")
         Dim dlg As New dlg_colHideShow
-        dlg._init(objName, dg, mustKeep)
+        dlg._init(objName, dg, showName)
         dlg.ShowDialog(Me)
         _summary()
     End Sub
