@@ -821,11 +821,11 @@ jp1:        Next
         Dim b() As String = {} : Dim i As Integer
         For i = 0 To pS.Length - 1
             Globals.aAdd(b, Asc(pS(i)).ToString)
-            Select Case CInt(Asc(pS(i)).ToString)
+            Select Case Asc(pS(i))
                 Case 32 : _logGetAscii &= "."
                 Case 13 : _logGetAscii &= "<cr>"
                 Case 27 : _logGetAscii &= "<esc>"
-                Case Is < 32 : _logGetAscii &= "<" & CInt(Asc(pS(i)).ToString).ToString & ">"
+                Case Is < 32 : _logGetAscii &= "<" & Asc(pS(i)).ToString & ">"
                 Case Else : _logGetAscii &= pS(i).ToString
             End Select
         Next

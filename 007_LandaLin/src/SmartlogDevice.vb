@@ -78,7 +78,7 @@ Public Class SmartlogDevice
         Try
             ' DLType is compared by its numeric value, so Unknown (0) and MELLELOR (1) take the
             ' pre-V4 path together with SlV3.
-            If DLType >= 4 Then ' V4 dl
+            If DLType >= _DLTypeVal.SlV4 Then ' V4 dl
                 If Not MainForm.SendAndReceive(Me, pPort, "P?", ReadValue, "Get ID Count") Then Return False
                 Try
                     ' A round trip through Integer normalises the count, e.g. "0012" becomes "12".
@@ -113,7 +113,7 @@ Public Class SmartlogDevice
     Public Function _getIDMin(ByRef pPort As String) As Boolean
         ' Pre-V4 devices have no search range. An empty value with True means not applicable, not
         ' a failure.
-        If DLType < 4 Then
+        If DLType < _DLTypeVal.SlV4 Then
             idMin = ""
             Return True
         End If
@@ -122,7 +122,7 @@ Public Class SmartlogDevice
         Return True
     End Function
     Public Function _getIDMax(ByRef pPort As String) As Boolean
-        If DLType < 4 Then
+        If DLType < _DLTypeVal.SlV4 Then
             idMax = ""
             Return True
         End If
@@ -133,7 +133,7 @@ Public Class SmartlogDevice
 
     Public Function _getPINEnabled(ByRef pPort As String) As Boolean
         Try
-            If DLType < 4 Then ' not a V4 Smartlog
+            If DLType < _DLTypeVal.SlV4 Then ' not a V4 Smartlog
                 pinEnabled = "NA"
                 Return True
             End If
@@ -150,7 +150,7 @@ Public Class SmartlogDevice
     End Function
 
     Public Function _getPINRetry(ByRef pPort As String) As Boolean
-        If DLType < 4 Then ' not a V4 Smartlog
+        If DLType < _DLTypeVal.SlV4 Then ' not a V4 Smartlog
             pinRetry = "NA"
             Return True
         End If
@@ -175,7 +175,7 @@ Public Class SmartlogDevice
 
     Public Function _getTimeClockEnabled(ByRef pPort As String) As Boolean
         Try
-            If DLType < 4 Then ' not a V4 Smartlog
+            If DLType < _DLTypeVal.SlV4 Then ' not a V4 Smartlog
                 tcEnabled = "NA"
                 Return True
             End If
@@ -194,7 +194,7 @@ Public Class SmartlogDevice
         Try
             ' Stays "?" when the device gives an empty reply.
             memFullMode = "?"
-            If DLType < 4 Then
+            If DLType < _DLTypeVal.SlV4 Then
                 memFullMode = "NA"
                 Return True
             End If
@@ -208,7 +208,7 @@ Public Class SmartlogDevice
     End Function
     Public Function _SNGet(ByRef pPort As String) As Boolean
         Try
-            If DLType < 4 Then
+            If DLType < _DLTypeVal.SlV4 Then
                 SerialNumber = "NA"
                 Return True
             End If
@@ -229,7 +229,7 @@ Public Class SmartlogDevice
     End Function
     Public Function _SNSet(ByRef pPort As String, ByVal pSN As String) As Boolean
         Try
-            If DLType < 4 Then
+            If DLType < _DLTypeVal.SlV4 Then
                 SerialNumber = "NA"
                 Return True
             End If
@@ -248,7 +248,7 @@ Public Class SmartlogDevice
     End Function
     Public Function _syncGet(ByRef pPort As String) As Boolean
         Try
-            If DLType < 4 Then
+            If DLType < _DLTypeVal.SlV4 Then
                 lastsync = "NA"
                 Return True
             End If
@@ -274,7 +274,7 @@ Public Class SmartlogDevice
     End Function
     Public Function _idMinGet(ByRef pPort As String, ByRef pID As String) As Boolean
         Try
-            If DLType >= 4 Then
+            If DLType >= _DLTypeVal.SlV4 Then
                 If Not MainForm.SendAndReceive(Me, pPort, "WN?", ReadValue, "Get Min Search ID") Then Return False
             End If
         Catch ex As Exception
@@ -284,7 +284,7 @@ Public Class SmartlogDevice
     End Function
     Public Function _idMaxGet(ByRef pPort As String, ByRef pID As String) As Boolean
         Try
-            If DLType >= 4 Then
+            If DLType >= _DLTypeVal.SlV4 Then
                 If Not MainForm.SendAndReceive(Me, pPort, "WX?", ReadValue, "Get Max Search ID") Then Return False
             End If
         Catch ex As Exception

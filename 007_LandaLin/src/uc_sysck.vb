@@ -582,14 +582,14 @@ Public Class uc_sysck
     End Function
     Public Function ipIsValid(ByRef pIp As String) As Boolean
 
-        Dim deftest As String()
+        Dim octets As String()
         Try
-            deftest = pIp.Split("."c)
-            If deftest.Length <> 4 Then Return False
-            If CType(deftest(0), Integer) >= 0 AndAlso CType(deftest(0), Integer) <= 255 _
-            AndAlso CType(deftest(1), Integer) >= 0 AndAlso CType(deftest(1), Integer) <= 255 _
-            AndAlso CType(deftest(2), Integer) >= 0 AndAlso CType(deftest(2), Integer) <= 255 _
-            AndAlso CType(deftest(3), Integer) >= 0 AndAlso CType(deftest(3), Integer) <= 255 _
+            octets = pIp.Split("."c)
+            If octets.Length <> 4 Then Return False
+            If CType(octets(0), Integer) >= 0 AndAlso CType(octets(0), Integer) <= 255 _
+            AndAlso CType(octets(1), Integer) >= 0 AndAlso CType(octets(1), Integer) <= 255 _
+            AndAlso CType(octets(2), Integer) >= 0 AndAlso CType(octets(2), Integer) <= 255 _
+            AndAlso CType(octets(3), Integer) >= 0 AndAlso CType(octets(3), Integer) <= 255 _
             Then
                 Return True
             End If

@@ -309,7 +309,7 @@ Public Class uc_testr
         _download()
     End Sub
     Private Sub _download()
-        _download("ZZZZZZZZZZZZZZZZ", "", True)
+        _download(_noMin, "", True)
     End Sub
     Private Sub btnClearIds_Click(sender As Object, e As EventArgs) Handles btnClearIds.Click
         Try
@@ -608,11 +608,11 @@ Public Class uc_testr
         Me.lStat.Text = ""
         Me.lStat.Visible = True
         MainForm._cursorWait()
-        Dim weh As Integer = 0
+        Dim maxLen As Integer = 0
         Dim _idMin As String = "99999999999999999999"
         Dim _idMax As String = ""
         For Each l In lines
-            If l.Length > weh Then weh = l.Length
+            If l.Length > maxLen Then maxLen = l.Length
         Next
         ' Lines are left-padded with zeros to the longest length so that string comparison gives
         ' numeric order. For example, "7", "120" and "45" become "007", "120" and "045", giving
@@ -622,7 +622,7 @@ Public Class uc_testr
             ' l2 is only the loop variable, so padding here does not change lines(); the same
             ' padding is repeated in the load loop below. Every space becomes "0", including
             ' spaces inside the line.
-            If l2.Length < weh Then l2 = RSet(l2, weh).Replace(" ", "0")
+            If l2.Length < maxLen Then l2 = RSet(l2, maxLen).Replace(" ", "0")
             If _idMin > l2 Then _idMin = l2
             If _idMax < l2 Then _idMax = l2
         Next
@@ -651,7 +651,7 @@ Public Class uc_testr
             cnt += 1
             ' Status updates on every line for the first 99, then on every 10th.
             If cnt < 100 Or (cnt Mod 10 = 0) Then Me.lStat.Text = "Loading ID " + cnt.ToString + " of " + lines.Length.ToString : Me.lStat.Refresh()
-            If l2.Length < weh Then l2 = RSet(l2, weh).Replace(" ", "0")
+            If l2.Length < maxLen Then l2 = RSet(l2, maxLen).Replace(" ", "0")
             dgIDD._addNoRefresh(New String() {l2, ts, cbDef.Text})
         Next
         dgIDD.dg.AutoResizeColumns()
