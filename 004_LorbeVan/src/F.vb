@@ -389,12 +389,12 @@ Public Class F
             End If
             Dim y As Integer
             y = -1
-            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(Chr(13))
-            For Each s As String In _lines : y += IIf(s.Contains(Chr(9)), 1, 0) : Next
+            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(ControlChars.Cr)
+            For Each s As String In _lines : y += IIf(s.Contains(ControlChars.Tab), 1, 0) : Next
             ReDim _pref(y)
             For i = 0 To _lines.Length - 1
-                If _lines(i).Contains(Chr(9)) Then
-                    _pref(i) = New _cDatPref(_lines(i).Replace(Chr(10), ""))
+                If _lines(i).Contains(ControlChars.Tab) Then
+                    _pref(i) = New _cDatPref(_lines(i).Replace(ControlChars.Lf, ""))
                 End If
             Next
         Catch ex As Exception
@@ -458,15 +458,15 @@ Public Class F
                 _fmb(fl("Unable to locate data files") + vbCrLf + vbCrLf + fName, MsgBoxStyle.OkOnly, fl("Error"))
                 Return False
             End If
-            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(Chr(13))
+            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(ControlChars.Cr)
         Catch ex As Exception
             Return False
         End Try
         nu = Nothing
         If pTyp = _aduTyp.addUser Then s = pU._getString(False) + vbCrLf
         For i As Integer = 0 To _lines.Length - 1
-            If _lines(i).Contains(Chr(9)) Then
-                nu = New _cDatUser(_lines(i).Replace(Chr(10), ""))
+            If _lines(i).Contains(ControlChars.Tab) Then
+                nu = New _cDatUser(_lines(i).Replace(ControlChars.Lf, ""))
                 If nu.uid = pU.uid Or nu.uid = pU.uidOrig Then
                     Select Case pTyp
                         Case _aduTyp.delUser
@@ -475,7 +475,7 @@ Public Class F
                         Case Else
                     End Select
                 Else
-                    s += _lines(i).Replace(Chr(10), "") + vbCrLf
+                    s += _lines(i).Replace(ControlChars.Lf, "") + vbCrLf
                 End If
             End If
         Next
@@ -513,12 +513,12 @@ Public Class F
             End If
             Dim y As Integer
             y = -1
-            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(Chr(13))
-            For Each s As String In _lines : y += IIf(s.Contains(Chr(9)), 1, 0) : Next
+            _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(ControlChars.Cr)
+            For Each s As String In _lines : y += IIf(s.Contains(ControlChars.Tab), 1, 0) : Next
             ReDim _users(y)
             For i = 0 To _lines.Length - 1
-                If _lines(i).Contains(Chr(9)) Then
-                    _users(i) = New _cDatUser(_lines(i).Replace(Chr(10), ""))
+                If _lines(i).Contains(ControlChars.Tab) Then
+                    _users(i) = New _cDatUser(_lines(i).Replace(ControlChars.Lf, ""))
                     If Array.IndexOf(_depts, _users(i).dep) < 0 Then G.aAdd(_depts, _users(i).dep)
                     If _users(i).shi <> "" Then
                         If Array.IndexOf(_shifts, _users(i).shi) < 0 Then
@@ -622,7 +622,7 @@ Public Class F
     '==============================================================================
     'Login
     Private Sub tbPW_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbPW.KeyDown
-        If e.KeyValue = 13 Then _login1()
+        If e.KeyValue = Keys.Enter Then _login1()
     End Sub
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         If cbxIDRemember.Checked Then

@@ -6,8 +6,7 @@ Partial Public Class _cWait
         R.write("wait_msg", "")
     End Sub
     Public Function _monIsCancel() As Boolean
-        Dim tc As String = R.read("wait").ToLower
-        If tc = "cancel" Then Return True
+        If R.read("wait").ToLower = "cancel" Then Return True
         Return False
     End Function
     Public Function _mon(ByVal pMsg As String) As Boolean

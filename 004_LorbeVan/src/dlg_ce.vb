@@ -11,10 +11,10 @@ Public Class dlg_ce
     End Enum
 
     Public Sub _init(ByVal pMsg As String)
-        lMsg.Text = pMsg.Trim(Chr(13)).Trim(Chr(13))
+        lMsg.Text = pMsg.Trim(ControlChars.Cr).Trim(ControlChars.Cr)
         ' Height grows by 10 per CR-separated line of the untrimmed message; three lines give 100
         ' + 30 = 130.
-        Me.Height = 100 + (pMsg.Split(Chr(13)).Length * 10)
+        Me.Height = 100 + (pMsg.Split(ControlChars.Cr).Length * 10)
     End Sub
     Private Sub btnReturn_Click(sender As System.Object, e As System.EventArgs) Handles btnReturn.Click
         _rv = rvtyp._return

@@ -15,8 +15,7 @@ Partial Public Class dlg_leave
     Public Sub _init(ByVal pDts As DateTime(), ByVal pLeaves As String())
         Dim ni As Integer
         ' Only "0" unchecks the box; any other stored value leaves it checked.
-        Dim v As String = F.R.read("last_leave_save_exit")
-        If v = "0" Then
+        If F.R.read("last_leave_save_exit") = "0" Then
             cbxSaveExit.Checked = False
         Else
             cbxSaveExit.Checked = True
