@@ -15,19 +15,19 @@ Public Class _cDatUser
     Sub New(ByVal pDat() As String)
         Try
             _status = pDat(0)
-        Catch exArrg As Exception
+        Catch ex As Exception
         End Try
         Try
             _fn = pDat(1)
-        Catch exArrg As Exception
+        Catch ex As Exception
         End Try
         Try
             _ln = pDat(2)
-        Catch exArrg As Exception
+        Catch ex As Exception
         End Try
         Try
             _mn = pDat(3)
-        Catch exArrg As Exception
+        Catch ex As Exception
         End Try
     End Sub
     Property status() As String

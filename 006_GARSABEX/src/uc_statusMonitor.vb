@@ -410,8 +410,7 @@ Public Class uc_statusMonitor
     Private Sub btnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOptions.Click
         Me.Cursor = Cursors.WaitCursor
         ' Abort from the options dialog closes the application.
-        Dim x As DialogResult = _dlg.ShowDialog(Me)
-        If x = System.Windows.Forms.DialogResult.Abort Then
+        If _dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.Abort Then
             F._close()
             Exit Sub
         End If
@@ -436,8 +435,7 @@ Public Class uc_statusMonitor
             _shiftEnd = ""
 
             'Get the prefs
-            Dim tmpPref() As String = IO.File.ReadAllLines(_dir & _fnamePref)
-            For Each p As String In tmpPref
+            For Each p As String In IO.File.ReadAllLines(_dir & _fnamePref)
                 Dim d() As String = p.Split(Microsoft.VisualBasic.vbTab)
                 ' A line with no tab makes d(1) throw out of _getData. Unknown keys are ignored,
                 ' and a repeated key keeps its last value.
@@ -494,8 +492,7 @@ Public Class uc_statusMonitor
 
             'Get the user data and parse
             ReDim _us(-1)
-            Dim tmp() As String = IO.File.ReadAllLines(_dir & _fnameUser)
-            For Each t As String In tmp
+            For Each t As String In IO.File.ReadAllLines(_dir & _fnameUser)
                 _parseUser(t)
             Next
 
