@@ -15,7 +15,6 @@ Public Class FM
     Public t5MemCur As Decimal = 0
     Public t5MemMin As Decimal = 999999999
     Public t5MemLast As Decimal = 0
-    Private _timeString As String = ""
 
     Public memShutdown As Decimal = 0
     Private _isLoaded As Boolean
@@ -73,8 +72,7 @@ Public Class FM
             If dtRestart > dtStart Then
                 _ts = dtRestart - Now
                 If _ts.TotalSeconds > 0 Then
-                    _timeString = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
-                    lDTRestart.Text = _timeString
+                    lDTRestart.Text = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
                     Exit Sub
                 End If
                 dtReset()
@@ -102,8 +100,7 @@ Public Class FM
                 p(0).Kill()
                 ListBox1.Items.Add(dtShutdown.ToString("yyyy-MM-dd HH:mm:ss") & "  stop " & t5Name & " at " & t5MemCur.ToString & " MB (limit " & memShutdown.ToString & " MB)")
                 _ts = dtRestart - Now
-                _timeString = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
-                lDTRestart.Text = _timeString
+                lDTRestart.Text = _ts.Minutes.ToString("00") & ":" & _ts.Seconds.ToString("00")
                 lDTRestartLabel.Visible = True
                 lDTRestart.Visible = True
             End If

@@ -168,8 +168,8 @@ Public Class _cREGISTRY
                 Case Else
 
                     write("app_pos_" & pFrm.Name & "_" & pFrm.Text.Replace(" ", "_"), _
-                          CStr(pFrm.Location.X.ToString & ":" & pFrm.Location.Y.ToString & ":" & _
-                          pFrm.Width.ToString & ":" & pFrm.Height.ToString))
+                          pFrm.Location.X.ToString & ":" & pFrm.Location.Y.ToString & ":" & _
+                          pFrm.Width.ToString & ":" & pFrm.Height.ToString)
 
             End Select
 
@@ -283,8 +283,8 @@ Public Class _cREGISTRY
                 Case Else
 
                     write("app_pos_" & pFrm.Name, _
-                          CStr(pFrm.Location.X.ToString & ":" & pFrm.Location.Y.ToString & ":" & _
-                          pFrm.Width.ToString & ":" & pFrm.Height.ToString & ":nor"))
+                          pFrm.Location.X.ToString & ":" & pFrm.Location.Y.ToString & ":" & _
+                          pFrm.Width.ToString & ":" & pFrm.Height.ToString & ":nor")
 
             End Select
 
