@@ -78,9 +78,9 @@ Public Class _cREGISTRY
     Public Function delete(ByVal nam As String)
         Try
             Dim key As RegistryKey = Registry.LocalMachine
-            Dim sw As RegistryKey = key.OpenSubKey(regTree, True)
-            sw.DeleteValue(nam)
-            sw.Close()
+            Using sw As RegistryKey = key.OpenSubKey(regTree, True)
+                sw.DeleteValue(nam)
+            End Using
             Return True
         Catch ex As Exception
 
