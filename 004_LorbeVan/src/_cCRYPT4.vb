@@ -16,6 +16,7 @@ Public Class _cCRYPT4
     End Function
     '----------------------------------------
     Function pw_enc(ByVal pw As String) As String
+        If pw.Length > 20 Then Throw New ArgumentException("Password must not exceed 20 characters.", "pw")
         pw = Me.of_pad(pw, "add")
         Me.of_set(pw)
         Return Me.of_getencrypted()
@@ -202,10 +203,10 @@ Public Class _cCRYPT4
         Dim r As Integer
         Dim s As String = ""
         For i = 1 To len
-            r = Me.rand(48, 90)
-            If Not (r = 58) Then
-                s = s & Chr(r)
-            End If
+            Do
+                r = Me.rand(48, 90)
+            Loop While r = 58
+            s = s & Chr(r)
         Next
         Return s
     End Function
