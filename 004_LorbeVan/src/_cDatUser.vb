@@ -56,7 +56,7 @@ Public Class _cDatUser
             i += 1 : Me._email = sa(i)
             i += 1 : Me._certs = sa(i)
             i += 1
-            If sa.Length >= i - 1 Then
+            If sa.Length > i Then
                 If sa(i).Length > 11 Then
                     Me.bleave = True
                     Me._leave = sa(i)
@@ -340,8 +340,8 @@ Public Class _cDatUser
         a(13) = Me.wri
         a(14) = Me.mgr
         a(15) = Me.email
-        a(16) = Me.pin
-        a(17) = Me.cert
+        a(16) = Me.cert
+        a(17) = Me.pin
         Return a
     End Function
     Public Function _getString(bIncludePIN As Boolean) As String
