@@ -5,7 +5,7 @@ Public Class dlg_edit_text
         shift = 2
         g1 = 3
         g2 = 4
-        other = 3
+        other = 5
     End Enum
     ''' <summary>
     ''' Call before showing, because eTyp decides which check Save applies.
