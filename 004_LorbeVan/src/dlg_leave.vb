@@ -91,16 +91,19 @@ Partial Public Class dlg_leave
     End Sub
 
     Private Sub btnNewLeave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewLeave.Click
-        Dim d As New dlg_leave_new
-        d._init(_leaves)
-        If d.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
-        cbLeave.Items.Add(d._leaveName)
-        ' Setting Sorted to True when it is already True does not re-sort, so toggling it places
-        ' the new item in order.
-        cbLeave.Sorted = False
-        cbLeave.Sorted = True
-        ' Look up the index after sorting, since sorting moves the new item.
-        cbLeave.SelectedIndex = cbLeave.FindStringExact(d._leaveName)
+        Using d As New dlg_leave_new
+            d._init(_leaves)
+            If d.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+            cbLeave.Items.Add(d._leaveName)
+            ReDim Preserve _leaves(_leaves.Length)
+            _leaves(_leaves.Length - 1) = d._leaveName
+            ' Setting Sorted to True when it is already True does not re-sort, so toggling it places
+            ' the new item in order.
+            cbLeave.Sorted = False
+            cbLeave.Sorted = True
+            ' Look up the index after sorting, since sorting moves the new item.
+            cbLeave.SelectedIndex = cbLeave.FindStringExact(d._leaveName)
+        End Using
     End Sub
 
 
