@@ -572,12 +572,12 @@ Public Class uc__ancestor_dg
 
     Public Sub _padRow(ByVal pRow As Integer, ByVal pLeft As Integer, ByVal pTop As Integer, ByVal pRight As Integer, ByVal pBottom As Integer)
         Try
-            For Each cell As DataGridViewCell In dg.Rows(0).Cells
+            For Each cell As DataGridViewCell In dg.Rows(pRow).Cells
                 cell.Style.Padding = New Padding(pLeft, pTop, pRight, pBottom)
             Next
         Catch ex As Exception : End Try
         Try
-            For Each cell As DataGridViewCell In dgR.Rows(0).Cells
+            For Each cell As DataGridViewCell In dgR.Rows(pRow).Cells
                 cell.Style.Padding = New Padding(pLeft, pTop, pRight, pBottom)
             Next
         Catch ex As Exception : End Try
@@ -617,8 +617,15 @@ Public Class uc__ancestor_dg
     ''' </summary>
     Public Function _add(ByVal ParamArray pData() As Object) As Integer
         Dim intColCount As Integer = dg.ColumnCount
-        If intColCount < pData.Length Then
-            For i = intColCount To pData.Length - 1
+        Dim intNeed As Integer = pData.Length
+        If pData.GetType.ToString = "System.String[][]" Then
+            intNeed = 0
+            For Each arrRow As String() In pData
+                If arrRow IsNot Nothing AndAlso arrRow.Length > intNeed Then intNeed = arrRow.Length
+            Next
+        End If
+        If intColCount < intNeed Then
+            For i = intColCount To intNeed - 1
                 dg.Columns.Add(i.ToString, i.ToString)
                 dgR.Columns.Add(i.ToString, i.ToString)
             Next
@@ -691,7 +698,6 @@ Public Class uc__ancestor_dg
     Public Function _getValue(ByVal pColumnName As String, ByVal pRow As Integer) As Object
         For i = 0 To dg.Columns.Count - 1
             If dg.Columns(i).Name.ToLower = pColumnName.ToLower Then
-                Dim strVal As String = _getValue(i, pRow)
                 Return _getValue(i, pRow)
             End If
         Next
@@ -714,7 +720,7 @@ Public Class uc__ancestor_dg
 
     Public Function _find(ByVal pCol As String, ByVal pVal As Object) As Integer
         For i = 0 To dg.Columns.Count - 1
-            If dg.Columns(i).Name.ToLower = pCol Then Return _find(i, pVal)
+            If dg.Columns(i).Name.ToLower = pCol.ToLower Then Return _find(i, pVal)
         Next
         Return -1
     End Function
@@ -726,6 +732,7 @@ Public Class uc__ancestor_dg
     Public Function _find(ByVal pCol As Integer, ByVal pval As Object, Optional ByVal pRowStart As Integer = 0) As Integer
         Try
             For Each row As DataGridViewRow In dg.Rows
+                If row.Index < pRowStart Then Continue For
                 Try
                     Dim strGridCell As String = row.Cells(pCol).Value.ToString.ToLower
                     If Not IsNumeric(strGridCell) Then strGridCell = strGridCell
@@ -832,10 +839,12 @@ Public Class uc__ancestor_dg
     End Function
 
     Private Sub dg_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg.CellClick
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         RaiseEvent _cellClickAfter(e.ColumnIndex, e.RowIndex, dg(e.ColumnIndex, e.RowIndex).Value)
     End Sub
 
     Private Sub dg_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dg.DoubleClick
+        If dg.CurrentCell Is Nothing Then Exit Sub
         RaiseEvent _cellDoubleClickAfter(sender.currentcell.columnindex, sender.currentcell.rowindex, dg.Item(sender.currentcell.columnindex, sender.currentcell.rowindex).Value)
     End Sub
 
