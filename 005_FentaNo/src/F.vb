@@ -270,10 +270,10 @@ Public Class F
 			For Each wLine As String In _buf
 				wi += IIf(wLine.Contains(vbTab), 1, 0)
 			Next
-			ReDim _pref(wi)
-			For wi = 0 To _buf.Length - 1
-				If _buf(wi).Contains(vbTab) Then
-					_pref(wi) = New _cDatPref(_buf(wi).Replace(vbLf, ""))
+			ReDim _pref(wi) : wi = -1
+			For Each wLine As String In _buf
+				If wLine.Contains(vbTab) Then
+					wi += 1 : _pref(wi) = New _cDatPref(wLine.Replace(vbLf, ""))
 
 					' Each preference line is parsed in its own Try, so a bad value skips only
 					' that line. A non-numeric "idl" keeps the default of 8.
@@ -329,7 +329,7 @@ Public Class F
             _buf = System.Text.Encoding.Default.GetString(System.IO.File.ReadAllBytes(wf)).Split(CChar(vbCr))
             ' Slots are indexed by line position, not by record count. Lines without a tab leave a
             ' Nothing entry, so anything reading _hist must skip Nothing.
-            ReDim _hist(_buf.Length - 2)
+            ReDim _hist(_buf.Length - 1)
             Dim wlocNam() As String = {}
             Dim wlocNum() As String = {}
             Dim i As Integer = -1
@@ -353,6 +353,8 @@ Public Class F
                     End If
                 End If
             Next
+            ' A last line without a tab, as after the final line break, keeps no slot.
+            If _hist(_hist.Length - 1) Is Nothing Then ReDim Preserve _hist(_hist.Length - 2)
             R.write("updt_h", "Y")
         Catch ex As Exception
             If _appDebug Then MsgBox(ex.Message, MsgBoxStyle.OkOnly, "_loadHist")
