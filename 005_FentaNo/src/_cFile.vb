@@ -115,15 +115,17 @@ Public Class _cFile
         Dim msg As String = Nothing
         Try
             dat = System.Text.Encoding.Default.GetString(File.ReadAllBytes(fileDir & fileName))
+            Dim s As Long = 0
             For i As Integer = 0 To dat.Length - 1
-                If sum > 1000000 Then
-                    sum = sum Mod 968897
+                If s > 1000000 Then
+                    s = s Mod 968897
                 End If
-                sum += (Asc(dat(i))) * i
+                s += CLng(Asc(dat(i))) * i
             Next
-            If sum > 968897 Then
-                sum = sum Mod 968897
+            If s > 968897 Then
+                s = s Mod 968897
             End If
+            sum = CInt(s)
         Catch ex As Exception
             sum = 0
         End Try
@@ -152,10 +154,11 @@ Public Class _cFile
     Function fileWrite(ByVal dirParm As String, fname As String, dat() As String) As Boolean
         If Right(dirParm, 1) <> "\" Then dirParm &= "\"
         If Not Directory.Exists(dirParm) Then Return False
-        fileWrite(dirParm, fname, dat(0) & vbCrLf, False)
+        Dim ok As Boolean = fileWrite(dirParm, fname, dat(0) & vbCrLf, False)
         For i As Integer = 1 To UBound(dat)
-            fileWrite(dirParm, fname, dat(i) & vbCrLf, True)
+            ok = fileWrite(dirParm, fname, dat(i) & vbCrLf, True) And ok
         Next
+        Return ok
     End Function
 
     Function fileWrite(ByVal dirParm As String, fname As String, dat As String, append As Boolean) As Boolean
