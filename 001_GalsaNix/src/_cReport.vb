@@ -380,7 +380,7 @@ Public Class _cReport
         v &= " <tr><td align=right class=lhl>&nbsp;REPORT NAME:&nbsp;</td><td width=100% class=lhb>" & _name & "</td></tr>" & cr
         v &= " <tr><td align=right class=lhl>&nbsp;REPORT TIME:&nbsp;</td><td width=100% class=lhb>" & FM.G.dtFormatVerboseWithSeconds(_time) & "</td></tr>" & cr
         If _notes <> "" Then _
-        v &= " <tr><td align=right class=lhl>&nbsp;Notes:&nbsp;</td><td width=100% class=lhb>" & _notes & "</td></tr>" & cr
+        v &= " <tr><td align=right class=lhl>&nbsp;Notes:&nbsp;</td><td width=100% class=lhb>" & System.Net.WebUtility.HtmlEncode(_notes) & "</td></tr>" & cr
         Return v & "</table></td></tr></table>"
     End Function
     '-----------------------------------------------------------------------------------------------------
@@ -436,12 +436,12 @@ Public Class _cReport
                 ' line so they end on the same row as two-line headers.
                 If anyMultiLineHeader Then
                     If dc.HeaderText.Contains(vbCr) Then
-                        myColumn = Replace(dc.HeaderText, vbCr, "<br>")
+                        myColumn = Replace(System.Net.WebUtility.HtmlEncode(dc.HeaderText), vbCr, "<br>")
                     Else
-                        myColumn = "&nbsp;<br>" & dc.HeaderText
+                        myColumn = "&nbsp;<br>" & System.Net.WebUtility.HtmlEncode(dc.HeaderText)
                     End If
                 Else
-                    myColumn = dc.HeaderText & "&nbsp;"
+                    myColumn = System.Net.WebUtility.HtmlEncode(dc.HeaderText) & "&nbsp;"
                 End If
                 ' Columns enumerate in Index order, so Index matches the position counted into
                 ' rightSideCol.
@@ -472,7 +472,7 @@ Public Class _cReport
                         cellValue = ""
                     End Try
                     If columnMaxLen(dgc.ColumnIndex) < cellValue.Length Then columnMaxLen(dgc.ColumnIndex) = cellValue.Length
-                    v &= "<td class=lb>" & cellValue & "</td>"
+                    v &= "<td class=lb>" & System.Net.WebUtility.HtmlEncode(cellValue) & "</td>"
                 End If
             Next
             v &= "</tr>" & cr

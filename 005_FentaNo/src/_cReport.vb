@@ -524,6 +524,17 @@ Public Class _cReport
                     Return False
                 End Try
 
+            Case _typ.fixed
+                If _txtGet(_delim.fixed) = "" Then Return False
+                pFile &= ".txt"
+                _dir = pDir
+                _file = pFile
+                Try
+                    System.IO.File.WriteAllText(pDir & pFile, _sTxt)
+                Catch ex As Exception
+                    Return False
+                End Try
+
         End Select
         Return True
     End Function
@@ -570,8 +581,8 @@ Public Class _cReport
         lr &= " <tr><td align=right class=lhl>&nbsp;" & F.fl("REPORT TIME") & ":&nbsp;</td><td width=100% class=lhb>" & F.G.dtsDMYHMSA(_time) & "</td></tr>" & vbCrLf
 
         If _notes <> "" Then
-            ' Notes go in unchanged, unlike the text header, which flattens line breaks.
-            lr &= " <tr><td align=right class=lhl>&nbsp;Notes:&nbsp;</td><td width=100% class=lhb>" & _notes & "</td></tr>" & vbCrLf
+            ' Notes keep their line breaks, unlike the text header, which flattens them.
+            lr &= " <tr><td align=right class=lhl>&nbsp;Notes:&nbsp;</td><td width=100% class=lhb>" & System.Net.WebUtility.HtmlEncode(_notes) & "</td></tr>" & vbCrLf
         End If
 
         lr &= "</table></td></tr></table>"
@@ -640,14 +651,14 @@ Public Class _cReport
                 If bHdr = True Then
                     If c.HeaderText.Contains(vbCr) Then
                         ' Only CR becomes <br>. The remaining LF is plain whitespace in HTML.
-                        s = Replace(c.HeaderText, vbCr, "<br>")
+                        s = Replace(System.Net.WebUtility.HtmlEncode(c.HeaderText), vbCr, "<br>")
                     Else
                         ' Single-line headers get a blank first line so they line up with two-line
                         ' headers.
-                        s = "&nbsp;<br>" & c.HeaderText
+                        s = "&nbsp;<br>" & System.Net.WebUtility.HtmlEncode(c.HeaderText)
                     End If
                 Else
-                    s = c.HeaderText & "&nbsp;"
+                    s = System.Net.WebUtility.HtmlEncode(c.HeaderText) & "&nbsp;"
                 End If
                 ' The last column takes the remaining width, and the others are held to 1% so they
                 ' shrink to their content.
@@ -686,9 +697,9 @@ Public Class _cReport
                 End If
 
                 If cc <> pDg.ColumnCount - 1 Then
-                    lr &= "<td class=lb>" & value & "</td>"
+                    lr &= "<td class=lb>" & System.Net.WebUtility.HtmlEncode(value) & "</td>"
                 Else
-                    lr &= "<td class=lb width=100%>" & value & "</td>"
+                    lr &= "<td class=lb width=100%>" & System.Net.WebUtility.HtmlEncode(value) & "</td>"
                 End If
 
             Next
@@ -750,12 +761,12 @@ Public Class _cReport
             If _colShow(cc) = True Then
                 If bHdr = True Then
                     If c.HeaderText.Contains(vbCr) Then
-                        s = Replace(c.HeaderText, vbCr, "<br>")
+                        s = Replace(System.Net.WebUtility.HtmlEncode(c.HeaderText), vbCr, "<br>")
                     Else
-                        s = "&nbsp;<br>" & c.HeaderText
+                        s = "&nbsp;<br>" & System.Net.WebUtility.HtmlEncode(c.HeaderText)
                     End If
                 Else
-                    s = c.HeaderText & "&nbsp;"
+                    s = System.Net.WebUtility.HtmlEncode(c.HeaderText) & "&nbsp;"
                 End If
                 ' Columns are walked in order, so c.Index equals cc here.
                 If c.Index <> lastVisCol Then
@@ -791,7 +802,7 @@ Public Class _cReport
                         len(c1.ColumnIndex) = value.Length
                     End If
 
-                    lr &= "<td class=lb>" & value & "</td>"
+                    lr &= "<td class=lb>" & System.Net.WebUtility.HtmlEncode(value) & "</td>"
 
                 End If
 
