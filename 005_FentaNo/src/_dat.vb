@@ -610,7 +610,7 @@ Public Class _cDatLog
             Else
                 _dt = F.G.dtsToDt(s(4))
             End If
-            Return pDtFrom <= dt And pDTTo >= dt
+            Return pDtFrom <= _dt And pDTTo >= _dt
         Catch ex As Exception
         End Try
         ' Any parse failure counts as outside the range.
@@ -873,7 +873,10 @@ Public Class _cDatUser
         ' A line with fewer than two fields is replaced by 17 empty slots, indices 0 to 16. Index
         ' 16 is iLeave, the highest index read, so every property index stays in range. iMax
         ' equals this count.
-        If vals.Length < 2 Then ReDim vals(16) '//remove old vals
+        If vals.Length < 2 Then
+            ReDim vals(16) '//remove old vals
+            For j As Integer = 0 To 16 : vals(j) = "" : Next
+        End If
     End Sub
     Public Sub New(ByVal pDat As String())
         vals = pDat
