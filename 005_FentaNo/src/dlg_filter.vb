@@ -182,8 +182,10 @@ Public Class dlg_filter
     End Sub
 
     Private Sub _addColVals(ByVal pIDX As Integer, ByVal pCol As String, ByVal pO() As Object)
+        _vals(pIDX) = New _cDG_cbx() {}
         For c As Integer = 0 To pO.Length - 1
-            ' The inner array grows one element per value. An empty pO leaves this slot Nothing.
+            ' The inner array grows one element per value. An empty pO leaves this slot an empty
+            ' array.
             ReDim Preserve _vals(pIDX)(c)
             _vals(pIDX)(c) = New _cDG_cbx(pCol, CType(pO(c), String))
         Next
