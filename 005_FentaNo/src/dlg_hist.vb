@@ -253,14 +253,15 @@ Public Class dlg_hist
                 .Rows.Add("Required Test", lReq.Text, "|", IIf(lExpl.Visible, F.fl("Expires"), ""), IIf(lExpl.Visible, lExp.Text, ""))
                 .Rows.Add("User ID", u.uid, "|", F.fl("Retest Frequency"), lRet.Text)
                 .Rows.Add("Test ID", u.tid, "|", F.G.staPeriodic, lPer.Text)
-                .Rows.Add("Department", u.dep, "|", IIf(lGroup1.Visible, F._gr1, ""), IIf(lGroup1.Visible, u.g1, ""))
-                .Rows.Add("Shift", u.shi, "|", IIf(lGroup2.Visible, F._gr2, ""), IIf(lGroup2.Visible, u.g2, ""))
+                .Rows.Add("Department", u.dep, "|", IIf(lGroup1l.Visible, F._gr1, ""), IIf(lGroup1l.Visible, u.g1, ""))
+                .Rows.Add("Shift", u.shi, "|", IIf(lGroup2l.Visible, F._gr2, ""), IIf(lGroup2l.Visible, u.g2, ""))
             End With
             ' The report prints the history grid when it is visible. Otherwise it prints the leave
             ' grid, including on page 3.
             rpt = New _cReport("User Detail: " & u.nam & " - " & F.G.dtsDMYHMA(dt), IIf(dg.Visible, dg.dg, dgl.dg), datDV)
-            Dim rd As New dlg_report
-            If rd._init(rpt, dg) Then rd.ShowDialog(Me)
+            Using rd As New dlg_report
+                If rd._init(rpt, dg) Then rd.ShowDialog(Me)
+            End Using
         Catch ex As Exception
         End Try
 
@@ -332,8 +333,9 @@ Public Class dlg_hist
         _summary()
     End Sub
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
-        Dim dl As New dlg_login
-        If dl.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Using dl As New dlg_login
+            If dl.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        End Using
         ' After a successful login, the manager record is a new _cDatUser built from the values of
         ' F._users(0).
         F._leaveEditMgr = New _cDatUser(F._users(0)._getVals)
@@ -345,9 +347,10 @@ Public Class dlg_hist
         _leaveEdit()
     End Sub
     Private Sub _leaveEdit()
-        Dim dl As New dlg_leaveEdit
-        dl._init(u)
-        If dl.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Using dl As New dlg_leaveEdit
+            dl._init(u)
+            If dl.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        End Using
         F._leaveLoad(dgl, u)
     End Sub
 End Class
