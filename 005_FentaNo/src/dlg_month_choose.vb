@@ -48,7 +48,7 @@ Public Class dlg_month_choose
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         m = cbMonth.SelectedIndex + 1
-        y = CInt(cbYear.Text)
+        If cbYear.Text.Length > 0 Then y = CInt(cbYear.Text)
 
         Me.DialogResult = Windows.Forms.DialogResult.OK : Me.Close()
 
