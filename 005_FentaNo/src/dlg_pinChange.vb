@@ -32,7 +32,7 @@ Public Class dlg_pinChange
         If (_pinNew1.Length < F._pinLength) Then
             mStr = mStr & F.fl("PIN length must be at least") & " " & F._pinLength.ToString & " " & F.fl("alpha or numeric characters") & "." & vbCrLf
         End If
-        If (Not (IsNumeric(_pinNew1))) Then
+        If (Not (System.Text.RegularExpressions.Regex.IsMatch(_pinNew1, "^[0-9]+\z"))) Then
             mStr = mStr & F.fl("PIN must be four numeric digits") & vbCrLf
         End If
         If (F._mgrPIN = _pinNew1) Then
