@@ -51,9 +51,11 @@ Public Class dlg_report
 
 
         Catch ex As Exception
-
+            F.W._monClose()
+            Me.Dispose()
+            Return (False)
         End Try
-        ' Failures above are swallowed, so True means only that the user did not decline.
+        ' Failures above close the monitor, dispose the form and return False, like declining.
         Return (True)
     End Function
     Private Sub dlg_report_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -68,9 +70,10 @@ Public Class dlg_report
 #Region "COMMANDS"
     Private Sub btnEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmail.Click
         Try
-            Dim d As New dlg_email_smtp
-            d._init(rpt)
-            d.ShowDialog(Me)
+            Using d As New dlg_email_smtp
+                d._init(rpt)
+                d.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             Exit Try
         End Try
@@ -103,54 +106,55 @@ Public Class dlg_report
     Private Sub saveIt(ByVal pTyp As _cReport._typ, ByVal pDelim As _cReport._delim)
         Try
 
-            Dim b As New FolderBrowserDialog
+            Using b As New FolderBrowserDialog
 
-            Try
-                ' A missing or unreadable setting is ignored and the browser opens at its default
-                ' folder.
-                b.SelectedPath = F.R.read("dir_rpt_" & rpt._name)
-            Catch ex As Exception
+                Try
+                    ' A missing or unreadable setting is ignored and the browser opens at its default
+                    ' folder.
+                    b.SelectedPath = F.R.read("dir_rpt_" & rpt._name)
+                Catch ex As Exception
 
-            End Try
+                End Try
 
-            If b.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
-                ' The catch block tells this apart from real failures by its message text, so
-                ' "cancel" must match the check there exactly.
-                Throw New Exception("cancel")
-            End If
+                If b.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+                    ' The catch block tells this apart from real failures by its message text, so
+                    ' "cancel" must match the check there exactly.
+                    Throw New Exception("cancel")
+                End If
 
-            Select Case pTyp
-                Case _cReport._typ.html
-                    If rpt._fileWrite(b.SelectedPath, pTyp) = False Then
-                        Throw New Exception("err")
-                    End If
-
-                Case _cReport._typ.txt
-                    If pDelim = _cReport._delim.tab Then
-                        rpt._txtGet(_cReport._delim.tab)
+                Select Case pTyp
+                    Case _cReport._typ.html
                         If rpt._fileWrite(b.SelectedPath, pTyp) = False Then
                             Throw New Exception("err")
                         End If
-                    Else
-                        ' _fileWrite is given only the folder and type, so the delimiter choice
-                        ' reaches the file only through this call, which must come first.
-                        rpt._txtGet(_cReport._delim.fixed)
-                        If rpt._fileWrite(b.SelectedPath, pTyp) = False Then
+
+                    Case _cReport._typ.txt
+                        If pDelim = _cReport._delim.tab Then
+                            rpt._txtGet(_cReport._delim.tab)
+                            If rpt._fileWrite(b.SelectedPath, pTyp) = False Then
+                                Throw New Exception("err")
+                            End If
+                        Else
+                            ' _fileWrite is given only the folder and type, so the delimiter choice
+                            ' reaches the file only through this call, which must come first.
+                            rpt._txtGet(_cReport._delim.fixed)
+                            If rpt._fileWrite(b.SelectedPath, pTyp) = False Then
+                                Throw New Exception("err")
+                            End If
+                        End If
+
+                    Case _cReport._typ.xls
+
+                        ' Only Excel passes its own file name, stamped to the second with the
+                        ' yyMMdd_HHmmss pattern.
+                        If rpt._fileWrite(b.SelectedPath, "NORTAREL_ESDStatus_" & Now.ToString("yyMMdd_HHmmss") & ".xls", pTyp) = False Then
                             Throw New Exception("err")
                         End If
-                    End If
 
-                Case _cReport._typ.xls
+                    Case Else
 
-                    ' Only Excel passes its own file name, stamped to the second with the
-                    ' yyMMdd_HHmmss pattern.
-                    If rpt._fileWrite(b.SelectedPath, "NORTAREL_ESDStatus_" & Now.ToString("yyMMdd_HHmmss") & ".xls", pTyp) = False Then
-                        Throw New Exception("err")
-                    End If
-
-                Case Else
-
-            End Select
+                End Select
+            End Using
 
         Catch ex As Exception
             If ex.Message = "cancel" Then
