@@ -121,13 +121,13 @@ Public Class dlg_search
         For i As Integer = startRow + 1 To dg.RowCount - 1
             r = dg.Rows(i)
             If rbExact.Checked Then
-                If r.Cells(ColName).Value.ToString.ToLower = tbVal.Text.ToLower Then
+                If Convert.ToString(r.Cells(ColName).Value).ToLower = tbVal.Text.ToLower Then
                     fndRow = i
                     dg.FirstDisplayedCell = r.Cells(colStartIdx)
                     Exit For
                 End If
             Else
-                If r.Cells(ColName).Value.ToString.ToLower.Contains(tbVal.Text.ToLower) Then
+                If Convert.ToString(r.Cells(ColName).Value).ToLower.Contains(tbVal.Text.ToLower) Then
                     fndRow = i
 
                     dg.FirstDisplayedCell = r.Cells(colStartIdx)
