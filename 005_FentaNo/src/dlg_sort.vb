@@ -34,9 +34,8 @@ Public Class dlg_sort
         Dim b() As String = F.R.read("Sort_" & _objName & "_cols").Split(":")
         Dim c As String = cb1.FindStringExact(b(0))
         Try
-            ' FindStringExact gives -1 for an unknown name, which clears the selection rather than
-            ' throwing.
-            cb1.SelectedIndex = cb1.FindStringExact(b(0))
+            ' FindStringExact gives -1 for an unknown name; the choice from _init is then kept.
+            If cb1.FindStringExact(b(0)) >= 0 Then cb1.SelectedIndex = cb1.FindStringExact(b(0))
         Catch ex As Exception
             cb1.SelectedIndex = 0
         End Try
@@ -79,9 +78,9 @@ Public Class dlg_sort
             For i = 0 To dg.Columns.Count - 1
                 ' The "#" column and hidden columns are never offered.
                 If dg.Columns(i).Visible And dg.Columns(i).HeaderText <> "#" Then
-                    ' This is a case-insensitive substring test. For example, pCols "Name,City"
-                    ' keeps columns named "name" and "city".
-                    If pCols.ToLower.Contains(dg.Columns(i).Name.ToLower) Then
+                    ' This is a case-insensitive test of whole names between colons. For example,
+                    ' pCols ":Name:City:" keeps columns named "name" and "city", not "nam".
+                    If pCols.ToLower.Contains(":" & dg.Columns(i).Name.ToLower & ":") Then
                         F.G.aAdd(_colNames, dg.Columns(i).HeaderText)
                     End If
                 End If
