@@ -192,10 +192,12 @@ Public Class ucAttend
         End If
     End Sub
     ''' <summary>
-    ''' Day 1 has no case, so d1 is never shown or hidden here.
+    ''' pD selects the day column d1 to d31. Any other value changes nothing.
     ''' </summary>
     Private Sub _showDay(ByVal pD As Integer, ByVal pShow As Boolean)
         Select Case pD
+            Case 1
+                dg._colVisible("d1", pShow)
             Case 2
                 dg._colVisible("d2", pShow)
             Case 3
@@ -328,7 +330,7 @@ Public Class ucAttend
                     ' immediately.
                     For Each vT As _cDatHist In F._hist
                         If vT.uid = vU.uid Then
-                            If vT.tdts > sDat AndAlso vT.tdts < eDat Then
+                            If vT.tdts >= sDat AndAlso vT.tdts <= eDat Then
                                 dayMark = "T"
                                 If btnShowTestCount.Checked Then
                                     _SetDay(_a(i), v, dayMark, btnShowTestCount.Checked)
@@ -357,12 +359,12 @@ Public Class ucAttend
             dg._colVisible("tid", False)
         End If
         dg._filter(F.R.read("filter_" & objName & "_parms"))
-        ' Each day column is shown, then hidden again if its end lies after today or if the date
+        ' Each day column is shown, then hidden again if its start lies after today or if the date
         ' does not exist in this month, such as day 31 in April.
         For v As Integer = 31 To 1 Step -1
             _showDay(v, True)
             Try
-                sDat = New Date(y, m, v, 23, 59, 59)
+                sDat = New Date(y, m, v, 0, 0, 0)
                 If sDat > Today Then
                     _showDay(v, False)
                 End If
