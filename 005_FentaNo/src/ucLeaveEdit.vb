@@ -22,27 +22,28 @@ Public Class ucLeaveEdit
     End Sub
 
     Private Sub btnSelectPerson_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectPerson.Click
-        Dim sDialog As New dlg_select_person
-        Dim uid As String = ""
-        Dim u As _cDatUser
+        Using sDialog As New dlg_select_person
+            Dim uid As String = ""
+            Dim u As _cDatUser
 
-        If sDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            '-- we want to handle it
-            uid = ""
-            For Each u In F._users
-                If sDialog._uid = u.uid Then
-                    uid = sDialog._uid
-                    _u = New _cDatUser(u._getVals)
-                    Exit For
-                End If
-            Next
+            If sDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                '-- we want to handle it
+                uid = ""
+                For Each u In F._users
+                    If sDialog._uid = u.uid Then
+                        uid = sDialog._uid
+                        _u = New _cDatUser(u._getVals)
+                        Exit For
+                    End If
+                Next
 
-            ' If no entry in F._users matches the chosen uid, the method returns here, so lName
-            ' and _u keep the previously selected person.
-            If uid = "" Then Exit Sub
+                ' If no entry in F._users matches the chosen uid, the method returns here, so lName
+                ' and _u keep the previously selected person.
+                If uid = "" Then Exit Sub
 
-            lName.Text = _u.nam
-        End If
+                lName.Text = _u.nam
+            End If
+        End Using
     End Sub
 
     Private Sub _logOut()
