@@ -134,40 +134,42 @@ Public Class ucLog
             For Each dr As DataGridViewRow In dg.Rows
                 c += 1
                 dr.Cells("num").Value = c
+                Try
 
-                ' Codes are replaced with display text in place. A later pass finds no code and
-                ' leaves the text alone.
-                Select Case dr.Cells("tr").Value
-                    Case "F"
-                        dr.Cells("tr").Value = F.G.staFail
-                        dr.Cells("tr").Style.ForeColor = Color.Red
-                    Case "P"
-                        dr.Cells("tr").Value = F.G.staPass
-                        dr.Cells("tr").Style.ForeColor = Color.Green
-                    Case "T", "TO"
-                        dr.Cells("tr").Value = F.G.staTimeOut
-                    Case "N"
-                        dr.Cells("tr").Value = "-"
-                End Select
+                    ' Codes are replaced with display text in place. A later pass finds no code and
+                    ' leaves the text alone.
+                    Select Case dr.Cells("tr").Value
+                        Case "F"
+                            dr.Cells("tr").Value = F.G.staFail
+                            dr.Cells("tr").Style.ForeColor = Color.Red
+                        Case "P"
+                            dr.Cells("tr").Value = F.G.staPass
+                            dr.Cells("tr").Style.ForeColor = Color.Green
+                        Case "T", "TO"
+                            dr.Cells("tr").Value = F.G.staTimeOut
+                        Case "N"
+                            dr.Cells("tr").Value = "-"
+                    End Select
 
-                Select Case dr.Cells("tt").Value
-                    Case "F"
-                        dr.Cells("tt").Value = F.G.staFoot
-                    Case "W"
-                        dr.Cells("tt").Value = F.G.staWrist
-                    Case "N"
-                        dr.Cells("tt").Value = "-"
-                End Select
+                    Select Case dr.Cells("tt").Value
+                        Case "F"
+                            dr.Cells("tt").Value = F.G.staFoot
+                        Case "W"
+                            dr.Cells("tt").Value = F.G.staWrist
+                        Case "N"
+                            dr.Cells("tt").Value = "-"
+                    End Select
 
-                Select Case dr.Cells("fc").Value
-                    Case "H"
-                        dr.Cells("fc").Value = F.G.staHigh
-                    Case "L"
-                        dr.Cells("fc").Value = F.G.staLow
-                    Case "N"
-                        dr.Cells("fc").Value = "-"
-                End Select
-
+                    Select Case dr.Cells("fc").Value
+                        Case "H"
+                            dr.Cells("fc").Value = F.G.staHigh
+                        Case "L"
+                            dr.Cells("fc").Value = F.G.staLow
+                        Case "N"
+                            dr.Cells("fc").Value = "-"
+                    End Select
+                Catch ex As Exception
+                End Try
             Next
         Catch ex As Exception
         End Try
@@ -280,6 +282,7 @@ Public Class ucLog
             dg._dgFormatSummary(dgS, sd, ss)
 
         Catch ex As Exception
+            F.mb(ex.Message, MsgBoxStyle.OkOnly, "Summary")
         End Try
 
         lNoRecords.Text = F.fl("No Records")
