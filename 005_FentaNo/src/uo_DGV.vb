@@ -28,7 +28,7 @@ Public Class uo_DGV
             ' Column names and types come only from the first element. An empty array throws here,
             ' and any failure stops the remaining columns because the whole loop shares one Try.
             For Each mItem In pDataObject(0).GetType.GetProperties
-                _table.Columns.Add(mItem.Name, Type.GetType(mItem.PropertyType.FullName))
+                _table.Columns.Add(mItem.Name, If(Nullable.GetUnderlyingType(mItem.PropertyType), mItem.PropertyType))
             Next
         Catch ex As Exception
 
@@ -280,8 +280,9 @@ Public Class uo_DGV
     '******************************************************************************
     'FORMATTING
     '******************************************************************************
-    'format data grid
-    Private Sub _dgFormat()
+    'format data grid, this control's own when none is given
+    Private Sub _dgFormat(Optional ByVal dg As DataGridView = Nothing)
+        If dg Is Nothing Then dg = Me.dg
         ' With no columns, the last-column Fill step throws and is caught, and every style before
         ' it has already been applied.
         Try
@@ -353,8 +354,7 @@ Public Class uo_DGV
         'basics
         pDG.RowHeadersVisible = False
         pDG.ColumnCount = pCnt.Length
-        ' This formats this control's own dg, not pDG.
-        Me._dgFormat()
+        Me._dgFormat(pDG)
         'set style 
         pDG.AlternatingRowsDefaultCellStyle.BackColor = Nothing
         pDG.ColumnHeadersVisible = False
