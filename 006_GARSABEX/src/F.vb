@@ -9,7 +9,7 @@ Public Class _cCrypt
     Public autoRand As New Random
     Public Sub New(ByVal theKey As String)
         MyBase.New()
-        of_set(theKey)
+        of_setKey(theKey)
     End Sub
     Public Function encrypt(ByVal sDec As String) As String
 
