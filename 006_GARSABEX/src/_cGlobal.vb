@@ -20,7 +20,7 @@ End Structure
 Public Class _cGlobal
     Public autoRand As New Random(Now.Millisecond)
     Public ips(-1) As String
-    Private Declare Function SetLocalTime Lib "kernel32" (ByVal lpSystemTime As SYSTEMTIME) As Long
+    Private Declare Function SetLocalTime Lib "kernel32" (ByRef lpSystemTime As SYSTEMTIME) As Long
     ''' <summary>
     ''' Sets the system clock to local time. Returns False when the call reports failure or throws.
     ''' </summary>
@@ -561,7 +561,7 @@ Public Class _cGlobal
         Array.Sort(aTemp)
         For i = 0 To aIdx.Length - 1
             aIdx(i) = aTemp(i).Split("~")(0)
-            aDat(i) = aTemp(i).Split("~")(1)
+            aDat(i) = aTemp(i).Split(New Char() {"~"c}, 2)(1)
         Next
     End Sub
     ''' <summary>
