@@ -34,8 +34,13 @@ Public Class _cREGISTRY
         Return val.ToString
     End Function
     Function read(ByVal nam As String, ByRef val As String) As Boolean
-        val = read(nam)
-        If val Is Nothing Then
+        Dim o As Object = Nothing
+        Try
+            o = My.Computer.Registry.GetValue(regKey, nam, Nothing)
+        Catch ex As Exception
+        End Try
+        val = If(o Is Nothing, "", o.ToString)
+        If o Is Nothing Then
             Return False
         End If
         Return True
