@@ -75,7 +75,7 @@ Public Class dlg_statMon
             F.pnlMon.Timer1.Stop()
             ' The list text is in seconds and the interval in milliseconds, so "2.5" gives 2500.
             ' The timer is stopped around the change and started again.
-            F.pnlMon.Timer1.Interval = CInt(CDec(lrScrollSpeed._getText()) * 1000)
+            F.pnlMon.Timer1.Interval = CInt(Decimal.Parse(lrScrollSpeed._getText(), System.Globalization.CultureInfo.InvariantCulture) * 1000)
             F.pnlMon.Timer1.Start()
         Catch ex As Exception
         End Try

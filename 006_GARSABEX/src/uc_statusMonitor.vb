@@ -96,7 +96,7 @@ Public Class uc_statusMonitor
             _dgFontSet(F._toInt(F.R.read("statmonfontsize")))
 
             If Not IsNumeric(F.R.read("statmonfreq")) Then F.R.write("statmonfreq", "1.0") '1 sec
-            Timer1.Interval = CInt(CDec(F.R.read("statmonfreq")) * 1000)
+            Timer1.Interval = CInt(Decimal.Parse(F.R.read("statmonfreq"), System.Globalization.CultureInfo.InvariantCulture) * 1000)
             Select Case F.R.read("statmonsortbyrow")
                 Case "1", "2"      '1 = sort by row, 2 = sort by column
                 Case Else
