@@ -96,7 +96,7 @@ Public Class uc__LRList
             Try : F.G.aAdd(codes, pCodes(i)) : Catch ex As Exception : End Try
             Try : F.G.aAdd(displayVals, pDisplayVals(i)) : Catch ex As Exception : End Try
         Next
-        lText.Text = pDisplayVals(0)
+        If pDisplayVals.Length > 0 Then lText.Text = pDisplayVals(0) Else lText.Text = ""
     End Sub
 
     Public Sub _setText(ByVal pText As String)
@@ -133,7 +133,7 @@ Public Class uc__LRList
                 lText.Text = displayVals(pIdx)
             ' Any out-of-range index falls back to the first entry.
             Case Else
-                lText.Text = displayVals(0)
+                If displayVals.Length > 0 Then lText.Text = displayVals(0)
         End Select
     End Sub
 
@@ -197,6 +197,7 @@ Public Class uc__LRList
             End If
         Next
         If idx > displayVals.Length - 1 Then idx = 0
+        If idx < 0 Then idx = 0
         lText.Text = displayVals(idx)
     End Sub
 
