@@ -30,9 +30,10 @@ Public Class dlg_report
     End Sub
 
     Private Sub btnEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmail.Click
-        Dim dlgEmail As New dlg_email_smtp
-        dlgEmail.LoadSettings(rpt)
-        dlgEmail.ShowDialog(Me)
+        Using dlgEmail As New dlg_email_smtp
+            dlgEmail.LoadSettings(rpt)
+            dlgEmail.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
@@ -70,45 +71,46 @@ Public Class dlg_report
     Private Sub saveIt(ByVal pTyp As _cReport._typ, ByVal pDelim As _cReport._delim)
 
         Try
-            Dim dlgDir As New FolderBrowserDialog
-            ' A missing or unreadable registry entry is ignored, and the dialog keeps its default
-            ' start folder.
-            Try
-                dlgDir.SelectedPath = MainForm.Registry.read("dir_rpt_" & rpt._name)
-            Catch ex As Exception
-            End Try
+            Using dlgDir As New FolderBrowserDialog
+                ' A missing or unreadable registry entry is ignored, and the dialog keeps its default
+                ' start folder.
+                Try
+                    dlgDir.SelectedPath = MainForm.Registry.read("dir_rpt_" & rpt._name)
+                Catch ex As Exception
+                End Try
 
-            If dlgDir.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
-                Throw New Exception("cancel")
-            End If
+                If dlgDir.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+                    Throw New Exception("cancel")
+                End If
 
-            Dim lMsg As String = ""
-            Select Case pTyp
-                Case _cReport._typ.html
-                    If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
-                        Throw New Exception("err")
-                    End If
-                Case _cReport._typ.txt
-                    lMsg = dlgDir.SelectedPath
-                    If pDelim = _cReport._delim.tab Then
+                Dim lMsg As String = ""
+                Select Case pTyp
+                    Case _cReport._typ.html
+                        If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
+                            Throw New Exception("err")
+                        End If
+                    Case _cReport._typ.txt
+                        lMsg = dlgDir.SelectedPath
+                        If pDelim = _cReport._delim.tab Then
+                            rpt._txtGet(_cReport._delim.tab)
+                            If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
+                                Throw New Exception("err")
+                            End If
+                        Else
+                            rpt._txtGet(_cReport._delim.fixed)
+                            If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
+                                Throw New Exception("err")
+                            End If
+                        End If
+                    Case _cReport._typ.xls
+                        lMsg = dlgDir.SelectedPath
+                        ' Excel output is always built from the tab-delimited text before writing.
                         rpt._txtGet(_cReport._delim.tab)
                         If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
                             Throw New Exception("err")
                         End If
-                    Else
-                        rpt._txtGet(_cReport._delim.fixed)
-                        If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
-                            Throw New Exception("err")
-                        End If
-                    End If
-                Case _cReport._typ.xls
-                    lMsg = dlgDir.SelectedPath
-                    ' Excel output is always built from the tab-delimited text before writing.
-                    rpt._txtGet(_cReport._delim.tab)
-                    If Not rpt._fileWrite(dlgDir.SelectedPath, pTyp) Then
-                        Throw New Exception("err")
-                    End If
-            End Select
+                End Select
+            End Using
 
         Catch ex As Exception
             ' This text must match the message thrown above, or a cancel will be reported as a
