@@ -78,6 +78,8 @@ Public Class dlg_email_smtp
                 MsgBox(ex.Message)
             End If
             Return
+        Finally
+            s1.Dispose()
         End Try
 
         ' Settings are written only after a successful send.
@@ -93,6 +95,11 @@ Public Class dlg_email_smtp
             s2 += IIf(MainForm.Globals._emailIsValid(tbTo4.Text), tbTo4.Text & ", ", "")
             If s2 <> "" Then s2 = Mid(s2, 1, s2.Length - 2)
             MainForm.Registry.write("email_to", s2)
+        Else
+            MainForm.Registry.write("email_save", "N")
+            MainForm.Registry.write("email_serv", "")
+            MainForm.Registry.write("email_from", "")
+            MainForm.Registry.write("email_to", "")
         End If
 
         Me.Close()
