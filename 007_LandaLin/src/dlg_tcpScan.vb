@@ -31,6 +31,7 @@ Public Class dlg_tcpScan
                     Exit For
                 End If
             Next
+            If ipn = "" Then Exit Try
 
             ' Each port is bound and released at once, so only ports that fail to start are
             ' recorded.
@@ -51,6 +52,7 @@ Public Class dlg_tcpScan
                         tcps(tcps.Length - 1).Port = i
                     Catch ex2 As Exception
                     End Try
+                    If listener IsNot Nothing Then listener.Server.Close()
                     t &= String.Format("Port {0}", i.ToString("00000"))
                 End Try
             Next
