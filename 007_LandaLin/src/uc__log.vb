@@ -111,6 +111,7 @@ Public Class uc__log
         ' ReDim Preserve made a new array, so the grid must be bound to it again.
         Grid.DataSource = _ds
         Grid.ClearSelection()
+        Grid.ResumeLayout()
     End Sub
 
     Public Sub _dgRefresh()
