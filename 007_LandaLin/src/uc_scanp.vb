@@ -85,8 +85,8 @@ Public Class uc_scanp
             ' Clearing "wait" stops a leftover "cancel" from ending this scan at its first check.
             MainForm.Registry.write("wait", "")
             MainForm._logIt(New SmartlogDevice(".."), "Start Port Scan" & vbTab & "".PadLeft(25, "."c))
-            If MainForm._getSls() = False Then Exit Sub
-            If MainForm._getPorts() = False Then Exit Sub
+            If MainForm._getSls() = False Then Timer1.Enabled = ResultGrid._rowCount() > 0 : Exit Sub
+            If MainForm._getPorts() = False Then Timer1.Enabled = ResultGrid._rowCount() > 0 : Exit Sub
             MainForm._cursorWait()
             ResultGrid._clearData()
             MainForm.Registry.write("thread_cmd", "")
