@@ -45,6 +45,7 @@ Public Class uc_sysck
             ' row. Tokens without "=" throw on index 1 and are skipped one by one. If the key is
             ' missing, the exception ends this sub and the rows below are not added.
             Dim values() As String = key.GetValue("Windows").ToString().Split(" "c)
+            key.Close()
             Dim s As String
 
 
@@ -195,11 +196,11 @@ Public Class uc_sysck
 
             Try
                 tmpMphyIsFree = My.Computer.Info.AvailablePhysicalMemory
-                DetailGrid._add(New String() {"Memory Physical", "Total", tmpMphyIsFree.ToString("0,000")})
-                ' Gives "0%" when the summed working sets reach or pass the available figure, so
-                ' the percentage is never negative. For example, 2,000,000,000 in use against
-                ' 8,000,000,000 gives 100 - 25 = "75.0 %".
-                DetailGrid._add(New String() {"Memory Physical", "% Free", IIf(tmpMphyNotfree >= tmpMphyIsFree, "0%", (100 - ((tmpMphyNotfree / tmpMphyIsFree) * 100)).ToString("0.0") + " %")})
+                Dim tmpMphyTotal As Long = My.Computer.Info.TotalPhysicalMemory
+                DetailGrid._add(New String() {"Memory Physical", "Total", tmpMphyTotal.ToString("0,000")})
+                ' Gives "0%" when the total is below 1, so there is no division by zero. For
+                ' example, 2,000,000,000 available of 8,000,000,000 gives "25.0 %".
+                DetailGrid._add(New String() {"Memory Physical", "% Free", IIf(tmpMphyTotal < 1, "0%", ((tmpMphyIsFree / tmpMphyTotal) * 100).ToString("0.0") + " %")})
             Catch ex As Exception
             End Try
             ' VIRTUAL MEMORY
@@ -208,18 +209,19 @@ Public Class uc_sysck
 
             Try
                 tmpMVisFree = My.Computer.Info.AvailableVirtualMemory
-                DetailGrid._add(New String() {"Memory Virtual", "Total", tmpMVisFree.ToString("0,0")})
+                Dim tmpMVTotal As Long = My.Computer.Info.TotalVirtualMemory
+                DetailGrid._add(New String() {"Memory Virtual", "Total", tmpMVTotal.ToString("0,0")})
                 tmpC = ""
                 ' A value below 1 would divide by zero, so the raw numbers are shown in place of a
                 ' percentage.
-                If tmpMVisFree < 1 Then
+                If tmpMVTotal < 1 Then
                     Try
                         tmpC = "0%, mu=" + tmpMphyNotfree.ToString + ", mv=" + tmpMVisFree.ToString
                     Catch ex As Exception
                     End Try
                 Else
                     Try
-                        tmpC = (100 - ((tmpMphyNotfree / tmpMVisFree) * 100)).ToString("0.0") + " %"
+                        tmpC = ((tmpMVisFree / tmpMVTotal) * 100).ToString("0.0") + " %"
                     Catch ex As Exception
                         tmpC = "0%, mu=" + tmpMphyNotfree.ToString + ", mv=" + tmpMVisFree.ToString
                     End Try
@@ -470,9 +472,9 @@ Public Class uc_sysck
             rptg._add(New String() {"".PadLeft(20, Chr(151).ToString), "".PadLeft(15, Chr(151).ToString), "".PadLeft(35, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString)})
 
             rptg._add(New String() {"PROCESS LIST", "", ""})
-            tmpc = rptg._add(New String() {ProcessGrid._colHeadGet(0), ProcessGrid._colHeadGet(1), ProcessGrid._colHeadGet(2), ProcessGrid._colHeadGet(3), ProcessGrid._colHeadGet(4), ProcessGrid._colHeadGet(5), ProcessGrid._colHeadGet(6), ProcessGrid._colHeadGet(7)})
+            tmpc = rptg._add(New String() {ProcessGrid._colHeadGet(0), ProcessGrid._colHeadGet(1), ProcessGrid._colHeadGet(2), ProcessGrid._colHeadGet(3), ProcessGrid._colHeadGet(4), ProcessGrid._colHeadGet(5), ProcessGrid._colHeadGet(6)})
             For tmpc = 0 To ProcessGrid._rowCount - 1
-                rptg._add(New String() {CType(ProcessGrid._getValue(0, tmpc), String), CType(ProcessGrid._getValue(1, tmpc), String), CType(ProcessGrid._getValue(2, tmpc), String), CType(ProcessGrid._getValue(3, tmpc), String), CType(ProcessGrid._getValue(4, tmpc), String), CType(ProcessGrid._getValue(5, tmpc), String), CType(ProcessGrid._getValue(6, tmpc), String), CType(ProcessGrid._getValue(7, tmpc), String)})
+                rptg._add(New String() {CType(ProcessGrid._getValue(0, tmpc), String), CType(ProcessGrid._getValue(1, tmpc), String), CType(ProcessGrid._getValue(2, tmpc), String), CType(ProcessGrid._getValue(3, tmpc), String), CType(ProcessGrid._getValue(4, tmpc), String), CType(ProcessGrid._getValue(5, tmpc), String), CType(ProcessGrid._getValue(6, tmpc), String)})
             Next
             rptg._add(New String() {"".PadLeft(20, Chr(151).ToString), "".PadLeft(15, Chr(151).ToString), "".PadLeft(35, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString), "".PadLeft(10, Chr(151).ToString)})
             rptg._add(New String() {"PROCESS SUMMARY", "", ""})
