@@ -186,7 +186,7 @@ Public Class uc_testr
             '''''''''''''''
             dgIDD._clearData()
             For x As Integer = 0 To rIDs.Length - 1
-                If x Mod 20 = 0 Or x < 100 Then If Not (MainForm.Waiter._mon("Adding ID " + x.ToString + " of " + rIDs.Length.ToString)) Then MainForm._logIt("Canceled Add IDs") : Exit For
+                If x Mod 20 = 0 Or x < 100 Then MainForm.Waiter._mon("Adding ID " + x.ToString + " of " + rIDs.Length.ToString)
                 dgIDD.dg.Rows.Add(rIDs(x), rC(x), rD(x))
             Next
         Catch ex As Exception
@@ -575,8 +575,8 @@ Public Class uc_testr
                 fs.SelectedPath = MainForm.Registry.read("dir_exp")
             Catch ex As Exception
             End Try
-            ' Cancel leaves through the empty Catch below, which also hides any write failure.
-            If fs.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Throw New Exception("cancel")
+            ' Cancel leaves without writing anything.
+            If fs.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
             Dim fp As String = fs.SelectedPath + "\"
             ' The yyMMdd_HHmmss stamp keeps repeated exports to the same folder from overwriting
             ' each other.
@@ -591,7 +591,8 @@ Public Class uc_testr
             x += "Press (<ctrl> C) now to copy this information to the clipboard."
             MsgBox("Transactions Exported to file:" + vbCrLf + vbCrLf + fp + fn + vbCrLf + vbCrLf + x, MsgBoxStyle.OkOnly, "Export Complete")
         Catch ex As Exception
-
+            MainForm._logIt(ex.Message)
+            MsgBox("Export failed:" + vbCrLf + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Export Error")
         End Try
     End Sub
 
@@ -629,9 +630,9 @@ Public Class uc_testr
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         Dim dlg0 As New dlg_minmaxid
         dlg0._init(_idMin, _idMax)
-        dlg0.ShowDialog(Me)
+        ' Closing the dialog without Continue loads nothing.
+        If dlg0.ShowDialog(Me) <> DialogResult.OK Then MainForm._cursorArrow() : Me.lStat.Visible = False : Exit Sub
 
-        ' Both fields are read however the dialog was closed.
         _idMin = dlg0.tbIDMin.Text
         _idMax = dlg0.tbIDMax.Text
         Try
@@ -672,23 +673,28 @@ Public Class uc_testr
         '''''''''
         Dim dlg0 As New dlg_minmaxid
         dlg0._init("0", "999999999")
-        dlg0.ShowDialog(Me)
+        If dlg0.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         Dim _idMin As String = dlg0.tbIDMin.Text
         Dim _idMax As String = dlg0.tbIDMax.Text
         ''''''''''''''''
         ''''''''''''''''
-        For Each x As SmartlogDevice In MainForm.SelectedSmartlogs
-            _slCnt += 1
-            For Each prt As String In MainForm._spPorts
-                If Not MainForm.Waiter._mon("Search: " + prt + "   for Smartlog: " + x.NodeId) Then MainForm._logIt("ID Download Canceled") : MainForm._spClose() : Exit Sub
-                If x._checkX3Ver(prt, True) Then
-                    ''''''''''''
-                    x._idMinSet(prt, _idMin)
-                    x._idMaxSet(prt, _idMax)
-                End If
+        Try
+            For Each x As SmartlogDevice In MainForm.SelectedSmartlogs
+                _slCnt += 1
+                For Each prt As String In MainForm._spPorts
+                    If Not MainForm.Waiter._mon("Search: " + prt + "   for Smartlog: " + x.NodeId) Then MainForm._logIt("ID Download Canceled") : MainForm._spClose() : Exit Sub
+                    If x._checkX3Ver(prt, True) Then
+                        ''''''''''''
+                        x._idMinSet(prt, _idMin)
+                        x._idMaxSet(prt, _idMax)
+                    End If
+                Next
             Next
-        Next
+        Catch ex As Exception
+            MainForm._logIt(ex.Message)
+        End Try
         MainForm.Waiter._monClose()
+        MainForm._spClose()
         ' Shown whether or not any Smartlog answered.
         MsgBox("ID Min/Max set to " + _idMin + " / " + _idMax)
     End Sub
