@@ -98,6 +98,8 @@ Public Class dlg_email_smtp
                 MsgBox(ex.Message)
             End If
             Exit Sub
+        Finally
+            _client.Dispose()
         End Try
 
         Try
@@ -114,6 +116,11 @@ Public Class dlg_email_smtp
                 _to += IIf(F.G._emailIsValid(tbTo4.Text), tbTo4.Text & ", ", "")
                 If _to <> "" Then _to = Mid(_to, 1, _to.Length - 2)
                 F.R.write("email_to", _to)
+            Else
+                F.R.write("email_save", "N")
+                F.R.write("email_serv", "")
+                F.R.write("email_from", "")
+                F.R.write("email_to", "")
             End If
         Catch ex As Exception
 
