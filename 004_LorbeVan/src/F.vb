@@ -391,10 +391,10 @@ Public Class F
             y = -1
             _lines = System.Text.Encoding.Default.GetString(IO.File.ReadAllBytes(fName)).Split(ControlChars.Cr)
             For Each s As String In _lines : y += IIf(s.Contains(ControlChars.Tab), 1, 0) : Next
-            ReDim _pref(y)
+            ReDim _pref(y) : y = -1
             For i = 0 To _lines.Length - 1
                 If _lines(i).Contains(ControlChars.Tab) Then
-                    _pref(i) = New _cDatPref(_lines(i).Replace(ControlChars.Lf, ""))
+                    y += 1 : _pref(y) = New _cDatPref(_lines(i).Replace(ControlChars.Lf, ""))
                 End If
             Next
         Catch ex As Exception
