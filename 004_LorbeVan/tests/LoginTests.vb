@@ -144,7 +144,8 @@ Public Class LoginTests
         Dim f As LorbeVan.F = H.Start()
         Try
             Assert.Equal("Line", f._prefGet("groupname", "g1"))
-            H.Edit(PREF, "g1" & vbTab & "Line", "g1" & vbTab & "Cell")
+            ' The other program leaves a blank line before the later records.
+            H.Edit(PREF, "g1" & vbTab & "Line", "g1" & vbTab & "Cell" & vbCrLf)
             IO.File.SetLastWriteTime(IO.Path.Combine(H.Dir, PREF), Now.AddMinutes(1))
             H.Pump(Function() f._prefGet("groupname", "g1") = "Cell")
             Assert.Equal("Cell", f._prefGet("groupname", "g1"))

@@ -36,8 +36,14 @@ Public Class JobTests
     Public Sub Start_LoadsFilesAndRestoresPageSummaryAndPosition()
         Fx.Run(Sub()
                    R.write("last_page", "2") : R.write("show_summary", "N") : R.write("app_pos_F_F", "40:30:900:640")
+                   ' A blank line before the preferences, and no line break after the last test
+                   Dim pf As String = Fx.AppDir() & "NORTAREL_RS_PREF", hf As String = Fx.AppDir() & "NORTAREL_RS_HIST"
+                   File.WriteAllText(pf, vbCrLf & File.ReadAllText(pf))
+                   File.WriteAllText(hf, File.ReadAllText(hf).TrimEnd())
                    Dim f As F = Fx.Start()
                    Assert.Equal(8, f._users.Length)
+                   Assert.Equal("Team", f._gr1)
+                   Assert.Equal(File.ReadAllLines(hf).Length, f._hist.Length)
                    Assert.True(f._tc.Length > 0 AndAlso f.btnP4.Visible)
                    Assert.True(f.p2.Visible) : Assert.False(f.p1.Visible)
                    Assert.True(f.p2.split.Panel2Collapsed)
@@ -129,6 +135,9 @@ Public Class JobTests
         Fx.Run(Sub()
                    Dim f As F = Fx.Start()
                    Fx.Click(f, "btnP3_Click")
+                   ' This month's grid shows today's column with the test taken today.
+                   Assert.True(f.p3.dg.dg.Columns("d" & Today.Day).Visible)
+                   Assert.Equal("T", f.p3.dg.dg.Item("d" & Today.Day, Array.IndexOf(Names(f.p3.dg), "Alice Pass")).Value)
                    Dim day As Date = Enumerable.Range(3, 10).Select(Function(k) Today.AddDays(-k)).First(Function(x) x.DayOfWeek <> DayOfWeek.Saturday AndAlso x.DayOfWeek <> DayOfWeek.Sunday)
                    Fx.Modal(Sub() Fx.Click(f.p3, "btnChooseMonth_Click"), , Sub(d)
                                                                              Dim m As dlg_month_choose = CType(d, dlg_month_choose)
@@ -208,7 +217,9 @@ Public Class JobTests
         Fx.Run(Sub()
                    Dim uf As String = Fx.AppDir() & "NORTAREL_RS_USER"
                    File.WriteAllText(uf, File.ReadAllText(uf).Replace("North	-	U001", "North	301231	U001"))
-                   File.AppendAllText(Fx.AppDir() & "NORTAREL_RS_PREF", "cert	301231" & vbCrLf)
+                   ' No area is listed, so its list of values is empty.
+                   Dim pf As String = Fx.AppDir() & "NORTAREL_RS_PREF"
+                   File.WriteAllText(pf, File.ReadAllText(pf).Replace("gr2	North" & vbCrLf, "") & "cert	301231" & vbCrLf)
                    Dim f As F = Fx.Start()
                    Fx.Click(f.p1, "btnRefresh_Click")
                    Fx.Click(f.p1, "btnFilter_Click")
