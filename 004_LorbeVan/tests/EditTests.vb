@@ -2,7 +2,7 @@ Imports Xunit
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue "004_LorbeVan, part 2": add, modify, delete users and their leave time in the edit panel.
+''' Add, modify, delete users and their leave time in the edit panel.
 ''' </summary>
 Public Class EditTests
     Const USR As String = "NORTAREL_RA_USER"

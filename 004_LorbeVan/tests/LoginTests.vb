@@ -2,7 +2,7 @@ Imports Xunit
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue "004_LorbeVan, part 1": start, login, password change, auto-refresh, close.
+''' Start, login, password change, auto-refresh, close.
 ''' </summary>
 Public Class LoginTests
     Const PREF As String = "NORTAREL_RA_PREF"
