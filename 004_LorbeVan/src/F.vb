@@ -522,7 +522,6 @@ Public Class F
                     If Array.IndexOf(_depts, _users(i).dep) < 0 Then G.aAdd(_depts, _users(i).dep)
                     If _users(i).shi <> "" Then
                         If Array.IndexOf(_shifts, _users(i).shi) < 0 Then
-                            Dim x As String = _users(i).shi
                             G.aAdd(_shifts, _users(i).shi)
                         End If
                     End If
@@ -563,7 +562,7 @@ Public Class F
     End Function
     Public Function _prefGet(ByVal pTyp As String, ByVal pNam As String) As String
         Try
-            Dim x As Integer = -1, n As String
+            Dim n As String
             For i = 0 To dgP._rowCount - 1
                 If dgP._getValue("typ", i) = (pTyp) Then
                     n = dgP._getValue("nam", i)
@@ -699,7 +698,6 @@ Public Class F
         _pwChgFreq = 0
         Try : _pwChgFreq = _prefGet("pw", "freq") : Catch ex As Exception : End Try
         _pwExpDt = Date.Today.AddDays(1)
-        Dim x As String = _prefGet("apwe", pID)
         Try : _pwExpDt = G.dtsToDt(_prefGet("apwe", pID)) : Catch ex As Exception : End Try
     End Sub
     Public Function _pwGetExpDateNew(ByVal pId As String) As Date

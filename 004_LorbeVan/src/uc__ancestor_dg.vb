@@ -93,7 +93,6 @@ Public Class uc__ancestor_dg
     Public Sub _sortDbDg(ByVal pColumnNames() As String, ByVal pSortOrder As String)
         Try
             Dim arrCol() As String = {}
-            Dim arrVal() As Integer = {}
             Dim objDG As Object
             Dim arrColValues(-1) As Object
             ReDim arrColValues(dg.RowCount - 1)
@@ -734,9 +733,6 @@ Public Class uc__ancestor_dg
             For Each row As DataGridViewRow In dg.Rows
                 If row.Index < pRowStart Then Continue For
                 Try
-                    Dim strGridCell As String = row.Cells(pCol).Value.ToString.ToLower
-                    If Not IsNumeric(strGridCell) Then strGridCell = strGridCell
-                    Dim strPval As String = pval.ToString.ToLower
                     If row.Cells(pCol).Value.ToString.ToLower = pval.ToString.ToLower Then Return CInt(row.Index)
                 Catch ex As Exception
 
