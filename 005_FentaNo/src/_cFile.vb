@@ -45,7 +45,6 @@ Public Class _cFile
     ''' </summary>
     Sub getSumFromFileName()
         sum = 0
-        Dim msg As String = Nothing
         Try
             dat = info.Name
             For i As Integer = 0 To dat.Length - 1
@@ -112,7 +111,6 @@ Public Class _cFile
     '  mod 968897 (prime) in loop to avoid overflow
     Sub getSumFromData()
         sum = 0
-        Dim msg As String = Nothing
         Try
             dat = System.Text.Encoding.Default.GetString(File.ReadAllBytes(fileDir & fileName))
             Dim s As Long = 0

@@ -171,7 +171,6 @@ Public Class _cReport
         Dim ac, ar As Integer
         Dim ci As Integer 'cell index
         Dim value As String = ""
-        Dim bHdr As Boolean = False
         Dim hdr()() As String = {}  'header columns no returns
         Dim sp As String = vbTab 'tab separator
         Dim colLen(-1) As Integer 'maximum col length
@@ -295,7 +294,6 @@ Public Class _cReport
         Dim ac, ar As Integer
         Dim ci As Integer 'cell index
         Dim value As String = ""
-        Dim bHdr As Boolean = False
         Dim hdr()() As String = {}  'header columns no returns
         Dim sp As String = vbTab 'tab separator
         Dim colLen() As Integer = {} 'maximum col length
@@ -732,7 +730,6 @@ Public Class _cReport
 
     Private Function _htmlBody(ByVal pDg As DataGridView) As String
         Dim lr As String = vbCrLf
-        Dim rc As Integer = 0 'total row count
         Dim cc As Integer = -1 'column count
         Dim bHdr As Boolean = False
         Dim value As String

@@ -32,7 +32,6 @@ Public Class dlg_sort
         ' read here then replace the "sortcol" choices set by _init. With fewer than four saved
         ' parts, b(1) to b(3) throw and the empty catches keep the earlier selection.
         Dim b() As String = F.R.read("Sort_" & _objName & "_cols").Split(":")
-        Dim c As String = cb1.FindStringExact(b(0))
         Try
             ' FindStringExact gives -1 for an unknown name; the choice from _init is then kept.
             If cb1.FindStringExact(b(0)) >= 0 Then cb1.SelectedIndex = cb1.FindStringExact(b(0))

@@ -43,7 +43,6 @@ Public Class ucAttend
         Dim _dowLetter(36) As String
         _dowLetter = New String() {fl("M"), fl("T"), fl("W"), fl("T"), fl("F"), fl("S"), fl("S")}
         Dim mname As String
-        Dim sDat As Date
         Dim dayOfWeek As Integer = 0
         ' The weekday is read with the invariant culture, so the English abbreviations below match
         ' under any UI language. Monday is 0, the same order as _dowLetter.
@@ -386,7 +385,6 @@ Public Class ucAttend
         Next
     End Sub
     Sub _summary()
-        Dim cc As Color = Color.Black
         Try
             ' Users filtered out is the total minus the displayed rows. With 50 users and 42 shown
             ' this gives "8" and "42".

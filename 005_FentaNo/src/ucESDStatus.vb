@@ -102,7 +102,6 @@ Public Class ucESDStatus
         Next
     End Sub
     Public Sub _summary()
-        Dim clrError As Color = Color.Black
 
         Try
             Dim staPass As String = F.G.staPass

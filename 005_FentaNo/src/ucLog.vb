@@ -199,7 +199,6 @@ Public Class ucLog
             ' IndexOf returns the first one and both counts share one cell.
             Dim ss() As String = {sPass, sFail, sOther, sHigh, sLow, sTotUsers, sTotTest, sMinD, sMaxD, sLU}
             Dim sd(ss.Length - 1) As String
-            Dim sdx As Integer = -1
             iPass = Array.IndexOf(ss, sPass)
             iFail = Array.IndexOf(ss, sFail)
             iOther = Array.IndexOf(ss, sOther)
@@ -291,7 +290,6 @@ Public Class ucLog
         dg._colLastFill()
         dg.Visible = True
 
-        Dim ts As TimeSpan = New TimeSpan(Now.Ticks - st.Ticks)
         F.W._monClose()
 
     End Sub

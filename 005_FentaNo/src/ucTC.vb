@@ -95,7 +95,6 @@ Public Class ucTC
             ' slot.
             Dim hdr() As String = New String() {staPass, staFail, staOther, staHigh, staLow, staTotUsers, staTotTests, staMinDt, staMaxDt, staUpdate}
             Dim val(hdr.Length - 1) As String
-            Dim vIdx As Integer = -1
 
             idxPass = Array.IndexOf(hdr, staPass)
             idxFail = Array.IndexOf(hdr, staFail)
@@ -178,7 +177,6 @@ Public Class ucTC
         dg._colLastFill()
         dg.Visible = True
 
-        Dim sPass As TimeSpan = New TimeSpan(Now.Ticks - sw.Ticks)
         F.W._monClose()
     End Sub
 
