@@ -358,7 +358,6 @@ Public Class MainForm
 
   Public Function _prefCheck(ByVal pNam As String, ByVal pVal As String) As Boolean
     Try
-      Dim ct As Integer = -1
       For Each Line As _cDatPref In _pref
         If Line.nam.ToLower.Trim = pNam.ToLower.Trim Then
           ' A missing name gives False, so a check for "N" on an absent setting counts as not "N".
@@ -600,7 +599,6 @@ Public Class MainForm
       CurrentUser.pinRetry = 0
       CurrentUser.tid = IdBox.Text
 
-      Dim ESDa As String = _prefGet("checkESD")
       If Not (_prefCheck("checkESD", "N")) Then
         If (CurrentUser.te.AddMinutes(CurrentUser.afMin) <= Now) Then
           _logTX(_txType.lErrESD)
@@ -609,7 +607,6 @@ Public Class MainForm
         End If
       End If
 
-      Dim CertA As String = _prefGet("checkCert")
       If Not (_prefCheck("checkCert", "N")) Then
         If (CurrentUser.certDT <= Now) Then
           _logTX(_txType.lErrCert)
@@ -754,7 +751,6 @@ Public Class MainForm
 
       Dim fnamESDuser As String = _appDir & _fnamUser
 
-      Dim lgCkDone As Boolean = False
       Dim lgCk As Boolean
       Dim fCounter As Integer = -1
 

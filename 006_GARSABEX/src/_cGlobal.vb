@@ -76,7 +76,6 @@ Public Class _cGlobal
     ''' </summary>
     Public Function _printerDefault() As String
 
-        Dim sRet As String = ""
         Try
             Dim pThisPrinter As New Printing.PrintDocument
             Dim X As Integer

@@ -322,7 +322,6 @@ jp1:        Next
 
         Dim f As dlg_select_ports
         Dim p
-        Dim pi As String
 
         Try
             If ComPortList.CheckedItems.Count < 1 Then

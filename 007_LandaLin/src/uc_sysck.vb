@@ -94,7 +94,6 @@ Public Class uc_sysck
             tmpi = 0
             procList = ""
             Dim ports As String() = {}
-            Dim procs As String() = {}
 
             ProcessGrid._clearData()
             Try
