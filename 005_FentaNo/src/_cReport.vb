@@ -496,10 +496,11 @@ Public Class _cReport
                     Return False
                 End Try
 
-            Case _typ.txt
+            Case _typ.txt, _typ.fixed
+                If pTyp = _typ.fixed Then _txtGet(_delim.fixed)
                 If _sTxt = "" Then _txtGet(_delim.tab)
                 If _sTxt = "" Then Return False
-                ' Inside this case pTyp is txt, so the extension is always .txt.
+                ' Inside this case pTyp is txt or fixed, so the extension is always .txt.
                 pFile += IIf(pTyp = _typ.xls, ".xls", ".txt")
                 _dir = pDir
                 _file = pFile
@@ -518,17 +519,6 @@ Public Class _cReport
                 Try
                     ' The .xls file holds the HTML markup, not tab text.
                     System.IO.File.WriteAllText(pDir & pFile, _sHtml)
-                Catch ex As Exception
-                    Return False
-                End Try
-
-            Case _typ.fixed
-                If _txtGet(_delim.fixed) = "" Then Return False
-                pFile &= ".txt"
-                _dir = pDir
-                _file = pFile
-                Try
-                    System.IO.File.WriteAllText(pDir & pFile, _sTxt)
                 Catch ex As Exception
                     Return False
                 End Try
