@@ -109,7 +109,7 @@ Public Class FMTests
         f._appRestartSecs = 3
         f.t5Cmd = IO.Path.Combine(_dir, "NORTAREL.exe")
         f.Show()
-        Assert.True(host.WaitForExit(3000), "stand-in not stopped")
+        Assert.True(_pump(Function() host.HasExited, 5000), "stand-in not stopped")
         Assert.Contains("stop NORTAREL.exe at", f.ListBox1.Items(0).ToString)
         Assert.True(f.lDTRestart.Visible)
         Dim shown As String = f.lDTRestart.Text
