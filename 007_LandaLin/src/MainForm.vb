@@ -418,9 +418,9 @@ jp1:        Next
                     Select Case pP
                         ' The scan and test pages restore their own saved splitter, falling back
                         ' to the fixed height. The setup page always uses the fixed height.
-                        Case _pnlType.pScanP : splitRight.SplitterDistance = CInt(IIf(IsNumeric(Registry.read("split_scan")), CInt(Registry.read("split_scan")), _splitRightFixedHeight))
+                        Case _pnlType.pScanP : splitRight.SplitterDistance = If(IsNumeric(Registry.read("split_scan")), CInt(Registry.read("split_scan")), _splitRightFixedHeight)
                         Case _pnlType.pSetup : splitRight.SplitterDistance = _splitRightFixedHeight
-                        Case _pnlType.pTestr : splitRight.SplitterDistance = CInt(IIf(IsNumeric(Registry.read("split_test")), CInt(Registry.read("split_test")), _splitRightFixedHeight))
+                        Case _pnlType.pTestr : splitRight.SplitterDistance = If(IsNumeric(Registry.read("split_test")), CInt(Registry.read("split_test")), _splitRightFixedHeight)
                     End Select
                     ' The system page always hides the log pane. The other pages follow the log
                     ' setting.

@@ -57,8 +57,11 @@ Public Class MainFormTests
                    Ui.Click(f.btnSysCK)
                    Assert.True(f.SysCheckPanelView.Visible And Not f._pnlScanP.Visible)
                    Assert.True(f.splitRight.Panel2Collapsed)
+                   ' No splitter is saved for the test page yet: it takes the fixed height and shows the log.
+                   Ui.Click(f.btnTestr)
+                   Assert.False(f.splitRight.Panel2Collapsed)
                    Ui.Click(f.btnSetup)
-                   Assert.True(f._pnlSetup.Visible And Not f.SysCheckPanelView.Visible)
+                   Assert.True(f._pnlSetup.Visible And Not f._pnlTestr.Visible)
                    Ui.Click(f.btnTestr)
                    Assert.True(f._pnlTestr.Visible And Not f._pnlSetup.Visible)
                    Assert.False(f.splitRight.Panel2Collapsed)
