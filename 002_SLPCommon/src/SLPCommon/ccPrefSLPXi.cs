@@ -719,15 +719,12 @@ namespace SLPCommon
             save("");
         }
         /// <summary>
-        /// The old file is deleted before the new text is written, so if the write fails the
-        /// settings are lost on disk. pCallFrom is not used.
+        /// The new text is written beside the old file first, and the old file is replaced only
+        /// when that write succeeds, so a failed write keeps the settings on disk. pCallFrom is
+        /// not used.
         /// </summary>
         public void save(string pCallFrom)
         {
-            if (System.IO.File.Exists(prefFile))
-            {
-                System.IO.File.Delete(prefFile);
-            }
             string sTemp = "";
             sTemp += getLine(p.acCode, this.acCode);
             sTemp += getLine(p.acESDPassCurrent, this.acESDPassCurrent);
@@ -808,7 +805,12 @@ namespace SLPCommon
             sTemp += getLine(p.winSE655Port, this.winSE655Port);
             sTemp += getLine(p.xiPort, this.xiPort);
             sTemp += getLine(p.xiVer, this.xiVer);
-            FileWriteAllText(prefFile, sTemp);
+            if (!FileWriteAllText(prefFile + ".new", sTemp)) return;
+            if (System.IO.File.Exists(prefFile))
+            {
+                System.IO.File.Delete(prefFile);
+            }
+            System.IO.File.Move(prefFile + ".new", prefFile);
         }
         private string getLine(p pP, object pVal)
         {
