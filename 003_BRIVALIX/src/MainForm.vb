@@ -547,7 +547,7 @@ Public Class MainForm
   Public Function _login() As _txType
     Try
 
-      If _dtPrefLast <> New System.IO.FileInfo(_fnamPref).LastWriteTime Then _loadPref()
+      If _dtPrefLast <> New System.IO.FileInfo(_appDir & _fnamPref).LastWriteTime Then _loadPref()
 
       ' The ID is stored before any validation, so the next start shows it even if this attempt
       ' fails.
@@ -655,7 +655,7 @@ Public Class MainForm
   Public Function _userFind(ByVal pID As String, ByVal pPin As String) As Boolean
     Try
 
-      If _dtUserLast <> New System.IO.FileInfo(_fnamUser).LastWriteTime Then _loadUsers()
+      If _dtUserLast <> New System.IO.FileInfo(_appDir & _fnamUser).LastWriteTime Then _loadUsers()
 
       Dim PinRetryNum As Integer = 0
       If Not CurrentUser Is Nothing AndAlso CurrentUser.tid = pID Then PinRetryNum = CurrentUser.pinRetry
