@@ -752,7 +752,7 @@ Public Class uc__ancestor_dg
         pval = pval.ToLower
         Try
             For i = pRowStart To dg.Rows.Count - 1
-                If dg(pCol, i).Value.ToString.ToLower.Contains(pval) Then Return i
+                If Convert.ToString(dg(pCol, i).Value).ToLower.Contains(pval) Then Return i
             Next
         Catch ex As Exception
         End Try
