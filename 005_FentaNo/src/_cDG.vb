@@ -16,7 +16,7 @@ Public Class _cDG
         Try
             pDg.Sort(New RowComparer(pCols, pOrder))
         Catch e As Exception
-            Dim dt As DataTable = pDg.DataSource
+            Dim dt As DataTable = TryCast(pDg.DataSource, DataTable)
             Dim eMsg As String = e.Message
         End Try
 
