@@ -18,6 +18,10 @@ Public Class ucLeaveEdit
 
 
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
+        Using dl As New dlg_login
+            If dl.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        End Using
+        _mgrID = F._mgrID
         _login()
     End Sub
 
