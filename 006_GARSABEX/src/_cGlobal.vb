@@ -468,8 +468,8 @@ Public Class _cGlobal
     Public Function ds_to_d(ByVal pDs As String) As Date
         If pDs.Length <> 6 Then Return dtFirst()
         If Not IsNumeric(pDs) Then Return dtFirst()
-        ' The first two digits are used as the year as they stand. No "20" is prefixed here.
-        Return New Date(CInt(Left(pDs, 2)), CInt(Mid(pDs, 3, 2)), CInt(Right(pDs, 2)), 0, 0, 0)
+        ' Two-digit years get "20" prefixed, as in dtsToDt; a day that does not exist gives dtFirst.
+        Try : Return New Date(CInt("20" & Left(pDs, 2)), CInt(Mid(pDs, 3, 2)), CInt(Right(pDs, 2)), 0, 0, 0) : Catch ex As Exception : Return dtFirst() : End Try
     End Function
     ''' <summary>
     ''' Yields 14 digits, which matches the 14-character case in dtsToDt.
